@@ -1,0 +1,818 @@
+Partial Friend Class AxisController
+    Implements IPlanItem
+
+
+    Const DEFINITION_INFINITY_MAX As Integer = 9999999
+
+#Region "内部変数"
+    Private rDeviceInfo As Cp310Device
+    ''' <summary>
+    ''' デバイスのUnitNo
+    ''' 内部生成したデバイスリストの索引と一致しなくてはならない
+    ''' </summary>
+    Private iDeviceID As Integer = 0
+
+    ''' <summary>
+    ''' 軸名
+    ''' </summary>
+    Private strOperationFileName As String = ""
+
+    ''' <summary>
+    ''' ステージID
+    ''' </summary>
+    Private strStageId As String = ""
+
+    ''' <summary>
+    ''' 速度データ格納クラス
+    ''' </summary>
+    Private arrSpeedLevel(5) As AxisConstants.AxisParams
+
+    ''' <summary>
+    ''' 1パルス当りに機械が動く距離
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private dbSpeedCoefficient As Double = 0.0002
+    Private strSpeedCoefficientUnit As String = AxisConstants.UnitMillimeter
+
+    ''' <summary>
+    ''' 1移動あたりのパルス数
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private dbPulse1Distance As Double = 1000
+
+    ''' <summary>
+    ''' データ正負反転
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private isDataReverse As Boolean = False
+
+    ''' <summary>
+    ''' データが変更されているならTrue
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private isChanged As Boolean = False
+
+    ''' <summary>
+    ''' 現在設定されている速度レベル
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private ibtSpeedLevel As IPlanItem.PlanItemMode
+
+    ''' <summary>
+    ''' エラーメッセージ
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private ostErrorMessage As String = ""
+#End Region
+
+#Region "プロパティ"
+    Public Function GetLastError() As String
+        Return ostErrorMessage
+    End Function
+
+    Public ReadOnly Property IsDirty As Boolean
+        Get
+            Return isChanged
+        End Get
+    End Property
+
+    Public ReadOnly Property Channel As Cp310Device
+        Get
+            Return rDeviceInfo
+        End Get
+    End Property
+
+    Public Function GetDeviceNo() As Integer
+        Return iDeviceID
+    End Function
+
+    ''' <summary>
+    ''' 速度データ
+    ''' </summary>
+    Default Public ReadOnly Property Division(ByVal ibtLevel As IPlanItem.PlanItemMode) As Integer
+        Get
+            ' arrSpeedLevel holds six presets at indexes 0 to 5 and is indexed directly by
+            ' PlanItemMode, so every mode used must fall in that range. Because of On Error Resume
+            ' Next, a level outside it returns 0 here instead of throwing. The two getters below
+            ' behave the same way.
+            On Error Resume Next
+            Return arrSpeedLevel(ibtLevel).FirstValue
+        End Get
+    End Property
+    Public Function GetAcceleration(ByVal ibtLevel As IPlanItem.PlanItemMode) As Integer
+        On Error Resume Next
+        Return arrSpeedLevel(ibtLevel).SecondValue
+    End Function
+    Public Function GetDeceleration(ByVal ibtLevel As IPlanItem.PlanItemMode) As Integer
+        On Error Resume Next
+        Return arrSpeedLevel(ibtLevel).ThirdValue
+    End Function
+
+    ''' <summary>
+    ''' 1パルス当たりのDOT数
+    ''' </summary>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function GetPulseUnit() As Double
+        Return dbSpeedCoefficient
+    End Function
+
+    Public Sub SetPulseUnit(ByVal value As Double)
+        ' Zero is ignored because this coefficient is the divisor when distances are turned into
+        ' pulse counts in TrySetScale, SetSpeed and SetLimit.
+        If value <> 0 Then
+            dbSpeedCoefficient = value
+            isChanged = True
+        End If
+    End Sub
+
+    Public Function GetUnitLabel() As String
+        Return strSpeedCoefficientUnit
+    End Function
+
+    Public Sub SetUnitLabel(ByVal value As String)
+        If strSpeedCoefficientUnit <> value Then
+            strSpeedCoefficientUnit = value
+            isChanged = True
+        End If
+    End Sub
+
+    Public Function GetJogSpeed() As Double
+        Return dbPulse1Distance
+    End Function
+
+    Public Sub SetJogSpeed(ByVal value As Double)
+        ' CBool is False only for 0, so a zero step is ignored. Unlike the other setters, this one
+        ' does not set isChanged.
+        If CBool(value) Then
+            dbPulse1Distance = value
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' 位置番号リバース
+    ''' </summary>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function GetReversed() As Boolean
+        Return isDataReverse
+    End Function
+
+    Public Sub SetReversed(ByVal value As Boolean)
+        If isDataReverse <> value Then
+            isDataReverse = value
+            isChanged = True
+        End If
+    End Sub
+
+    Public Function IsReady() As Boolean
+        Return rDeviceInfo.IsUnitReady(iDeviceID)
+    End Function
+
+    Public Function GetDeviceName() As String
+        Return strOperationFileName
+    End Function
+
+    Public Sub SetLabel(ByVal value As String) Implements IPlanItem.SetLabel
+        ' An empty name is ignored, and isChanged is set only when the name actually changes.
+        If value.Length > 0 AndAlso strOperationFileName <> value Then
+            strOperationFileName = value
+            isChanged = True
+        End If
+    End Sub
+#End Region
+
+
+#Region "プロパティ : インターフェース"
+    Private ReadOnly Property Parent As IPlanTable Implements IPlanItem.Parent
+        Get
+            Return rDeviceInfo
+        End Get
+    End Property
+
+
+    Private ReadOnly Property Label As String Implements IPlanItem.Label
+        Get
+
+        End Get
+    End Property
+
+    Private Property Text As String Implements IPlanItem.Text
+        Get
+            Return strStageId
+        End Get
+        Set(value As String)
+            If strStageId <> value Then
+                strStageId = value
+                isChanged = True
+            End If
+        End Set
+    End Property
+#End Region
+
+
+#Region "段取り"
+
+
+    ''' <summary>
+    ''' 段取り用速度データの取得
+    ''' </summary>
+    ''' <param name="ibtLevel"></param>
+    ''' <param name="iobtDivision"></param>
+    ''' <param name="iomtSpeedLimit"></param>
+    ''' <param name="iobtAccelDecel"></param>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function TryGetPosition(ByVal ibtLevel As IPlanItem.PlanItemMode, _
+                                   ByRef iobtDivision As Integer, ByRef iomtSpeedLimit As Integer, ByRef iobtAccelDecel As Integer) As Boolean Implements IPlanItem.TryGetPosition
+
+        Dim ibtResult As Boolean
+
+        ' A level outside 0 to 5 fails on the first read, so the ByRef outputs stay unchanged. The
+        ' message is stored for GetLastError and the method returns False.
+        Try
+            iobtDivision = arrSpeedLevel(ibtLevel).FirstValue
+            iomtSpeedLimit = arrSpeedLevel(ibtLevel).SecondValue
+            iobtAccelDecel = arrSpeedLevel(ibtLevel).ThirdValue
+
+            ibtResult = True
+        Catch ex As Exception
+            ostErrorMessage = "[CCP310J_GetSpeedLevelData] " & ex.Message
+            ibtResult = False
+        End Try
+
+        Return ibtResult
+    End Function
+
+    ''' <summary>
+    ''' 段取り時のデータ作成
+    ''' </summary>
+    ''' <param name="ibtLevel">レベル</param>
+    ''' <param name="ibtDivision">分割数</param>
+    ''' <param name="iomtSpeedLimit">速度制限</param>
+    ''' <param name="iobtAccelDecel">加減速時間</param>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function TrySetPosition(ByVal ibtLevel As IPlanItem.PlanItemMode, _
+                                   ByVal ibtDivision As Integer, ByVal iomtSpeedLimit As Integer, ByVal iobtAccelDecel As Integer) As Boolean Implements IPlanItem.TrySetPosition
+
+        Dim isResult As Boolean
+
+        Try
+            arrSpeedLevel(ibtLevel).FirstValue = ibtDivision
+            arrSpeedLevel(ibtLevel).SecondValue = iomtSpeedLimit
+            arrSpeedLevel(ibtLevel).ThirdValue = iobtAccelDecel
+
+            ' Changing the values of the active preset resets the recorded level to Origin, so
+            ' GetMode never reports a level whose stored values differ from those last sent by
+            ' SetMode. Only memory changes here; nothing is sent to the controller.
+            If ibtLevel = ibtSpeedLevel Then
+                ibtSpeedLevel = IPlanItem.PlanItemMode.Origin
+            End If
+
+            isChanged = True
+            isResult = True
+        Catch ex As Exception
+            ostErrorMessage = "[CCP310J_SetSpeedLevelData] " & ex.Message
+            isResult = False
+        End Try
+
+        Return isResult
+    End Function
+
+    Public Function IsValid() As Boolean Implements IPlanItem.IsValid
+        Return rDeviceInfo.IsLoaded()
+    End Function
+
+
+#End Region
+
+
+#Region "速度関連"
+    ''' <summary>
+    ''' 速度の設定
+    ''' </summary>
+    ''' <param name="ibtDivision"></param>
+    ''' <param name="ibtSpeedLimit"></param>
+    ''' <param name="ibtAccelDecel"></param>
+    ''' <remarks></remarks>
+    Public Sub SetPosition(ByVal ibtDivision As Integer, ByVal ibtSpeedLimit As Integer, ByVal ibtAccelDecel As Integer) Implements IPlanItem.SetPosition
+        ' A division of 0 is sent as 1; the other values are passed on as given.
+        If ibtDivision = 0 Then
+            ibtDivision = 1
+        End If
+
+        Dim byCommand As String
+        Dim byMessage As String
+
+        byCommand = "D:{0}S{1}F{2}R{3}"
+        ' Example: unit 1 with 500, 1000 and 10 gives "D:1S500F1000R10".
+        byMessage = String.Format(byCommand, iDeviceID, ibtDivision, ibtSpeedLimit, ibtAccelDecel)
+        rDeviceInfo.SendCommand(byMessage)
+    End Sub
+
+
+    Public Function StartDrive(ByVal icPosition As Integer) As Boolean
+        Dim isResult As Boolean
+
+        Dim iStringD As String
+        Try
+            ' A zero distance counts as already done and sends nothing.
+            If icPosition = 0 Then
+                isResult = True
+                Return isResult
+            End If
+
+            ' With reversal on, the sign flips before formatting, so +500 on unit 1 becomes
+            ' "M:1-P500". Integer.MinValue overflows here or in Math.Abs, and the method then
+            ' returns False.
+            If isDataReverse = True Then
+                icPosition = 0 - icPosition
+            End If
+
+            Select Case icPosition
+                Case Is < 0
+                    iStringD = "M:" & iDeviceID & "-P" & Math.Abs(icPosition)
+                Case Else
+                    iStringD = "M:" & iDeviceID & "+P" & Math.Abs(icPosition)
+            End Select
+
+            rDeviceInfo.SendCommand(iStringD)
+            ' "G:" follows the move command; no reply is awaited here.
+            iStringD = "G:"
+            rDeviceInfo.SendCommand(iStringD)
+
+            isResult = True
+        Catch ex As Exception
+            ostErrorMessage = "[CCP310J_DriveStart] " & ex.Message
+            isResult = False
+        End Try
+
+        Return isResult
+    End Function
+
+    ''' <summary>
+    ''' ドライブストップ
+    ''' </summary>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function SetFlag(ByVal isEscape As Boolean, Optional ByVal isTerminate As Boolean = False) As Boolean Implements IPlanItem.SetFlag
+        Dim isResult As Boolean
+
+        Try
+            Dim stCommand As String
+            ' isEscape sends "L:E" in place of the unit number.
+            If isEscape Then
+                stCommand = "L:E"
+            Else
+                stCommand = "L:" & iDeviceID
+            End If
+
+            rDeviceInfo.SendCommand(stCommand)
+
+            ' With isTerminate the call returns True right after sending. Otherwise the result is
+            ' whatever rDeviceInfo.Validate(0, 0) reports.
+            If isTerminate Then
+                isResult = True
+                Return isResult
+            End If
+
+            isResult = rDeviceInfo.Validate(0, 0)
+        Catch ex As Exception
+            ostErrorMessage = "[CCP310J_DriveStop] " & ex.Message
+            isResult = False
+        End Try
+
+        Return isResult
+    End Function
+
+    Public Function SetHold(ByVal tfDash As Boolean) As Boolean
+        Dim isResult As Boolean
+
+        Try
+            Dim stCommand As String
+            If tfDash Then
+                ' The unit number and the flag digit are joined with no separator: unit 2 gives
+                ' "C:21" to hold and "C:20" to release.
+                stCommand = "C:" & iDeviceID & "1"
+            Else
+                stCommand = "C:" & iDeviceID & "0"
+            End If
+
+            rDeviceInfo.SendCommand(stCommand)
+
+            isResult = True
+        Catch ex As Exception
+            ostErrorMessage = "[CCP310J_SetHold] " & ex.Message
+            isResult = False
+        End Try
+
+        Return isResult
+    End Function
+
+    Public Sub SetMode(ByVal ibtLevel As IPlanItem.PlanItemMode) Implements IPlanItem.SetMode
+        ' Out-of-range levels and send failures are not caught here and reach the caller. The
+        ' level is recorded only after SetPosition returns.
+        Call SetPosition(arrSpeedLevel(ibtLevel).FirstValue, arrSpeedLevel(ibtLevel).SecondValue, arrSpeedLevel(ibtLevel).ThirdValue)
+        ibtSpeedLevel = ibtLevel
+    End Sub
+
+    Public Function GetMode() As IPlanItem.PlanItemMode Implements IPlanItem.GetMode
+        Return ibtSpeedLevel
+    End Function
+
+    Public Function GetDistance() As Double Implements IPlanItem.GetDistance
+        Dim rResult As Double
+        Dim dbPulse As Integer = GetCount()
+
+        ' Example: 5000 pulses at the default 0.0002 per pulse give 1.0 in the unit held by
+        ' strSpeedCoefficientUnit.
+        rResult = dbPulse * dbSpeedCoefficient
+        Return rResult
+    End Function
+
+    Public Function IsEnabled() As Boolean Implements IPlanItem.IsEnabled
+        Dim isResult As Boolean
+
+        Dim stCommand As String
+        ' Sends "R:<unit>" and returns True without reading any reply.
+        stCommand = "R:" & iDeviceID
+        rDeviceInfo.SendCommand(stCommand)
+        isResult = True
+
+        Return isResult
+    End Function
+
+    Public Function TrySetScale(ByVal dbtDistanceUnit As Double) As Boolean Implements IPlanItem.TrySetScale
+        Dim iPlsCnt As Integer
+        ' CInt rounds half to even. Example: 0.5 at 0.0002 per pulse gives 2500, sent as
+        ' "RC:1+P2500" for unit 1, or as "RC:1-P2500" when reversal is on. There is no Try here,
+        ' so an overflow or a send failure reaches the caller.
+        iPlsCnt = CInt(dbtDistanceUnit / dbSpeedCoefficient)
+
+        If isDataReverse Then
+            iPlsCnt = 0 - iPlsCnt
+        End If
+        Dim sCommand As String = ""
+
+        If iPlsCnt < 0 Then
+            sCommand = "RC:" & iDeviceID & "-P" & Math.Abs(iPlsCnt)
+        Else
+            sCommand = "RC:" & iDeviceID & "+P" & Math.Abs(iPlsCnt)
+        End If
+        rDeviceInfo.SendCommand(sCommand)
+
+        Return True
+    End Function
+
+#End Region
+
+
+#Region "移動"
+
+#Region "無限（INF）"
+
+    Public Function MoveInfinite(byDirection As String) As Boolean Implements IPlanItem.MoveInfinite
+        Dim isResult As Boolean
+
+        Try
+            Dim mtPosition As Integer
+            ' Any direction other than "+" moves negative. The move is relative,
+            ' DEFINITION_INFINITY_MAX pulses long, for example "M:1+P9999999", and the method
+            ' returns once both commands are sent.
+            If byDirection = "+" Then
+                mtPosition = DEFINITION_INFINITY_MAX
+            Else
+                mtPosition = -DEFINITION_INFINITY_MAX
+            End If
+
+            If isDataReverse Then
+                mtPosition = 0 - mtPosition
+            End If
+
+            Dim iStringD As String
+            Select Case mtPosition
+                Case Is < 0
+                    iStringD = "M:" & iDeviceID & "-P" & Math.Abs(mtPosition)
+                Case Else
+                    iStringD = "M:" & iDeviceID & "+P" & Math.Abs(mtPosition)
+            End Select
+
+            rDeviceInfo.SendCommand(iStringD)
+            iStringD = "G:"
+            rDeviceInfo.SendCommand(iStringD)
+
+            isResult = True
+        Catch ex As Exception
+            ostErrorMessage = "[CCP310J_MoveStart] " & ex.Message
+            isResult = False
+        End Try
+
+        Return isResult
+    End Function
+
+#End Region
+
+#Region "定量移動"
+
+    Public Function SetActive(ByVal icPosition As Integer, Optional ByVal sstep As Boolean = False) As Boolean Implements IPlanItem.SetActive
+        Dim isResult As Boolean
+
+        Try
+            If icPosition = 0 Then
+                isResult = True
+                Return isResult
+            End If
+
+            If isDataReverse Then
+                icPosition = 0 - icPosition
+            End If
+
+            Dim iStringD As String
+            Select Case icPosition
+                Case Is < 0
+                    iStringD = "M:" & iDeviceID & "-P" & Math.Abs(icPosition)
+                Case Else
+                    iStringD = "M:" & iDeviceID & "+P" & Math.Abs(icPosition)
+            End Select
+
+            rDeviceInfo.SendCommand(iStringD)
+            iStringD = "G:"
+            rDeviceInfo.SendCommand(iStringD)
+
+            ' With sstep the method returns True as soon as both commands are sent. Otherwise the
+            ' result comes from rDeviceInfo.Validate(0, 0).
+            If sstep Then
+                isResult = True
+                Return isResult
+            End If
+            isResult = rDeviceInfo.Validate(0, 0)
+        Catch ex As Exception
+            ostErrorMessage = "[CCP310J_Move] " & ex.Message
+            isResult = False
+        End Try
+        Return isResult
+    End Function
+    Public Function SetSpeed(ByVal dbtDistanceUnit As Double) As Boolean Implements IPlanItem.SetSpeed
+        Dim icPosition As Integer
+        ' Example: 1.0 / 0.0002 gives 5000 pulses. A quotient beyond the Integer range throws
+        ' here, outside SetActive's handler.
+        icPosition = CInt(dbtDistanceUnit / dbSpeedCoefficient)
+        Dim Resu As Boolean = SetActive(icPosition, False)
+        Return Resu
+    End Function
+
+#End Region
+
+#Region "絶対定位置"
+    Public Function SetLevel(ByVal icPosition As Integer, Optional ByVal sstep As Boolean = False) As Boolean Implements IPlanItem.SetLevel
+
+        Dim isResult As Boolean
+        Try
+            ' Unlike the relative moves, a position of 0 is still sent, because this is an
+            ' absolute target, for example "A:1+P0" for unit 1.
+            If isDataReverse Then
+                icPosition = 0 - icPosition
+            End If
+
+            Dim iStringD As String
+            Select Case icPosition
+                Case Is < 0
+                    iStringD = "A:" & iDeviceID & "-P" & Math.Abs(icPosition)
+                Case Else
+                    iStringD = "A:" & iDeviceID & "+P" & Math.Abs(icPosition)
+            End Select
+
+            rDeviceInfo.SendCommand(iStringD)
+            iStringD = "G:"
+            rDeviceInfo.SendCommand(iStringD)
+            If sstep Then
+                isResult = True
+                Return isResult
+            End If
+            isResult = rDeviceInfo.Validate(0, 0)
+        Catch ex As Exception
+            ostErrorMessage = "[CCP310J_MoveA] " & ex.Message
+            isResult = False
+        End Try
+
+        Return isResult
+    End Function
+    Public Function SetLimit(dbtDistanceUnit As Double) As Boolean Implements IPlanItem.SetLimit
+        ' Converts a distance to pulses the same way as SetSpeed; for example, 2.0 at 0.0002 per
+        ' pulse targets 10000. The conversion runs outside SetLevel's handler.
+        Dim iResult As Boolean = SetLevel(CInt(dbtDistanceUnit / dbSpeedCoefficient), False)
+        Return iResult
+    End Function
+#End Region
+
+
+    ''' <summary>
+    ''' インチング
+    ''' </summary>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function SetTag(byDirection As String, Optional ByVal sstep As Boolean = False) As Boolean Implements IPlanItem.SetTag
+        Dim itPos As Integer
+        If byDirection = "+" Then
+            ' One jog step is dbPulse1Distance pulses, rounded by CInt. With the default of 1000,
+            ' "+" sends "M:<unit>+P1000". SetActive flips the sign again when reversal is on, and
+            ' a step that rounds to 0 sends nothing.
+            itPos = CInt(dbPulse1Distance)
+        Else
+            itPos = CInt(-dbPulse1Distance)
+        End If
+
+        Dim iRes As Boolean = SetActive(itPos, sstep)
+        Return iRes
+    End Function
+
+    ''' <summary>
+    ''' 原点復帰
+    ''' </summary>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function Reset(Optional ByVal sstep As Boolean = False) As Boolean Implements IPlanItem.Reset
+        Dim isResult As Boolean
+
+        Try
+            Dim stCommand As String
+            If isDataReverse Then
+                ' With reversal on, the homing command gets a trailing "-", for example "H:1-".
+                stCommand = "H:" & iDeviceID & "-"
+            Else
+                stCommand = "H:" & iDeviceID
+            End If
+
+            rDeviceInfo.SendCommand(stCommand)
+            ' The level becomes Origin as soon as the command is sent, whether or not Validate
+            ' later succeeds.
+            ibtSpeedLevel = IPlanItem.PlanItemMode.Origin
+            If sstep Then
+                isResult = True
+                Return isResult
+            End If
+            isResult = rDeviceInfo.Validate(0, 0)
+        Catch ex As Exception
+            ostErrorMessage = "[CCP310J_ReturnH] " & ex.Message
+            isResult = False
+        End Try
+
+        Return isResult
+    End Function
+#End Region
+
+#Region "デバイスファイル"
+
+    ''' <summary>
+    ''' データをファイルに書き込む
+    ''' </summary>
+    ''' <param name="ivhFileHandle">ファイルハンドル</param>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function Save(ByVal ivhFileHandle As Integer) As Boolean
+        Dim isResult As Boolean
+
+        Try
+            Dim idx As Integer
+            Dim imin As Integer = 0
+            Dim imax As Integer = arrSpeedLevel.Length - 1
+            ' Six slow/fast/rate triples are written in array order, then the single-value keys,
+            ' then AxisEndMarker. Load matches the nth occurrence of each preset key to preset n,
+            ' so the triples must stay in index order.
+            For idx = imin To imax
+                WriteLine(ivhFileHandle, AxisConstants.AxisSlowKey, arrSpeedLevel(idx).FirstValue)
+                WriteLine(ivhFileHandle, AxisConstants.AxisFastKey, arrSpeedLevel(idx).SecondValue)
+                WriteLine(ivhFileHandle, AxisConstants.AxisRateKey, arrSpeedLevel(idx).ThirdValue)
+            Next
+
+            WriteLine(ivhFileHandle, AxisConstants.AxisReverseOriginKey, isDataReverse)
+            WriteLine(ivhFileHandle, AxisConstants.AxisStepPerPulseKey, dbSpeedCoefficient)
+            WriteLine(ivhFileHandle, AxisConstants.AxisUnitKey, strSpeedCoefficientUnit)
+            WriteLine(ivhFileHandle, AxisConstants.AxisBlockMoveSizeKey, dbPulse1Distance)
+            WriteLine(ivhFileHandle, AxisConstants.AxisNameKey, strOperationFileName)
+            ' The stage id is written only when non-empty. Load then keeps whatever stage id the
+            ' object already had.
+            If (strStageId.Length > 0) Then WriteLine(ivhFileHandle, AxisConstants.AxisStageIdKey, strStageId)
+
+            ' The end marker lets several axes share one file. Load stops reading there, so the
+            ' next record can be read from the same handle.
+            WriteLine(ivhFileHandle, AxisConstants.AxisEndMarker, "")
+
+            ' Cleared only after every line is written. A failure part way leaves the flag set and
+            ' a partial record in the file.
+            isChanged = False
+
+            isResult = True
+        Catch ex As Exception
+            ostErrorMessage = "[CCP310J_WriteObject] " & ex.Message
+            isResult = False
+        End Try
+
+        Return isResult
+    End Function
+
+    ''' <summary>
+    ''' オブジェクトデータの読込み
+    ''' </summary>
+    ''' <param name="ivhFileHandle">ファイル</param>
+    ''' <returns></returns>
+    ''' <remarks></remarks>
+    Public Function Load(ByVal ivhFileHandle As Integer) As Boolean
+        Dim isResult As Boolean
+
+        Try
+            Dim strItem As String
+            Dim varData As Object
+            Dim iCnt1 As Integer = 0
+            Dim iCnt2 As Integer = 0
+            Dim iCnt3 As Integer = 0
+            strItem = ""
+            varData = ""
+            ' Keys are read as key/value pairs. Each preset key has its own counter, so the nth
+            ' occurrence of a key fills preset n, and any occurrence past the sixth is ignored.
+            ' Unknown keys are skipped. Keys that are absent leave their current values, such as
+            ' the constructor defaults.
+            Do While Not EOF(ivhFileHandle)
+                Input(ivhFileHandle, strItem)
+                Input(ivhFileHandle, varData)
+
+                Select Case strItem
+                    Case AxisConstants.AxisSlowKey
+                        If iCnt1 < arrSpeedLevel.Length Then
+                            arrSpeedLevel(iCnt1).FirstValue = CInt(varData)
+                            iCnt1 += 1
+                        End If
+                    Case AxisConstants.AxisFastKey
+                        If iCnt2 < arrSpeedLevel.Length Then
+                            arrSpeedLevel(iCnt2).SecondValue = CInt(varData)
+                            iCnt2 += 1
+                        End If
+                    Case AxisConstants.AxisRateKey
+                        If iCnt3 < arrSpeedLevel.Length Then
+                            arrSpeedLevel(iCnt3).ThirdValue = CInt(varData)
+                            iCnt3 += 1
+                        End If
+                    Case AxisConstants.AxisReverseOriginKey
+                        isDataReverse = CBool(varData)
+
+                    Case AxisConstants.AxisStepPerPulseKey
+                        dbSpeedCoefficient = CDbl(varData)
+                    Case AxisConstants.AxisUnitKey
+                        strSpeedCoefficientUnit = CStr(varData)
+                    Case AxisConstants.AxisBlockMoveSizeKey
+                        dbPulse1Distance = CDbl(varData)
+                    Case AxisConstants.AxisNameKey
+                        strOperationFileName = CStr(varData)
+                    Case AxisConstants.AxisStageIdKey
+                        strStageId = CStr(varData)
+                    Case AxisConstants.AxisEndMarker
+                        ' Reaching end of file without the marker also ends the loop and still
+                        ' counts as success.
+                        Exit Do
+                End Select
+            Loop
+
+            isChanged = False
+
+            isResult = True
+        Catch ex As Exception
+            ' A conversion failure part way leaves the values read so far in place and isChanged
+            ' unchanged.
+            ostErrorMessage = "[CCP310J_ReadObject] " & ex.Message
+            isResult = False
+        End Try
+
+        Return isResult
+    End Function
+
+#End Region
+
+
+#Region "C'tor"
+    Public Sub New(iodinterface As Cp310Device, _
+                   ByVal uid As Integer, _
+                   ByVal OperationFileName As String)
+
+        rDeviceInfo = iodinterface
+        iDeviceID = uid
+        strOperationFileName = OperationFileName
+
+        ' 仮値の設定
+        TrySetPosition(IPlanItem.PlanItemMode.Level1, 200, 200, 0)
+        TrySetPosition(IPlanItem.PlanItemMode.Level2, 500, 1000, 10)
+        TrySetPosition(IPlanItem.PlanItemMode.Level3, 1000, 3000, 100)
+        TrySetPosition(IPlanItem.PlanItemMode.Level4, 1000, 6000, 150)
+        TrySetPosition(IPlanItem.PlanItemMode.Origin, 1000, 5000, 150)
+        TrySetPosition(IPlanItem.PlanItemMode.Inching, 200, 200, 0)
+
+
+        ' Each TrySetPosition call above sets isChanged, so the flag is cleared here to leave a
+        ' new axis with default presets counted as unmodified.
+        isChanged = False
+
+    End Sub
+#End Region
+
+
+End Class

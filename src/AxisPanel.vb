@@ -1,0 +1,328 @@
+Class AxisPanel
+
+
+    ''' <summary>
+    ''' Refresh period in milliseconds, five readout updates per second.
+    ''' </summary>
+    Private Const m_WatchTimerInterval As Integer = 200
+
+    Private m_GroupAll As IPlanTable
+    Private m_AreaAxisCount As Integer = 0
+    Private m_AreaAxiss() As IPlanItem
+    Private m_lblCurPositions() As Label
+    Private m_WatchTimer As Timer
+    Private m_AreaAxisIndex As Integer = 0
+
+    Public Sub New(ByVal abstract As IPlanTable, _
+                   ByVal watchTimer As Timer, _
+                   ByVal curPositions() As Label, _
+                   ByVal targetPosition() As Label, _
+                   ByVal blockSize() As TextBox)
+        Dim i As Integer
+
+        m_GroupAll = abstract
+        m_AreaAxisCount = m_GroupAll.AreaAxisCount
+        ' Only as many axes are tracked as there are position labels; targetPosition and blockSize
+        ' must be at least this long too.
+        If (m_AreaAxisCount > curPositions.Length) Then
+            m_AreaAxisCount = curPositions.Length
+        End If
+        ReDim m_AreaAxiss(m_AreaAxisCount - 1)
+        ReDim m_lblCurPositions(m_AreaAxisCount - 1)
+
+        For i = 0 To m_AreaAxiss.Length - 1
+            ' Group items are read from index 1, so slot i holds group item i + 1.
+            m_AreaAxiss(i) = m_GroupAll.Item(i + 1)
+            m_lblCurPositions(i) = curPositions(i)
+
+            targetPosition(i).Text = m_AreaAxiss(i).TargetPosition_Alias
+            ' Shown in position units, the inverse of the conversion in SetBlockMoveSize.
+            blockSize(i).Text = m_AreaAxiss(i).BlockStepCount * m_AreaAxiss(i).DirectionStep
+        Next
+        m_WatchTimer = watchTimer
+        m_WatchTimer.Interval = m_WatchTimerInterval
+    End Sub
+    Public Function IsAnyAxisBusy() As Boolean
+        Dim i As Integer
+        For i = 0 To m_AreaAxiss.Length - 1
+            If (m_AreaAxiss(i) IsNot Nothing) Then
+                If (m_AreaAxiss(i).IsValid()) Then
+                    Return True
+                End If
+            End If
+        Next
+        Return False
+    End Function
+    Public Sub StartBlockMove(ByVal axisIndex As Integer, ByVal dir As String)
+        Try
+            Dim axis As IPlanItem = Me.m_AreaAxiss(axisIndex)
+            ' A new command is ignored while IsValid() reports True, the test IsAnyAxisBusy uses
+            ' for busy.
+            If (axis.IsValid()) Then Exit Sub
+            Cursor.Current = Cursors.WaitCursor
+
+            m_AreaAxisIndex = axisIndex
+            ' The timer starts before the command so the readouts follow it; the catch turns it
+            ' off again if the command throws.
+            m_WatchTimer.Enabled = True
+            If (axis.GetMode() <> IPlanItem.PlanItemMode.JOG) Then
+                axis.SetMode(IPlanItem.PlanItemMode.JOG)
+            End If
+            axis.SetTag(dir, True)
+
+        Catch ex As Exception
+            m_WatchTimer.Enabled = False
+            Cursor.Current = Cursors.Default
+            FormHelpers.ShowError("CControlAxis_BlockMove", ex)
+        End Try
+    End Sub
+
+    Public Sub ResetAxisPosition(ByVal axisIndex As Integer)
+        Try
+            Dim axis As IPlanItem = Me.m_AreaAxiss(axisIndex)
+            If (axis.IsValid()) Then Exit Sub
+            Cursor.Current = Cursors.WaitCursor
+
+            ' Unlike the other commands this refreshes once directly instead of starting the
+            ' timer.
+            axis.IsEnabled()
+            m_AreaAxisIndex = axisIndex
+            RefreshPositions()
+
+            Cursor.Current = Cursors.Default
+
+        Catch ex As Exception
+            Cursor.Current = Cursors.Default
+            FormHelpers.ShowError("CControlAxis_ResetPosition", ex)
+        End Try
+    End Sub
+    Public Sub ReturnAxisHome(ByVal axisIndex As Integer)
+        Try
+            Dim axis As IPlanItem = Me.m_AreaAxiss(axisIndex)
+            If (axis.IsValid()) Then Exit Sub
+            Cursor.Current = Cursors.WaitCursor
+
+            m_AreaAxisIndex = axisIndex
+            m_WatchTimer.Enabled = True
+            ' False means no homing was started, so polling stops at once; on True the timer is
+            ' kept on for the move.
+            If (axis.Reset(True)) Then
+                If (Not m_WatchTimer.Enabled) Then
+                    m_WatchTimer.Enabled = True
+                End If
+            Else
+                m_WatchTimer.Enabled = False
+                Cursor.Current = Cursors.Default
+            End If
+
+        Catch ex As Exception
+            m_WatchTimer.Enabled = False
+            Cursor.Current = Cursors.Default
+            FormHelpers.ShowError("CControlAxis_ReturnH", ex)
+        End Try
+    End Sub
+    Public Sub ReturnAllAxesHome()
+        Try
+            If (m_GroupAll Is Nothing) Then Exit Sub
+            ' IsLoaded is treated as busy here, the same test CheckBusy applies to the group.
+            If (m_GroupAll.IsLoaded()) Then Exit Sub
+            Cursor.Current = Cursors.WaitCursor
+
+            m_AreaAxisIndex = 0
+            m_WatchTimer.Enabled = True
+            If (m_GroupAll.Apply(True)) Then
+                If (Not m_WatchTimer.Enabled) Then
+                    m_WatchTimer.Enabled = True
+                End If
+            Else
+                m_WatchTimer.Enabled = False
+                Cursor.Current = Cursors.Default
+            End If
+
+        Catch ex As Exception
+            m_WatchTimer.Enabled = False
+            Cursor.Current = Cursors.Default
+            FormHelpers.ShowError("CControlAxis_ReturnHAll", ex)
+        End Try
+    End Sub
+
+    Public Sub ReturnAxisToReference(ByVal axisIndex As Integer)
+        Try
+            Dim axis As IPlanItem = Me.m_AreaAxiss(axisIndex)
+            If (axis.IsValid()) Then Exit Sub
+            Cursor.Current = Cursors.WaitCursor
+
+            m_AreaAxisIndex = axisIndex
+            m_WatchTimer.Enabled = True
+            If (axis.GetMode() <> IPlanItem.PlanItemMode.JOG) Then
+                axis.SetMode(IPlanItem.PlanItemMode.JOG)
+            End If
+            axis.SetLevel(0, True) '0 : return to r.
+
+        Catch ex As Exception
+            m_WatchTimer.Enabled = False
+            Cursor.Current = Cursors.Default
+            FormHelpers.ShowError("CControlAxis_ReturnR", ex)
+        End Try
+    End Sub
+
+    Public Sub StopJog(ByVal axisIndex As Integer)
+        Try
+            Dim axis As IPlanItem = Me.m_AreaAxiss(axisIndex)
+            ' A True result leaves the timer running so the stopping axis is watched until
+            ' CheckBusy finds nothing busy.
+            If (Not axis.SetFlag(False, True)) Then
+                m_WatchTimer.Enabled = False
+            End If
+            Cursor.Current = Cursors.Default
+
+        Catch ex As Exception
+            m_WatchTimer.Enabled = False
+            Cursor.Current = Cursors.Default
+            FormHelpers.ShowError("CControlAxis_StopJ", ex)
+        End Try
+    End Sub
+
+    Public Sub StartMove(ByVal axisIndex As Integer, ByVal k As Integer, ByVal pos As String)
+        Try
+            Dim axis As IPlanItem = Me.m_AreaAxiss(axisIndex)
+            If (axis.IsValid()) Then Exit Sub
+            m_AreaAxisIndex = axisIndex
+
+            m_WatchTimer.Enabled = True
+
+            ' k is an offset from M1 within PlanItemMode, so k = 0 selects M1 and k = 2 the value
+            ' two past it.
+            Dim mode As IPlanItem.PlanItemMode = IPlanItem.PlanItemMode.M1 + k
+            If (axis.GetMode() <> mode) Then
+                axis.SetMode(mode)
+            End If
+
+            axis.MoveStart(pos)
+
+        Catch ex As Exception
+            m_WatchTimer.Enabled = False
+            FormHelpers.ShowError("CControlAxis_MoveStart", ex)
+        End Try
+    End Sub
+
+    Public Sub EndMove(ByVal axisIndex As Integer)
+        Try
+            ' Kept as the current axis so RefreshPositions updates this axis's label when no group
+            ' is set.
+            m_AreaAxisIndex = axisIndex
+            If (Not Me.m_AreaAxiss(Me.m_AreaAxisIndex).SetFlag(False, True)) Then
+                m_WatchTimer.Enabled = False
+            End If
+
+        Catch ex As Exception
+            m_WatchTimer.Enabled = False
+            FormHelpers.ShowError("CControlAxis_MoveEnd", ex)
+        End Try
+    End Sub
+    Public Sub RefreshPositions()
+        ' Runs first, so the tick that finds nothing busy stops the timer but still writes the
+        ' final positions.
+        CheckBusy()
+        If (m_GroupAll Is Nothing) Then
+            If (Me.m_AreaAxiss(Me.m_AreaAxisIndex) IsNot Nothing AndAlso Me.m_AreaAxiss(Me.m_AreaAxisIndex).Parent.MonitorAvailable) Then
+                Me.m_lblCurPositions(Me.m_AreaAxisIndex).Text = Me.m_AreaAxiss(Me.m_AreaAxisIndex).CurPosition_Alias()
+            End If
+        Else
+            'update all axises.
+            Dim length As Integer
+            If (Me.m_GroupAll.MonitorAvailable) Then
+                If (Me.m_GroupAll.AreaAxisCount < Me.m_lblCurPositions.Length) Then
+                    length = Me.m_GroupAll.AreaAxisCount - 1
+                Else
+                    length = Me.m_lblCurPositions.Length - 1
+                End If
+                ' length is the upper bound, so the array holds length + 1 values, the smaller of
+                ' AreaAxisCount and the label count; with 4 group axes and 3 labels it holds 3.
+                Dim mountedPositions(length) As Double
+                Dim i As Integer
+                If (Me.m_GroupAll.ReadValues(mountedPositions)) Then
+                    For i = 0 To mountedPositions.Length - 1
+                        Me.m_lblCurPositions(i).Text = mountedPositions(i).ToString
+                    Next
+                Else
+                    ' A failed read blanks the labels rather than leaving old numbers shown.
+                    For i = 0 To mountedPositions.Length - 1
+                        Me.m_lblCurPositions(i).Text = ""
+                    Next
+                End If
+            End If
+
+            If (Me.m_AreaAxiss.Length > Me.m_GroupAll.AreaAxisCount) Then
+                ' Axes at or beyond the group's count are not covered by ReadValues and are read
+                ' one by one.
+                For i As Integer = Me.m_GroupAll.AreaAxisCount To Me.m_AreaAxiss.Length - 1
+                    If (Me.m_AreaAxiss(i) IsNot Nothing AndAlso Me.m_AreaAxiss(i).Parent.MonitorAvailable) Then
+                        Me.m_lblCurPositions(i).Text = Me.m_AreaAxiss(i).CurPosition_Alias()
+                    End If
+                Next
+            End If
+        End If
+    End Sub
+    Private Sub CheckBusy()
+        Dim axis As IPlanItem
+        Dim terminated As Boolean = True
+        axis = Nothing
+        If (Me.m_GroupAll Is Nothing) Then
+            For i As Integer = 0 To Me.m_AreaAxiss.Length - 1
+                If (Me.m_AreaAxiss(i) IsNot Nothing) Then
+                    axis = Me.m_AreaAxiss(i)
+                    If (axis.IsValid()) Then
+                        terminated = False
+                        Exit For
+                    End If
+                End If
+            Next
+        Else
+            ' A loaded group counts as busy, and the per-axis checks are then skipped.
+            If (m_GroupAll.IsLoaded()) Then
+                terminated = False
+            Else
+                If (Me.m_AreaAxiss.Length > m_GroupAll.AreaAxisCount) Then
+                    For i As Integer = m_GroupAll.AreaAxisCount To Me.m_AreaAxiss.Length - 1
+                        If (Me.m_AreaAxiss(i) IsNot Nothing) Then
+                            axis = Me.m_AreaAxiss(i)
+                            If (axis.IsValid()) Then
+                                terminated = False
+                                Exit For
+                            End If
+                        End If
+                    Next
+                End If
+            End If
+        End If
+        ' The timer and wait cursor are released only when nothing is busy, so readouts keep
+        ' polling while any axis reports busy.
+        If (terminated) Then
+            m_WatchTimer.Enabled = False
+            Cursor.Current = Cursors.Default
+        End If
+    End Sub
+    Public Sub SetBlockMoveSize(ByVal axisIndex As Integer, ByVal txtbox As TextBox)
+        Try
+            If (Me.m_AreaAxiss(axisIndex) Is Nothing) Then Exit Sub
+
+            ' Non-numeric text is ignored and left in the box as typed.
+            If (IsNumeric(txtbox.Text)) Then
+                Dim stepCount As Double = CDbl(txtbox.Text)
+                Dim ax As IPlanItem = Me.m_AreaAxiss(axisIndex)
+                ' Rounds the entry to a whole number of DirectionStep units using CInt's banker's
+                ' rounding. With DirectionStep 0.5, an entry of 1.3 gives 2.6, so 3 steps and text
+                ' "1.5"; an entry of 1.25 gives 2.5, which rounds to 2 steps. A zero DirectionStep
+                ' makes CInt throw, and the error is shown below.
+                stepCount = CInt(stepCount / ax.DirectionStep)
+                txtbox.Text = CStr(stepCount * ax.DirectionStep)
+
+                ax.BlockStepCount = stepCount
+            End If
+
+        Catch ex As Exception
+            FormHelpers.ShowError("CControlAxis_SetBlockMoveSize", ex)
+        End Try
+    End Sub
+End Class

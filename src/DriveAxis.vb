@@ -1,0 +1,616 @@
+Imports CP700Tool.AxisConstants
+
+
+Partial Friend Class DriveAxis
+    Implements IPlanItem
+
+    Private Const OBJ_MAX_SPEED As Integer = 9999999    ' 最大ステップ数
+
+    Private device As Cp700Device                   ' CP700オブジェクト
+    Private driverId As Integer = 0                 ' ドライバID
+    Private objectName As String = ""               ' オブジェクト名
+    Private unitName As String = ""                 ' 制御ユニット名
+
+    Private speedSettings(5) As AxisParams          ' 速度基本設定
+    Private pitch As Double = 0.0002                ' ピッチ
+    Private unitText As String = UnitMillimeter     ' 単位
+    Private blockMoveSize As Double = 1000.0        ' +L/-L時の移動量（mm)
+
+    Private isReverse As Boolean = False
+    Private settingsChanged As Boolean = False      ' 基本設定変更フラグ
+    Private lastPreset As PlanItemMode              ' 最後に実施した速度プリセット番号
+
+    Private lastError As String = ""                ' エラー情報
+
+
+    Public Function GetLastError() As String
+        Return lastError
+    End Function
+
+
+    Public ReadOnly Property IsDirty As Boolean
+        Get
+            Return settingsChanged
+        End Get
+    End Property
+
+
+    Public ReadOnly Property Link As Cp700Device
+        Get
+            Return device
+        End Get
+    End Property
+
+
+    Public Function GetAxisNo() As Integer
+        Return driverId
+    End Function
+
+
+    Default Public ReadOnly Property Level(ByVal pos As PlanItemMode) As Integer
+        Get
+            ' If pos is outside 0..5, the error is skipped and the property returns 0 instead of
+            ' throwing.
+            On Error Resume Next
+            Return speedSettings(pos).FirstValue
+        End Get
+    End Property
+
+
+    Public Function GetLevelAccel(ByVal pos As PlanItemMode) As Integer
+        ' Returns 0 for an index outside 0..5.
+        On Error Resume Next
+        Return speedSettings(pos).SecondValue
+    End Function
+
+
+    Public Function GetLevelDecel(ByVal pos As PlanItemMode) As Integer
+        ' Returns 0 for an index outside 0..5.
+        On Error Resume Next
+        Return speedSettings(pos).ThirdValue
+    End Function
+
+
+    Public Function GetUnitSize() As Double
+        Return pitch
+    End Function
+
+
+    ''' <summary>
+    ''' Zero is ignored because pitch is the divisor in every distance-to-pulse conversion.
+    ''' </summary>
+    Public Sub SetUnitSize(ByVal value As Double)
+        If value <> 0 Then
+            pitch = value
+            settingsChanged = True
+        End If
+    End Sub
+
+
+    Public Function GetUnitText() As String
+        Return unitText
+    End Function
+
+
+    Public Sub SetUnitText(ByVal value As String)
+        If unitText <> value Then
+            unitText = value
+            settingsChanged = True
+        End If
+    End Sub
+
+
+    Public Function GetSpeed() As Double
+        Return blockMoveSize
+    End Function
+
+
+    Public Sub SetSpeed2(ByVal value As Double)
+        If value <> 0 Then
+            blockMoveSize = value
+        End If
+    End Sub
+
+
+    Public Function IsReady() As Boolean
+        Return device.bcj(driverId)
+    End Function
+
+
+    Public Function GetReverse() As Boolean
+        Return isReverse
+    End Function
+
+
+    Public Sub SetReverse(ByVal value As Boolean)
+        If isReverse <> value Then
+            isReverse = value
+            settingsChanged = True
+        End If
+    End Sub
+
+
+    Public Function GetLabel() As String
+        Return objectName
+    End Function
+
+
+    Public Sub SetLabel(ByVal value As String) Implements IPlanItem.SetLabel
+        ' An empty name is ignored.
+        If value.Length > 0 AndAlso objectName <> value Then
+            objectName = value
+            settingsChanged = True
+        End If
+    End Sub
+
+
+    Private ReadOnly Property ExplicitLink As IPlanTable Implements IPlanItem.Parent
+        Get
+            Return device
+        End Get
+    End Property
+
+
+    Private Property Note As String Implements IPlanItem.Text
+        Set(ByVal value As String)
+            If unitName <> value Then
+                unitName = value
+                settingsChanged = True
+            End If
+        End Set
+        Get
+            Return unitName
+        End Get
+    End Property
+
+
+    Public Function TryGetPosition(ByVal pos As PlanItemMode, ByRef dataS As Integer, ByRef dataF As Integer, ByRef dataR As Integer) As Boolean Implements IPlanItem.TryGetPosition
+        Try
+            dataS = speedSettings(pos).FirstValue
+            dataF = speedSettings(pos).SecondValue
+            dataR = speedSettings(pos).ThirdValue
+            Return True
+        Catch ex As Exception
+            lastError = "[CCP700J_GetSpeedLevelData] " & ex.Message
+            Return False
+        End Try
+    End Function
+
+
+    Public Function TrySetPosition(ByVal pos As PlanItemMode, ByVal dataS As Integer, ByVal dataF As Integer, ByVal dataR As Integer) As Boolean Implements IPlanItem.TrySetPosition
+        Try
+            speedSettings(pos).FirstValue = dataS
+            speedSettings(pos).SecondValue = dataF
+            speedSettings(pos).ThirdValue = dataR
+            ' If the edited preset is the one last sent, GetMode falls back to InitSpeed so it no
+            ' longer reports values the controller never received.
+            If pos = lastPreset Then
+                lastPreset = PlanItemMode.InitSpeed
+            End If
+
+            settingsChanged = True
+            Return True
+
+        Catch ex As Exception
+            lastError = "[CCP700J_SetSpeedLevelData] " & ex.Message
+            Return False
+        End Try
+    End Function
+
+
+    Public Function IsValid() As Boolean Implements IPlanItem.IsValid
+        Return device.bdo()
+    End Function
+
+    Public Sub SetPosition(ByVal acc As Integer, ByVal strV As Integer, ByVal fstV As Integer) Implements IPlanItem.SetPosition
+        ' A zero first value is never sent; 1 goes in its place. For example, SetPosition(0, 500,
+        ' 1000) on axis 1 sends "D:1S1F500R1000".
+        If acc = 0 Then acc = 1
+        Dim cmd As String = String.Format("D:{0}S{1}F{2}R{3}", driverId, acc, strV, fstV)
+        device.bdk(cmd)
+    End Sub
+
+    ''' <summary>
+    ''' Relative move in pulses. Reverse flips the sign before the command is built, so -300 on axis
+    ''' 1 becomes "M:1+P300" when reversed.
+    ''' </summary>
+    Public Function DriveStart(ByVal [step] As Integer) As Boolean
+        Try
+            ' A zero move sends nothing and counts as success.
+            If [step] = 0 Then Return True
+
+            If isReverse = True Then
+                [step] = -[step]
+            End If
+
+            Dim cmd As String
+            Dim buff As Integer = [step]
+            Select Case buff
+                Case Is < 0
+                    cmd = "M:" & driverId & "-P" & Math.Abs([step])
+                Case Else
+                    cmd = "M:" & driverId & "+P" & Math.Abs([step])
+            End Select
+            device.bdk(cmd)
+
+            ' The move is only set up by the M command; "G:" starts it, so the two must go in this
+            ' order.
+            cmd = "G:"
+            device.bdk(cmd)
+
+            Return True
+
+        Catch ex As Exception
+            lastError = "[CCP700J_DriveStart] " & ex.Message
+            Return False
+        End Try
+    End Function
+
+
+    ''' <summary>
+    ''' limsw True sends "L:E" without an axis number; False sends "L:" for this axis only.
+    ''' </summary>
+    Public Function SetFlag(ByVal limsw As Boolean, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.SetFlag
+        Try
+            Dim cmd As String
+            If limsw = True Then
+                cmd = "L:E"
+            Else
+                cmd = "L:" & driverId
+            End If
+            device.bdk(cmd)
+
+            If noCheck = True Then Return True
+
+            Return device.bdq(0, 0)
+
+        Catch ex As Exception
+            lastError = "[CCP700J_DriveStop] " & ex.Message
+            Return False
+        End Try
+    End Function
+
+
+    Public Function SetHold(ByVal enabled As Boolean) As Boolean
+        Try
+            Dim cmd As String
+            If enabled = True Then
+                cmd = "C:" & driverId & "1"
+            Else
+                cmd = "C:" & driverId & "0"
+            End If
+            device.bdk(cmd)
+
+            Return True
+
+        Catch ex As Exception
+            lastError = "[CCP700J_SetHold] " & ex.Message
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Sends the preset's three values and records it as the preset in effect.
+    ''' </summary>
+    Public Sub SetMode(ByVal stPos As PlanItemMode) Implements IPlanItem.SetMode
+        SetPosition(speedSettings(stPos).FirstValue, speedSettings(stPos).SecondValue, speedSettings(stPos).ThirdValue)
+        lastPreset = stPos
+    End Sub
+
+    Public Function GetMode() As PlanItemMode Implements IPlanItem.GetMode
+        Return lastPreset
+    End Function
+
+    ''' <summary>
+    ''' Pulse count times pitch: 5000 pulses at 0.0002 gives 1.0 in the current unit.
+    ''' </summary>
+    Public Function GetPosition() As Double Implements IPlanItem.GetPosition
+        Dim [step] As Integer
+        [step] = GetCount()
+        Return [step] * pitch
+    End Function
+
+    ''' <summary>
+    ''' Sends the "R:" command and always returns True without reading a reply.
+    ''' </summary>
+    Public Function IsEnabled() As Boolean Implements IPlanItem.IsEnabled
+        Dim cmd As String
+        cmd = "R:" & driverId
+        device.bdk(cmd)
+
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Distance to pulses with Integer conversion: 0.5 / 0.0002 gives 2500, sent for axis 1 as
+    ''' "RC:1+P2500". There is no Try here, so a result outside the Integer range throws to the
+    ''' caller.
+    ''' </summary>
+    Public Function TrySetScale(ByVal rVal As Double) As Boolean Implements IPlanItem.TrySetScale
+        Dim st As Integer
+        st = rVal / pitch
+
+        If isReverse = True Then st = -st
+
+        Dim cmd As String
+        cmd = ""
+        If st < 0 Then
+            cmd = "RC:" & driverId & "-P" & Math.Abs(st)
+        Else
+            cmd = "RC:" & driverId & "+P" & Math.Abs(st)
+        End If
+
+        device.bdk(cmd)
+
+        Return True
+    End Function
+
+
+    ''' <summary>
+    ''' Continuous motion is a relative move of OBJ_MAX_SPEED pulses (9999999) in the chosen
+    ''' direction. Any direction other than "+" moves negative.
+    ''' </summary>
+    Public Function MoveStart(ByVal direction As String) As Boolean Implements IPlanItem.MoveStart
+        Try
+            Dim stp As Integer
+            If direction = "+" Then
+                stp = OBJ_MAX_SPEED
+            Else
+                stp = -OBJ_MAX_SPEED
+            End If
+
+            If isReverse = True Then stp = -stp
+            Dim cmd As String
+            Dim buff As Integer = stp
+            Select Case buff
+                Case Is < 0
+                    cmd = "M:" & driverId & "-P" & Math.Abs(stp)
+                Case Else
+                    cmd = "M:" & driverId & "+P" & Math.Abs(stp)
+            End Select
+            device.bdk(cmd)
+
+            cmd = "G:"
+            device.bdk(cmd)
+
+            Return True
+
+        Catch ex As Exception
+            lastError = "[CCP700J_MoveStart] " & ex.Message
+            Return False
+        End Try
+    End Function
+
+
+    ''' <summary>
+    ''' Same commands as DriveStart. Unless noCheck is set, the result comes from device.bdq(0, 0)
+    ''' rather than from sending the command.
+    ''' </summary>
+    Public Function SetActive(ByVal [step] As Integer, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.SetActive
+        Try
+            If [step] = 0 Then Return True
+
+            If isReverse = True Then
+                [step] = -[step]
+            End If
+
+            Dim cmd As String
+            Dim buff As Integer = [step]
+            Select Case buff
+                Case Is < 0
+                    cmd = "M:" & driverId & "-P" & Math.Abs([step])
+                Case Else
+                    cmd = "M:" & driverId & "+P" & Math.Abs([step])
+            End Select
+            device.bdk(cmd)
+
+            cmd = "G:"
+            device.bdk(cmd)
+
+            If noCheck = True Then Return True
+
+            Return device.bdq(0, 0)
+
+        Catch ex As Exception
+            lastError = "[CCP700J_Move] " & ex.Message
+            Return False
+        End Try
+    End Function
+
+    Public Function SetSpeed(ByVal distance As Double) As Boolean Implements IPlanItem.SetSpeed
+        Dim [step] As Integer = distance / pitch
+        Dim ret As Boolean = SetActive([step])
+        Return ret
+    End Function
+
+    ''' <summary>
+    ''' Absolute move: "A:" instead of "M:". Zero is sent here, unlike in the relative moves.
+    ''' </summary>
+    Public Function SetLevel(ByVal [step] As Integer, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.SetLevel
+        Try
+            If isReverse = True Then
+                [step] = -[step]
+            End If
+            Dim cmd As String
+            Dim buff As Integer = [step]
+            Select Case buff
+                Case Is < 0
+                    cmd = "A:" & driverId & "-P" & Math.Abs([step])
+                Case Else
+                    cmd = "A:" & driverId & "+P" & Math.Abs([step])
+            End Select
+            device.bdk(cmd)
+
+            cmd = "G:"
+            device.bdk(cmd)
+
+            If noCheck = True Then Return True
+
+            Return device.bdq(0, 0)
+        Catch ex As Exception
+            lastError = "[CCP700J_MoveA] " & ex.Message
+            Return False
+        End Try
+    End Function
+
+    Public Function SetLimit(ByVal distance As Double) As Boolean Implements IPlanItem.SetLimit
+        ' distance / pitch is converted to Integer before SetLevel runs, so an overflow throws
+        ' here, outside SetLevel's Try.
+        Dim ret As Boolean = SetLevel(distance / pitch)
+        Return ret
+    End Function
+
+
+    Public Function SetTag(ByVal direction As String, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.SetTag
+        Dim st As Integer
+
+        If direction = "+" Then
+            ' Passes blockMoveSize itself as the pulse count, converted to Integer; it is not
+            ' divided by pitch.
+            st = blockMoveSize
+        Else
+            st = -blockMoveSize
+        End If
+
+        Dim ret As Boolean = SetActive(st, noCheck)
+        Return ret
+
+    End Function
+
+
+    ''' <summary>
+    ''' Homing direction follows isReverse: "-" is added only when reversed. After homing, the
+    ''' preset in effect is taken as InitSpeed.
+    ''' </summary>
+    Public Function Reset(Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.Reset
+        Try
+            Dim cmd As String
+            If isReverse = True Then
+                cmd = "H:" & driverId & "-"
+            Else
+                cmd = "H:" & driverId
+            End If
+            device.bdk(cmd)
+
+            lastPreset = PlanItemMode.InitSpeed
+
+            If noCheck = True Then Return True
+
+            Return device.bdq(0, 0)
+
+        Catch ex As Exception
+            lastError = "[CCP700J_ReturnH] " & ex.Message
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Writes all six presets in index order as Slow, Fast, Rate triples. LoadSettings rebuilds the
+    ''' indices by counting how often each key occurs, so this order and count must match it.
+    ''' </summary>
+    Public Function SaveSettings(ByVal fid As Integer) As Boolean
+        Try
+            For ix As Integer = 0 To speedSettings.Length - 1
+                WriteLine(fid, AxisSlowKey, speedSettings(ix).FirstValue)
+                WriteLine(fid, AxisFastKey, speedSettings(ix).SecondValue)
+                WriteLine(fid, AxisRateKey, speedSettings(ix).ThirdValue)
+            Next
+            WriteLine(fid, AxisReverseOriginKey, isReverse)
+            WriteLine(fid, AxisStepPerPulseKey, pitch)
+            WriteLine(fid, AxisUnitKey, unitText)
+            WriteLine(fid, AxisBlockMoveSizeKey, blockMoveSize)
+            WriteLine(fid, AxisNameKey, objectName)
+            ' Written only when set; on load a missing stage id keeps the current value.
+            If unitName.Length > 0 Then WriteLine(fid, AxisStageIdKey, unitName)
+
+            WriteLine(fid, AxisEndMarker, "")
+
+            ' The flag is cleared only after every line is written. On an exception it keeps its
+            ' previous value.
+            settingsChanged = False
+
+            Return True
+        Catch ex As Exception
+            lastError = "[CCP700J_WriteObject] " & ex.Message
+            Return False
+        End Try
+    End Function
+
+    Public Function LoadSettings(ByVal fid As Integer) As Boolean
+        Try
+            Dim itm As String = ""
+            ' Held as Object and converted on assignment. A value that cannot convert throws and
+            ' returns False, and the fields read before it keep their new values.
+            Dim dat As Object = ""
+
+            Dim ixs As Integer
+            Dim ixf As Integer
+            Dim ixr As Integer
+
+            ' Each key keeps its own counter, so preset n gets the n-th value of that key. Entries
+            ' past the sixth are ignored, and a missing key leaves the current value in place.
+            While EOF(fid) = False
+                Input(fid, itm)
+                Input(fid, dat)
+                Select Case itm
+                    Case AxisSlowKey
+                        If ixr < speedSettings.Length Then
+                            speedSettings(ixr).FirstValue = dat
+                            ixr += 1
+                        End If
+                    Case AxisFastKey
+                        If ixf < speedSettings.Length Then
+                            speedSettings(ixf).SecondValue = dat
+                            ixf += 1
+                        End If
+                    Case AxisRateKey
+                        If ixs < speedSettings.Length Then
+                            speedSettings(ixs).ThirdValue = dat
+                            ixs += 1
+                        End If
+                    Case AxisReverseOriginKey
+                        isReverse = dat
+                    Case AxisStepPerPulseKey
+                        pitch = dat
+                    Case AxisUnitKey
+                        unitText = dat
+                    Case AxisBlockMoveSizeKey
+                        blockMoveSize = dat
+                    Case AxisNameKey
+                        objectName = dat
+                    Case AxisStageIdKey
+                        unitName = dat
+                    ' Stops at the end marker so the rest of the file is left unread for whatever
+                    ' reads after this axis.
+                    Case AxisEndMarker
+                        Exit While
+                End Select
+            End While
+
+            settingsChanged = False
+
+            Return True
+        Catch ex As Exception
+            lastError = "[CCP700J_ReadObject] " & ex.Message
+            Return False
+        End Try
+    End Function
+
+
+    ''' <summary>
+    ''' Default presets. The flag is cleared at the end because each TrySetPosition call sets it.
+    ''' </summary>
+    Public Sub New(ByVal cp700 As Cp700Device, ByVal pid As Integer, ByVal name As String)
+        device = cp700
+        driverId = pid
+        objectName = name
+        TrySetPosition(PlanItemMode.Speed2, 200, 200, 0)
+        TrySetPosition(PlanItemMode.Speed3, 500, 1000, 10)
+        TrySetPosition(PlanItemMode.Speed4, 1000, 3000, 100)
+        TrySetPosition(PlanItemMode.Speed5, 1000, 6000, 150)
+        TrySetPosition(PlanItemMode.InitSpeed, 1000, 5000, 150)
+        TrySetPosition(PlanItemMode.Speed1, 200, 200, 0)
+        settingsChanged = False
+    End Sub
+
+End Class

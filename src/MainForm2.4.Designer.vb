@@ -1,0 +1,60 @@
+Partial Class MainForm2
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents PadButton1 As System.Windows.Forms.Button
+    Private WithEvents PadButton2 As System.Windows.Forms.Button
+    Private WithEvents PadButton3 As System.Windows.Forms.Button
+    Private WithEvents PadButton4 As System.Windows.Forms.Button
+    Private WithEvents PadButton5 As System.Windows.Forms.Button
+    Private WithEvents PadButton6 As System.Windows.Forms.Button
+    Private WithEvents PadButton7 As System.Windows.Forms.Button
+    Private WithEvents PadButton8 As System.Windows.Forms.Button
+    Private WithEvents PadButton9 As System.Windows.Forms.Button
+    Private WithEvents PadButton10 As System.Windows.Forms.Button
+    Private WithEvents PadButton11 As System.Windows.Forms.Button
+    Private WithEvents PadButton12 As System.Windows.Forms.Button
+    Private WithEvents PadButton13 As System.Windows.Forms.Button
+    Private WithEvents PadButton14 As System.Windows.Forms.Button
+    Private WithEvents ActionButton1 As System.Windows.Forms.Button
+    Private WithEvents DisplayLabel1 As System.Windows.Forms.Label
+    Private WithEvents DisplayLabel2 As System.Windows.Forms.Label
+    Private WithEvents DisplayLabel3 As System.Windows.Forms.Label
+    Private WithEvents DisplayLabel4 As System.Windows.Forms.Label
+    Private WithEvents DisplayLabel5 As System.Windows.Forms.Label
+    Private WithEvents DisplayLabel6 As System.Windows.Forms.Label
+    Private WithEvents DisplayLabel7 As System.Windows.Forms.Label
+    Private WithEvents DisplayLabel8 As System.Windows.Forms.Label
+    Private WithEvents DisplayLabel9 As System.Windows.Forms.Label
+    Private WithEvents DisplayLabel10 As System.Windows.Forms.Label
+    Private WithEvents ActionButton2 As System.Windows.Forms.Button
+    Private WithEvents ActionButton3 As System.Windows.Forms.Button
+    Private WithEvents ActionButton4 As System.Windows.Forms.Button
+    Private WithEvents InputBox1 As System.Windows.Forms.TextBox
+    Private WithEvents ActionButton5 As System.Windows.Forms.Button
+    Private WithEvents ActionButton6 As System.Windows.Forms.Button
+    Private WithEvents ActionButton7 As System.Windows.Forms.Button
+    Private WithEvents PadButton15 As System.Windows.Forms.Button
+    Private WithEvents PadButton16 As System.Windows.Forms.Button
+    Private WithEvents PadButton17 As System.Windows.Forms.Button
+    Private WithEvents PadButton18 As System.Windows.Forms.Button
+    Private WithEvents PadButton19 As System.Windows.Forms.Button
+    Private WithEvents PadButton20 As System.Windows.Forms.Button
+    Private WithEvents PadButton21 As System.Windows.Forms.Button
+    Private WithEvents PadButton22 As System.Windows.Forms.Button
+    Private WithEvents DisplayLabel11 As System.Windows.Forms.Label
+    Private WithEvents DisplayLabel12 As System.Windows.Forms.Label
+    Private WithEvents ActionButton8 As System.Windows.Forms.Button
+    Private WithEvents ActionButton9 As System.Windows.Forms.Button
+    Private WithEvents ActionButton10 As System.Windows.Forms.Button
+    Private WithEvents InputBox2 As System.Windows.Forms.TextBox
+    Private WithEvents ActionButton11 As System.Windows.Forms.Button
+    Private WithEvents ActionButton12 As System.Windows.Forms.Button
+    Private WithEvents ActionButton13 As System.Windows.Forms.Button
+    Private WithEvents PadButton23 As System.Windows.Forms.Button
+    Private WithEvents PadButton24 As System.Windows.Forms.Button
+    Private WithEvents PadButton25 As System.Windows.Forms.Button
+    Private WithEvents PadButton26 As System.Windows.Forms.Button
+    Private WithEvents PadButton27 As System.Windows.Forms.Button
+    Private WithEvents PadButton28 As System.Windows.Forms.Button
+
+End Class

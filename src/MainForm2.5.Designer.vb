@@ -1,0 +1,57 @@
+Partial Friend Class MainForm2
+    Inherits System.Windows.Forms.Form
+
+  Private WithEvents MouseKey01 As System.Windows.Forms.Button
+  Private WithEvents MouseKey02 As System.Windows.Forms.Button
+  Private WithEvents StatusLabel01 As System.Windows.Forms.Label
+  Private WithEvents StatusLabel02 As System.Windows.Forms.Label
+  Private WithEvents ClickButton01 As System.Windows.Forms.Button
+  Private WithEvents ClickButton02 As System.Windows.Forms.Button
+  Private WithEvents ClickButton03 As System.Windows.Forms.Button
+  Private WithEvents InputTextBox01 As System.Windows.Forms.TextBox
+  Private WithEvents ClickButton04 As System.Windows.Forms.Button
+  Private WithEvents ClickButton05 As System.Windows.Forms.Button
+  Private WithEvents ClickButton06 As System.Windows.Forms.Button
+  Private WithEvents MouseKey03 As System.Windows.Forms.Button
+  Private WithEvents MouseKey04 As System.Windows.Forms.Button
+  Private WithEvents MouseKey05 As System.Windows.Forms.Button
+  Private WithEvents MouseKey06 As System.Windows.Forms.Button
+  Private WithEvents MouseKey07 As System.Windows.Forms.Button
+  Private WithEvents MouseKey08 As System.Windows.Forms.Button
+  Private WithEvents MouseKey09 As System.Windows.Forms.Button
+  Private WithEvents MouseKey10 As System.Windows.Forms.Button
+  Private WithEvents StatusLabel03 As System.Windows.Forms.Label
+  Private WithEvents StatusLabel04 As System.Windows.Forms.Label
+  Private WithEvents ClickButton07 As System.Windows.Forms.Button
+  Private WithEvents ClickButton08 As System.Windows.Forms.Button
+  Private WithEvents ClickButton09 As System.Windows.Forms.Button
+  Private WithEvents InputTextBox02 As System.Windows.Forms.TextBox
+  Private WithEvents ClickButton102 As System.Windows.Forms.Button
+  Private WithEvents ClickButton112 As System.Windows.Forms.Button
+  Private WithEvents ClickButton122 As System.Windows.Forms.Button
+  Private WithEvents MouseKey11 As System.Windows.Forms.Button
+  Private WithEvents MouseKey12 As System.Windows.Forms.Button
+  Private WithEvents MouseKey13 As System.Windows.Forms.Button
+  Private WithEvents MouseKey14 As System.Windows.Forms.Button
+  Private WithEvents MouseKey15 As System.Windows.Forms.Button
+  Private WithEvents MouseKey16 As System.Windows.Forms.Button
+  Private WithEvents MouseKey17 As System.Windows.Forms.Button
+  Private WithEvents MouseKey18 As System.Windows.Forms.Button
+  Private WithEvents StatusLabel05 As System.Windows.Forms.Label
+  Private WithEvents StatusLabel06 As System.Windows.Forms.Label
+  Private WithEvents ClickButton132 As System.Windows.Forms.Button
+  Private WithEvents ClickButton142 As System.Windows.Forms.Button
+  Private WithEvents ClickButton152 As System.Windows.Forms.Button
+  Private WithEvents InputTextBox03 As System.Windows.Forms.TextBox
+  Private WithEvents ClickButton162 As System.Windows.Forms.Button
+  Private WithEvents ClickButton172 As System.Windows.Forms.Button
+  Private WithEvents ClickButton182 As System.Windows.Forms.Button
+  Private WithEvents MouseKey19 As System.Windows.Forms.Button
+  Private WithEvents MouseKey20 As System.Windows.Forms.Button
+  Private WithEvents MouseKey21 As System.Windows.Forms.Button
+  Private WithEvents MouseKey22 As System.Windows.Forms.Button
+  Private WithEvents MouseKey23 As System.Windows.Forms.Button
+  Private WithEvents MouseKey24 As System.Windows.Forms.Button
+  Private WithEvents MouseKey25 As System.Windows.Forms.Button
+  Private WithEvents MouseKey26 As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,54 @@
+#Region "MainClass"
+Friend Class VersionDialog
+    Inherits System.Windows.Forms.Form
+
+#Region "Private"
+    Private Sub cmdOK_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
+        Me.Close()
+    End Sub
+    Private Sub Form_Load(ByVal Sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+
+            Me.lblVersion.Text = My.Application.Info.Version.ToString()
+
+            If AppState.Device.IsConnected Then
+
+                ' If the device does not implement IPlanTable, this cast throws. The catch below
+                ' passes the error to FormHelpers.ShowError and the load still completes.
+                Dim pDisk As IPlanTable = CType(AppState.Device, IPlanTable)
+                Me.lblFirmwareVersion.Text = pDisk.GetSummary()
+
+                ' Slices are read from index 1. A size of 1 fills only the first guest row, and a
+                ' size of 2 or more shows slices 1 and 2, ignoring any further ones.
+                Select Case pDisk.GetSize()
+                    Case 0
+                        LabelGuest1.Visible = False
+                        lblFirmwareVersionGuest1.Visible = False
+                        Me.LabelGuest2.Visible = False
+                        Me.lblFirmwareVersionGuest2.Visible = False
+                    Case 1
+                        lblFirmwareVersionGuest1.Text = pDisk.GetSlice(1).GetSummary()
+                        Me.LabelGuest2.Visible = False
+                        Me.lblFirmwareVersionGuest2.Visible = False
+                    Case Else
+                        lblFirmwareVersionGuest1.Text = pDisk.GetSlice(1).GetSummary()
+                        Me.lblFirmwareVersionGuest2.Text = pDisk.GetSlice(2).GetSummary()
+                End Select
+
+            Else
+                lblFirmwareVersion.Text = "(未接続)"
+                LabelGuest1.Visible = False
+                lblFirmwareVersionGuest1.Visible = False
+                Me.LabelGuest2.Visible = False
+                lblFirmwareVersionGuest2.Visible = False
+            End If
+
+        Catch ex As Exception
+            ' Me.Name here is "frmVersion", set by the designer.
+            FormHelpers.ShowError(Me.Name & " " & "Form_Load", ex)
+        End Try
+    End Sub
+#End Region
+
+End Class
+#End Region
