@@ -43,21 +43,21 @@ Friend Class AxesSettingForm
                 StartCol = RowIdxLead1 + (idx - 2) * 3
                 ' When GetLeadDivMultiply returns False, the three cells keep their previous
                 ' contents.
-                If setting.GetLeadDivMultiply(CType(idx, IPlanItem.PlanItemMode), LeadValue, DivideValue, MultiplyValue) Then
+                If setting.TryGetPosition(CType(idx, IPlanItem.PlanItemMode), LeadValue, DivideValue, MultiplyValue) Then
                     .Item(RowNo, StartCol).Value = LeadValue
                     .Item(RowNo, StartCol + 1).Value = DivideValue
                     .Item(RowNo, StartCol + 2).Value = MultiplyValue
                 End If
             Next idx
             '
-            .Item(RowNo, ColumnIdxAxisNumber).Value = setting.AxisName '"名前" 
+            .Item(RowNo, ColumnIdxAxisNumber).Value = setting.Label '"名前" 
 
             ' Row 1 holds the resolution. "0.0######" keeps at least one decimal, e.g. 2 shows as
             ' "2.0" and 0.0125 as "0.0125".
-            .Item(RowNo, ColumnIdxMachineName).Value = setting.Pulse.ToString("0.0######")
+            .Item(RowNo, ColumnIdxMachineName).Value = setting.GetUnitSize().ToString("0.0######")
 
-            .Item(RowNo, 2).Value = setting.Machine
-            If setting.ClockWise Then
+            .Item(RowNo, 2).Value = setting.GetUnitText()
+            If setting.GetReversed() Then
                 .Item(RowNo, RowIdxClockWiseSign).Value = My.Resources.ResourceStrings.StcDirReverse
             Else
                 .Item(RowNo, RowIdxClockWiseSign).Value = My.Resources.ResourceStrings.StcDirNormal
@@ -77,7 +77,7 @@ Friend Class AxesSettingForm
             ' Unless there is exactly one value per axis, the table's error is shown on the button
             ' and no cell changes.
             If List.Count <> Me.axisCount Then
-                Me.ErrorProvider1.SetError(Me.cmdCalculate, AxesSetting.ErrorText)
+                Me.ErrorProvider1.SetError(Me.cmdCalculate, AxesSetting.ErrorMessage)
                 Return
             End If
             Dim RowNo As Integer = 0
@@ -125,15 +125,15 @@ Friend Class AxesSettingForm
             setting.SetLabel(CStr(.Item(RowNo, 0).Value))
             ' CDbl throws on text that is not a number. The exception reaches cmdSave_Click after
             ' earlier axes have already been written.
-            setting.Pulse = CDbl(.Item(RowNo, 1).Value)
-            setting.Machine = CStr(.Item(RowNo, 2).Value)
+            setting.SetUnitSize(CDbl(.Item(RowNo, 1).Value))
+            setting.TrySetText(CStr(.Item(RowNo, 2).Value))
 
             ' Any text other than the normal direction, including an empty cell, is stored as
             ' clockwise.
             If CStr(.Item(RowNo, RowIdxClockWiseSign).Value) = My.Resources.ResourceStrings.StcDirNormal Then
-                setting.ClockWise = False
+                setting.SetReversed(False)
             Else
-                setting.ClockWise = True
+                setting.SetReversed(True)
             End If
 
 
@@ -159,9 +159,9 @@ Friend Class AxesSettingForm
             Dim RowNo As Integer = Row + 1
             ' Or does not short-circuit, so every cell is validated and all errors are shown at
             ' once.
-            Ret = Ret Or FormHelpers.ValidateGridCell(SettingsDataGridView, 0, RowNo, FormHelpers.ValidationRule.NotEmpty)
-            Ret = Ret Or FormHelpers.ValidateGridCell(SettingsDataGridView, 2, RowNo, FormHelpers.ValidationRule.NotEmpty)
-            Ret = Ret Or FormHelpers.ValidateGridCell(SettingsDataGridView, 15, RowNo, FormHelpers.ValidationRule.ListItem)
+            Ret = Ret Or FormHelpers.ValidateGridCell(SettingsDataGridView, 0, RowNo, FormHelpers.ValidationRule.Required)
+            Ret = Ret Or FormHelpers.ValidateGridCell(SettingsDataGridView, 2, RowNo, FormHelpers.ValidationRule.Required)
+            Ret = Ret Or FormHelpers.ValidateGridCell(SettingsDataGridView, 15, RowNo, FormHelpers.ValidationRule.MustSelect)
             '
             Dim Value As String = CStr(Me.SettingsDataGridView.Item(RowNo, 0).Value)
             ' Names compare as exact strings. The first axis with a name passes, and each later

@@ -66,7 +66,7 @@ Partial Friend Class AxisController
 #End Region
 
 #Region "プロパティ"
-    Public Function GetLastError() As String
+    Public Function GetLastError() As String Implements IPlanItem.GetLastError
         Return ostErrorMessage
     End Function
 
@@ -113,11 +113,11 @@ Partial Friend Class AxisController
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function GetPulseUnit() As Double
+    Public Function GetPulseUnit() As Double Implements IPlanItem.GetUnitSize
         Return dbSpeedCoefficient
     End Function
 
-    Public Sub SetPulseUnit(ByVal value As Double)
+    Public Sub SetPulseUnit(ByVal value As Double) Implements IPlanItem.SetUnitSize
         ' Zero is ignored because this coefficient is the divisor when distances are turned into
         ' pulse counts in TrySetScale, SetSpeed and SetLimit.
         If value <> 0 Then
@@ -126,7 +126,7 @@ Partial Friend Class AxisController
         End If
     End Sub
 
-    Public Function GetUnitLabel() As String
+    Public Function GetUnitLabel() As String Implements IPlanItem.GetUnitText
         Return strSpeedCoefficientUnit
     End Function
 
@@ -137,11 +137,11 @@ Partial Friend Class AxisController
         End If
     End Sub
 
-    Public Function GetJogSpeed() As Double
+    Public Function GetJogSpeed() As Double Implements IPlanItem.GetJogSpeed
         Return dbPulse1Distance
     End Function
 
-    Public Sub SetJogSpeed(ByVal value As Double)
+    Public Sub SetJogSpeed(ByVal value As Double) Implements IPlanItem.SetJogSpeed
         ' CBool is False only for 0, so a zero step is ignored. Unlike the other setters, this one
         ' does not set isChanged.
         If CBool(value) Then
@@ -154,11 +154,11 @@ Partial Friend Class AxisController
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function GetReversed() As Boolean
+    Public Function GetReversed() As Boolean Implements IPlanItem.GetReversed
         Return isDataReverse
     End Function
 
-    Public Sub SetReversed(ByVal value As Boolean)
+    Public Sub SetReversed(ByVal value As Boolean) Implements IPlanItem.SetReversed
         If isDataReverse <> value Then
             isDataReverse = value
             isChanged = True
@@ -193,9 +193,23 @@ Partial Friend Class AxisController
 
     Private ReadOnly Property Label As String Implements IPlanItem.Label
         Get
-
+            Return strOperationFileName
         End Get
     End Property
+
+    ''' <summary>
+    ''' コントローラのパルス数（反転設定を反映）
+    ''' </summary>
+    Public Function GetCount() As Integer Implements IPlanItem.GetCount
+        Dim iPulse As Integer = rDeviceInfo.GetPulseCount(iDeviceID)
+        If isDataReverse Then iPulse = 0 - iPulse
+        Return iPulse
+    End Function
+
+    Public Function TrySetText(ByVal value As String) As Boolean Implements IPlanItem.TrySetText
+        SetUnitLabel(value)
+        Return True
+    End Function
 
     Private Property Text As String Implements IPlanItem.Text
         Get
@@ -267,7 +281,7 @@ Partial Friend Class AxisController
             ' GetMode never reports a level whose stored values differ from those last sent by
             ' SetMode. Only memory changes here; nothing is sent to the controller.
             If ibtLevel = ibtSpeedLevel Then
-                ibtSpeedLevel = IPlanItem.PlanItemMode.Origin
+                ibtSpeedLevel = IPlanItem.PlanItemMode.InitSpeed
             End If
 
             isChanged = True
@@ -421,7 +435,7 @@ Partial Friend Class AxisController
         Return ibtSpeedLevel
     End Function
 
-    Public Function GetDistance() As Double Implements IPlanItem.GetDistance
+    Public Function GetDistance() As Double Implements IPlanItem.GetScale
         Dim rResult As Double
         Dim dbPulse As Integer = GetCount()
 
@@ -472,7 +486,7 @@ Partial Friend Class AxisController
 
 #Region "無限（INF）"
 
-    Public Function MoveInfinite(byDirection As String) As Boolean Implements IPlanItem.MoveInfinite
+    Public Function MoveInfinite(byDirection As String) As Boolean Implements IPlanItem.MoveStart
         Dim isResult As Boolean
 
         Try
@@ -647,7 +661,7 @@ Partial Friend Class AxisController
             rDeviceInfo.SendCommand(stCommand)
             ' The level becomes Origin as soon as the command is sent, whether or not Validate
             ' later succeeds.
-            ibtSpeedLevel = IPlanItem.PlanItemMode.Origin
+            ibtSpeedLevel = IPlanItem.PlanItemMode.InitSpeed
             If sstep Then
                 isResult = True
                 Return isResult
@@ -799,12 +813,12 @@ Partial Friend Class AxisController
         strOperationFileName = OperationFileName
 
         ' 仮値の設定
-        TrySetPosition(IPlanItem.PlanItemMode.Level1, 200, 200, 0)
-        TrySetPosition(IPlanItem.PlanItemMode.Level2, 500, 1000, 10)
-        TrySetPosition(IPlanItem.PlanItemMode.Level3, 1000, 3000, 100)
-        TrySetPosition(IPlanItem.PlanItemMode.Level4, 1000, 6000, 150)
-        TrySetPosition(IPlanItem.PlanItemMode.Origin, 1000, 5000, 150)
-        TrySetPosition(IPlanItem.PlanItemMode.Inching, 200, 200, 0)
+        TrySetPosition(IPlanItem.PlanItemMode.Speed2, 200, 200, 0)
+        TrySetPosition(IPlanItem.PlanItemMode.Speed3, 500, 1000, 10)
+        TrySetPosition(IPlanItem.PlanItemMode.Speed4, 1000, 3000, 100)
+        TrySetPosition(IPlanItem.PlanItemMode.Speed5, 1000, 6000, 150)
+        TrySetPosition(IPlanItem.PlanItemMode.InitSpeed, 1000, 5000, 150)
+        TrySetPosition(IPlanItem.PlanItemMode.Speed1, 200, 200, 0)
 
 
         ' Each TrySetPosition call above sets isChanged, so the flag is cleared here to leave a

@@ -21,7 +21,7 @@ Class AxisPanel
         Dim i As Integer
 
         m_GroupAll = abstract
-        m_AreaAxisCount = m_GroupAll.AreaAxisCount
+        m_AreaAxisCount = m_GroupAll.AxesCount
         ' Only as many axes are tracked as there are position labels; targetPosition and blockSize
         ' must be at least this long too.
         If (m_AreaAxisCount > curPositions.Length) Then
@@ -35,9 +35,9 @@ Class AxisPanel
             m_AreaAxiss(i) = m_GroupAll.Item(i + 1)
             m_lblCurPositions(i) = curPositions(i)
 
-            targetPosition(i).Text = m_AreaAxiss(i).TargetPosition_Alias
+            targetPosition(i).Text = m_AreaAxiss(i).GetUnitText()
             ' Shown in position units, the inverse of the conversion in SetBlockMoveSize.
-            blockSize(i).Text = m_AreaAxiss(i).BlockStepCount * m_AreaAxiss(i).DirectionStep
+            blockSize(i).Text = m_AreaAxiss(i).GetJogSpeed() * m_AreaAxiss(i).GetUnitSize()
         Next
         m_WatchTimer = watchTimer
         m_WatchTimer.Interval = m_WatchTimerInterval
@@ -65,8 +65,8 @@ Class AxisPanel
             ' The timer starts before the command so the readouts follow it; the catch turns it
             ' off again if the command throws.
             m_WatchTimer.Enabled = True
-            If (axis.GetMode() <> IPlanItem.PlanItemMode.JOG) Then
-                axis.SetMode(IPlanItem.PlanItemMode.JOG)
+            If (axis.GetMode() <> IPlanItem.PlanItemMode.Speed1) Then
+                axis.SetMode(IPlanItem.PlanItemMode.Speed1)
             End If
             axis.SetTag(dir, True)
 
@@ -154,8 +154,8 @@ Class AxisPanel
 
             m_AreaAxisIndex = axisIndex
             m_WatchTimer.Enabled = True
-            If (axis.GetMode() <> IPlanItem.PlanItemMode.JOG) Then
-                axis.SetMode(IPlanItem.PlanItemMode.JOG)
+            If (axis.GetMode() <> IPlanItem.PlanItemMode.Speed1) Then
+                axis.SetMode(IPlanItem.PlanItemMode.Speed1)
             End If
             axis.SetLevel(0, True) '0 : return to r.
 
@@ -191,9 +191,9 @@ Class AxisPanel
 
             m_WatchTimer.Enabled = True
 
-            ' k is an offset from M1 within PlanItemMode, so k = 0 selects M1 and k = 2 the value
+            ' k is an offset from Speed2 within PlanItemMode, so k = 0 selects Speed2 and k = 2 the value
             ' two past it.
-            Dim mode As IPlanItem.PlanItemMode = IPlanItem.PlanItemMode.M1 + k
+            Dim mode As IPlanItem.PlanItemMode = IPlanItem.PlanItemMode.Speed2 + k
             If (axis.GetMode() <> mode) Then
                 axis.SetMode(mode)
             End If
@@ -226,14 +226,14 @@ Class AxisPanel
         CheckBusy()
         If (m_GroupAll Is Nothing) Then
             If (Me.m_AreaAxiss(Me.m_AreaAxisIndex) IsNot Nothing AndAlso Me.m_AreaAxiss(Me.m_AreaAxisIndex).Parent.MonitorAvailable) Then
-                Me.m_lblCurPositions(Me.m_AreaAxisIndex).Text = Me.m_AreaAxiss(Me.m_AreaAxisIndex).CurPosition_Alias()
+                Me.m_lblCurPositions(Me.m_AreaAxisIndex).Text = Me.m_AreaAxiss(Me.m_AreaAxisIndex).GetScale()
             End If
         Else
             'update all axises.
             Dim length As Integer
             If (Me.m_GroupAll.MonitorAvailable) Then
-                If (Me.m_GroupAll.AreaAxisCount < Me.m_lblCurPositions.Length) Then
-                    length = Me.m_GroupAll.AreaAxisCount - 1
+                If (Me.m_GroupAll.AxesCount < Me.m_lblCurPositions.Length) Then
+                    length = Me.m_GroupAll.AxesCount - 1
                 Else
                     length = Me.m_lblCurPositions.Length - 1
                 End If
@@ -253,12 +253,12 @@ Class AxisPanel
                 End If
             End If
 
-            If (Me.m_AreaAxiss.Length > Me.m_GroupAll.AreaAxisCount) Then
+            If (Me.m_AreaAxiss.Length > Me.m_GroupAll.AxesCount) Then
                 ' Axes at or beyond the group's count are not covered by ReadValues and are read
                 ' one by one.
-                For i As Integer = Me.m_GroupAll.AreaAxisCount To Me.m_AreaAxiss.Length - 1
+                For i As Integer = Me.m_GroupAll.AxesCount To Me.m_AreaAxiss.Length - 1
                     If (Me.m_AreaAxiss(i) IsNot Nothing AndAlso Me.m_AreaAxiss(i).Parent.MonitorAvailable) Then
-                        Me.m_lblCurPositions(i).Text = Me.m_AreaAxiss(i).CurPosition_Alias()
+                        Me.m_lblCurPositions(i).Text = Me.m_AreaAxiss(i).GetScale()
                     End If
                 Next
             End If
@@ -283,8 +283,8 @@ Class AxisPanel
             If (m_GroupAll.IsLoaded()) Then
                 terminated = False
             Else
-                If (Me.m_AreaAxiss.Length > m_GroupAll.AreaAxisCount) Then
-                    For i As Integer = m_GroupAll.AreaAxisCount To Me.m_AreaAxiss.Length - 1
+                If (Me.m_AreaAxiss.Length > m_GroupAll.AxesCount) Then
+                    For i As Integer = m_GroupAll.AxesCount To Me.m_AreaAxiss.Length - 1
                         If (Me.m_AreaAxiss(i) IsNot Nothing) Then
                             axis = Me.m_AreaAxiss(i)
                             If (axis.IsValid()) Then
@@ -311,14 +311,14 @@ Class AxisPanel
             If (IsNumeric(txtbox.Text)) Then
                 Dim stepCount As Double = CDbl(txtbox.Text)
                 Dim ax As IPlanItem = Me.m_AreaAxiss(axisIndex)
-                ' Rounds the entry to a whole number of DirectionStep units using CInt's banker's
-                ' rounding. With DirectionStep 0.5, an entry of 1.3 gives 2.6, so 3 steps and text
-                ' "1.5"; an entry of 1.25 gives 2.5, which rounds to 2 steps. A zero DirectionStep
+                ' Rounds the entry to a whole number of GetUnitSize units using CInt's banker's
+                ' rounding. With GetUnitSize 0.5, an entry of 1.3 gives 2.6, so 3 steps and text
+                ' "1.5"; an entry of 1.25 gives 2.5, which rounds to 2 steps. A zero GetUnitSize
                 ' makes CInt throw, and the error is shown below.
-                stepCount = CInt(stepCount / ax.DirectionStep)
-                txtbox.Text = CStr(stepCount * ax.DirectionStep)
+                stepCount = CInt(stepCount / ax.GetUnitSize())
+                txtbox.Text = CStr(stepCount * ax.GetUnitSize())
 
-                ax.BlockStepCount = stepCount
+                ax.SetJogSpeed(stepCount)
             End If
 
         Catch ex As Exception

@@ -23,8 +23,8 @@ Friend Class ConnectionSettingsForm
   ''' </summary>
   Private Function InputValueValidateCheck() As Boolean
     Dim myResult As Boolean = False
-    myResult = myResult Or FormHelpers.ValidateControlWithProvider(txtTimeOut, ValidationRule.HalfLength4, InputErrorProvider)
-    myResult = myResult Or FormHelpers.ValidateControlWithProvider(txtStopTimeOut, ValidationRule.HalfLength4, InputErrorProvider)
+    myResult = myResult Or FormHelpers.ValidateControlWithProvider(txtTimeOut, ValidationRule.Positive, InputErrorProvider)
+    myResult = myResult Or FormHelpers.ValidateControlWithProvider(txtStopTimeOut, ValidationRule.Positive, InputErrorProvider)
     InputValueValidateCheck = myResult
   End Function
 

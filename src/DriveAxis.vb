@@ -1,4 +1,5 @@
 Imports CP700Tool.AxisConstants
+Imports PlanItemMode = CP700Tool.IPlanItem.PlanItemMode
 
 
 Partial Friend Class DriveAxis
@@ -23,7 +24,7 @@ Partial Friend Class DriveAxis
     Private lastError As String = ""                ' エラー情報
 
 
-    Public Function GetLastError() As String
+    Public Function GetLastError() As String Implements IPlanItem.GetLastError
         Return lastError
     End Function
 
@@ -71,7 +72,7 @@ Partial Friend Class DriveAxis
     End Function
 
 
-    Public Function GetUnitSize() As Double
+    Public Function GetUnitSize() As Double Implements IPlanItem.GetUnitSize
         Return pitch
     End Function
 
@@ -79,7 +80,7 @@ Partial Friend Class DriveAxis
     ''' <summary>
     ''' Zero is ignored because pitch is the divisor in every distance-to-pulse conversion.
     ''' </summary>
-    Public Sub SetUnitSize(ByVal value As Double)
+    Public Sub SetUnitSize(ByVal value As Double) Implements IPlanItem.SetUnitSize
         If value <> 0 Then
             pitch = value
             settingsChanged = True
@@ -87,7 +88,7 @@ Partial Friend Class DriveAxis
     End Sub
 
 
-    Public Function GetUnitText() As String
+    Public Function GetUnitText() As String Implements IPlanItem.GetUnitText
         Return unitText
     End Function
 
@@ -100,12 +101,12 @@ Partial Friend Class DriveAxis
     End Sub
 
 
-    Public Function GetSpeed() As Double
+    Public Function GetSpeed() As Double Implements IPlanItem.GetJogSpeed
         Return blockMoveSize
     End Function
 
 
-    Public Sub SetSpeed2(ByVal value As Double)
+    Public Sub SetSpeed2(ByVal value As Double) Implements IPlanItem.SetJogSpeed
         If value <> 0 Then
             blockMoveSize = value
         End If
@@ -113,16 +114,16 @@ Partial Friend Class DriveAxis
 
 
     Public Function IsReady() As Boolean
-        Return device.bcj(driverId)
+        Return device.IsUnitReady(driverId)
     End Function
 
 
-    Public Function GetReverse() As Boolean
+    Public Function GetReverse() As Boolean Implements IPlanItem.GetReversed
         Return isReverse
     End Function
 
 
-    Public Sub SetReverse(ByVal value As Boolean)
+    Public Sub SetReverse(ByVal value As Boolean) Implements IPlanItem.SetReversed
         If isReverse <> value Then
             isReverse = value
             settingsChanged = True
@@ -132,6 +133,29 @@ Partial Friend Class DriveAxis
 
     Public Function GetLabel() As String
         Return objectName
+    End Function
+
+
+    Private ReadOnly Property Label As String Implements IPlanItem.Label
+        Get
+            Return objectName
+        End Get
+    End Property
+
+
+    ''' <summary>
+    ''' The controller's pulse count for this axis, in the axis's own direction.
+    ''' </summary>
+    Public Function GetCount() As Integer Implements IPlanItem.GetCount
+        Dim pulses As Integer = device.GetPulseCount(driverId)
+        If isReverse = True Then pulses = -pulses
+        Return pulses
+    End Function
+
+
+    Public Function TrySetText(ByVal value As String) As Boolean Implements IPlanItem.TrySetText
+        SetUnitText(value)
+        Return True
     End Function
 
 
@@ -199,7 +223,7 @@ Partial Friend Class DriveAxis
 
 
     Public Function IsValid() As Boolean Implements IPlanItem.IsValid
-        Return device.bdo()
+        Return device.IsLoaded()
     End Function
 
     Public Sub SetPosition(ByVal acc As Integer, ByVal strV As Integer, ByVal fstV As Integer) Implements IPlanItem.SetPosition
@@ -207,7 +231,7 @@ Partial Friend Class DriveAxis
         ' 1000) on axis 1 sends "D:1S1F500R1000".
         If acc = 0 Then acc = 1
         Dim cmd As String = String.Format("D:{0}S{1}F{2}R{3}", driverId, acc, strV, fstV)
-        device.bdk(cmd)
+        device.SendCommand(cmd)
     End Sub
 
     ''' <summary>
@@ -231,12 +255,12 @@ Partial Friend Class DriveAxis
                 Case Else
                     cmd = "M:" & driverId & "+P" & Math.Abs([step])
             End Select
-            device.bdk(cmd)
+            device.SendCommand(cmd)
 
             ' The move is only set up by the M command; "G:" starts it, so the two must go in this
             ' order.
             cmd = "G:"
-            device.bdk(cmd)
+            device.SendCommand(cmd)
 
             Return True
 
@@ -258,11 +282,11 @@ Partial Friend Class DriveAxis
             Else
                 cmd = "L:" & driverId
             End If
-            device.bdk(cmd)
+            device.SendCommand(cmd)
 
             If noCheck = True Then Return True
 
-            Return device.bdq(0, 0)
+            Return device.Validate(0, 0)
 
         Catch ex As Exception
             lastError = "[CCP700J_DriveStop] " & ex.Message
@@ -279,7 +303,7 @@ Partial Friend Class DriveAxis
             Else
                 cmd = "C:" & driverId & "0"
             End If
-            device.bdk(cmd)
+            device.SendCommand(cmd)
 
             Return True
 
@@ -304,7 +328,7 @@ Partial Friend Class DriveAxis
     ''' <summary>
     ''' Pulse count times pitch: 5000 pulses at 0.0002 gives 1.0 in the current unit.
     ''' </summary>
-    Public Function GetPosition() As Double Implements IPlanItem.GetPosition
+    Public Function GetPosition() As Double Implements IPlanItem.GetScale
         Dim [step] As Integer
         [step] = GetCount()
         Return [step] * pitch
@@ -316,7 +340,7 @@ Partial Friend Class DriveAxis
     Public Function IsEnabled() As Boolean Implements IPlanItem.IsEnabled
         Dim cmd As String
         cmd = "R:" & driverId
-        device.bdk(cmd)
+        device.SendCommand(cmd)
 
         Return True
     End Function
@@ -340,7 +364,7 @@ Partial Friend Class DriveAxis
             cmd = "RC:" & driverId & "+P" & Math.Abs(st)
         End If
 
-        device.bdk(cmd)
+        device.SendCommand(cmd)
 
         Return True
     End Function
@@ -368,10 +392,10 @@ Partial Friend Class DriveAxis
                 Case Else
                     cmd = "M:" & driverId & "+P" & Math.Abs(stp)
             End Select
-            device.bdk(cmd)
+            device.SendCommand(cmd)
 
             cmd = "G:"
-            device.bdk(cmd)
+            device.SendCommand(cmd)
 
             Return True
 
@@ -383,7 +407,7 @@ Partial Friend Class DriveAxis
 
 
     ''' <summary>
-    ''' Same commands as DriveStart. Unless noCheck is set, the result comes from device.bdq(0, 0)
+    ''' Same commands as DriveStart. Unless noCheck is set, the result comes from device.Validate(0, 0)
     ''' rather than from sending the command.
     ''' </summary>
     Public Function SetActive(ByVal [step] As Integer, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.SetActive
@@ -402,14 +426,14 @@ Partial Friend Class DriveAxis
                 Case Else
                     cmd = "M:" & driverId & "+P" & Math.Abs([step])
             End Select
-            device.bdk(cmd)
+            device.SendCommand(cmd)
 
             cmd = "G:"
-            device.bdk(cmd)
+            device.SendCommand(cmd)
 
             If noCheck = True Then Return True
 
-            Return device.bdq(0, 0)
+            Return device.Validate(0, 0)
 
         Catch ex As Exception
             lastError = "[CCP700J_Move] " & ex.Message
@@ -439,14 +463,14 @@ Partial Friend Class DriveAxis
                 Case Else
                     cmd = "A:" & driverId & "+P" & Math.Abs([step])
             End Select
-            device.bdk(cmd)
+            device.SendCommand(cmd)
 
             cmd = "G:"
-            device.bdk(cmd)
+            device.SendCommand(cmd)
 
             If noCheck = True Then Return True
 
-            Return device.bdq(0, 0)
+            Return device.Validate(0, 0)
         Catch ex As Exception
             lastError = "[CCP700J_MoveA] " & ex.Message
             Return False
@@ -490,13 +514,13 @@ Partial Friend Class DriveAxis
             Else
                 cmd = "H:" & driverId
             End If
-            device.bdk(cmd)
+            device.SendCommand(cmd)
 
             lastPreset = PlanItemMode.InitSpeed
 
             If noCheck = True Then Return True
 
-            Return device.bdq(0, 0)
+            Return device.Validate(0, 0)
 
         Catch ex As Exception
             lastError = "[CCP700J_ReturnH] " & ex.Message

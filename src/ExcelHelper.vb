@@ -102,7 +102,7 @@ Module ExcelHelper
             ' Finally also runs after the Return statements above, so the Workbooks collection is
             ' released on every path; the returned workbook is not released here.
             If Not ex_books Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(ex_books)
+                ReleaseComReference(ex_books)
                 ex_books = Nothing
             End If
         End Try
@@ -148,7 +148,7 @@ Module ExcelHelper
 
         Finally
             If Not wss Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(wss)
+                ReleaseComReference(wss)
                 wss = Nothing
             End If
         End Try
@@ -179,7 +179,7 @@ Module ExcelHelper
 
         Finally
             If Not xl_range Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(xl_range)
+                ReleaseComReference(xl_range)
                 xl_range = Nothing
             End If
         End Try
@@ -304,27 +304,27 @@ Module ExcelHelper
 
         Finally
             If Not interior Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(interior)
+                ReleaseComReference(interior)
                 interior = Nothing
             End If
 
             If Not bdr Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(bdr)
+                ReleaseComReference(bdr)
                 bdr = Nothing
             End If
 
             If Not ws_r Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(ws_r)
+                ReleaseComReference(ws_r)
                 ws_r = Nothing
             End If
 
             If Not r1 Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(r1)
+                ReleaseComReference(r1)
                 r1 = Nothing
             End If
 
             If Not r2 Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(r2)
+                ReleaseComReference(r2)
                 r2 = Nothing
             End If
         End Try
@@ -353,22 +353,31 @@ Module ExcelHelper
 
         Finally
             If Not win Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(win)
+                ReleaseComReference(win)
                 win = Nothing
             End If
 
             If Not Range Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(Range)
+                ReleaseComReference(Range)
                 Range = Nothing
             End If
 
             If Not rows Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(rows)
+                ReleaseComReference(rows)
                 rows = Nothing
             End If
 
         End Try
 
+    End Sub
+
+    ' =============================================================
+    '	機能　：	COMオブジェクトの参照を解放する
+    '	引数　：	arg1 - (I ) 解放するオブジェクト
+    '	備考　：	COMでない(マネージの)オブジェクトは解放するものがないので何もしない
+    ' =============================================================
+    Public Sub ReleaseComReference(ByVal o As Object)
+        If System.Runtime.InteropServices.Marshal.IsComObject(o) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(o)
     End Sub
 
 End Module

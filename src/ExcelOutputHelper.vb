@@ -93,12 +93,12 @@ Class ExcelOutputHelper
 
         Finally
             If Not workbook Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(workbook)
+                ReleaseComReference(workbook)
                 workbook = Nothing
             End If
 
             If Not excel_app Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(excel_app)
+                ReleaseComReference(excel_app)
                 excel_app = Nothing
             End If
         End Try
@@ -157,37 +157,37 @@ Class ExcelOutputHelper
 
         Finally
             If Not win Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(win)
+                ReleaseComReference(win)
                 win = Nothing
             End If
 
             If Not Range Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(Range)
+                ReleaseComReference(Range)
                 Range = Nothing
             End If
 
             If Not rows Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(rows)
+                ReleaseComReference(rows)
                 rows = Nothing
             End If
 
             If Not cell_c Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(cell_c)
+                ReleaseComReference(cell_c)
                 cell_c = Nothing
             End If
 
             If Not cell Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(cell)
+                ReleaseComReference(cell)
                 cell = Nothing
             End If
 
             If Not ws Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(ws)
+                ReleaseComReference(ws)
                 ws = Nothing
             End If
 
             If Not excel_app Is Nothing Then
-                System.Runtime.InteropServices.Marshal.ReleaseComObject(excel_app)
+                ReleaseComReference(excel_app)
                 excel_app = Nothing
             End If
         End Try

@@ -28,6 +28,24 @@ Friend Interface IPlanItem
 
     Function GetCount() As Integer
 
+    Function MoveStart(direction As String) As Boolean
+
+    Function GetUnitText() As String
+
+    Function GetUnitSize() As Double
+
+    Sub SetUnitSize(value As Double)
+
+    Function GetJogSpeed() As Double
+
+    Sub SetJogSpeed(value As Double)
+
+    Function GetReversed() As Boolean
+
+    Sub SetReversed(value As Boolean)
+
+    Function GetLastError() As String
+
     Function GetScale() As Double
 
     Function IsEnabled() As Boolean
@@ -60,6 +78,14 @@ Friend Interface IPlanItem
         Auto = 3
         Paused = 4
         [Error] = 5
+        ' Speed presets index the six-slot speed tables of DriveAxis and AxisController.
+        InitSpeed = 0
+        Speed1 = 1
+        Speed2 = 2
+        Speed3 = 3
+        Speed4 = 4
+        Speed5 = 5
+        UpLeft = 0
     End Enum
 
 End Interface

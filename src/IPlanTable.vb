@@ -20,6 +20,18 @@ Friend Interface IPlanTable
     ''' <remarks></remarks>
     ReadOnly Property RowCount As Integer
 
+    ReadOnly Property ErrorMessage As String
+
+    ReadOnly Property AxesCount As Integer
+
+    ReadOnly Property MonitorAvailable As Boolean
+
+    Property TimeOut As Integer
+
+    Property StopTimeOut As Integer
+
+    Function StopProgram() As Boolean
+
     Function IsLoaded() As Boolean
 
     Function GetStatus() As ResultCode
@@ -156,6 +168,7 @@ Friend Interface IPlanTable
         None = 0
         Ok = 1
         Done = 2
+        Interlock = 3
     End Enum
 
 End Interface

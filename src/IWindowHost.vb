@@ -40,6 +40,20 @@ Friend Interface IWindowHost
 
     Sub Close()
 
+    Function LoadDeviceSettings(fileNumber As Integer) As Boolean
+
+    ReadOnly Property DeviceName As String
+
+    ReadOnly Property DisplayName As String
+
+    ReadOnly Property IsOnline As Boolean
+
+    ReadOnly Property IsPortOpen As Boolean
+
+    Function CreateConfigForm() As Form
+
+    Function GetRemoteForm() As Form
+
     ''' <summary>
     ''' Unknown is 0, the value of an unset variable of this type.
     ''' </summary>

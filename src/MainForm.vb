@@ -1420,7 +1420,7 @@ Partial Friend Class MainForm
                 Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
                 ' The main grid is rebuilt only when the new model has a different number of
                 ' parameters than the rows shown.
-                If device.ParameterCount <> MEMSWDataGridView1.RowCount AndAlso Not mMEMSW.InitGrid(device) Then
+                If device.RowCount <> MEMSWDataGridView1.RowCount AndAlso Not mMEMSW.InitGrid(device) Then
                     MsgBox(mMEMSW.LastError)
                 End If
                 ' The plan column layout changes only while the program grid is empty, so loaded

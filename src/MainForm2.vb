@@ -67,7 +67,7 @@ Partial Friend Class MainForm2
         End Select
     End Sub
 
-    Private Sub OpenDefaultBookClick(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExcelOpenBook.Click
+    Private Sub OpenDefaultBookClick(ByVal sender As Object, ByVal e As EventArgs) Handles ClickButton5.Click
         Try
             If Not _excelHelper.OpenDataSheet(My.Resources.ResourceStrings.PlanExcelResultNewDataBook) Then
                 Call MsgBox(_excelHelper.LastError, MsgBoxStyle.Exclamation)
@@ -81,7 +81,7 @@ Partial Friend Class MainForm2
         End Try
     End Sub
 
-    Private Sub OpenBookFromDialogClick(ByVal sender As Object, ByVal e As EventArgs) Handles cmdBrowse.Click
+    Private Sub OpenBookFromDialogClick(ByVal sender As Object, ByVal e As EventArgs) Handles ClickButton6.Click
         Try
             Dim FILE_DIALOG As String
             FILE_DIALOG = _excelHelper.SelectExcelFile(ExcelOpenDialog)
@@ -99,7 +99,7 @@ Partial Friend Class MainForm2
         End Try
     End Sub
 
-    Private Sub OutputXyzClick(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOutputXYZ.Click
+    Private Sub OutputXyzClick(ByVal sender As Object, ByVal e As EventArgs) Handles ClickButton4.Click
         Try
             Dim direction() As Double
             ' ReDim takes an upper bound, so size 0 gives 3 values, size 1 gives 6, and any other
@@ -123,7 +123,7 @@ Partial Friend Class MainForm2
             Next i
             ' Only the second mode writes to the plan grid. Every other state writes to Excel.
             If ModeRadioButton2.Checked = True Then
-                Dim grid As PlanGrid = AppState.OwnerForm.GetPlanGrid()
+                Dim grid As PlanGrid = AppState.OwnerForm.GetPlanEditor()
                 ' If there is no plan grid, nothing is written and no message is shown.
                 If Not grid Is Nothing Then
                     If Not grid.SetCoordinates(direction) Then
@@ -190,10 +190,10 @@ Partial Friend Class MainForm2
     End Sub
 
     Private Sub UpdateDirectionLabels()
-        For i As Integer = 0 To _controller.AxisCount - 1
+        For i As Integer = 0 To _controller.AxesCount - 1
             ' The controller's axes are numbered from 1 and the control arrays from 0. A reversed
             ' axis swaps which label of its pair shows plus and which shows minus.
-            If _controller(i + 1).IsReversed Then
+            If _controller(i + 1).GetReversed() Then
                 _directionLabels(i * 2 + 0).Text = "－"
                 _directionLabels(i * 2 + 1).Text = "＋"
             Else
@@ -212,7 +212,7 @@ Partial Friend Class MainForm2
         _blockMover = New AxisPanel(_controller, PollTimer, _positionLabels, _directionLabels2, _blockMoveSizeTextBoxes)
 
         Call UpdateDirectionLabels()
-        For i As Integer = 0 To _controller.AxisCount - 1
+        For i As Integer = 0 To _controller.AxesCount - 1
             ' Every axis is enabled or disabled together, according to one connection state.
             Call SetBlockEnabled(i, _controller.IsConnected)
         Next i
@@ -256,9 +256,9 @@ Partial Friend Class MainForm2
             ' case matches and no move starts.
             Select Case index Mod 2
                 Case 0
-                    _blockMover.StartBlockMove(index \ 2, AppState.GetForwardDirection(index \ 2))
+                    _blockMover.StartBlockMove(index \ 2, AppState.ForwardDirection(index \ 2))
                 Case 1
-                    _blockMover.StartBlockMove(index \ 2, AppState.GetBackwardDirection(index \ 2))
+                    _blockMover.StartBlockMove(index \ 2, AppState.BackwardDirection(index \ 2))
             End Select
         Catch ex As Exception
             ' On failure, polling stops and the wait cursor is cleared, so the form does not keep
@@ -278,7 +278,7 @@ Partial Friend Class MainForm2
         Try
             Dim index As Integer = Array.IndexOf(_moveBButtons, sender)
             ' index Mod 4 tells StartMove which jog button of the axis was pressed.
-            _blockMover.StartMove(index \ 4, index Mod 4, AppState.GetBackwardDirection(index \ 4))
+            _blockMover.StartMove(index \ 4, index Mod 4, AppState.BackwardDirection(index \ 4))
         Catch ex As Exception
             Call FormHelpers.ShowError(Name + " cmdMoveB_MouseDown", ex)
         End Try
@@ -310,7 +310,7 @@ Partial Friend Class MainForm2
             MouseKey23.MouseDown, MouseKey24.MouseDown, MouseKey25.MouseDown, MouseKey26.MouseDown
         Try
             Dim index As Integer = Array.IndexOf(_moveFButtons, sender)
-            _blockMover.StartMove(index \ 4, index Mod 4, AppState.GetForwardDirection(index \ 4))
+            _blockMover.StartMove(index \ 4, index Mod 4, AppState.ForwardDirection(index \ 4))
         Catch ex As Exception
             Call FormHelpers.ShowError(Name + " cmdMoveF_MouseDown", ex)
         End Try

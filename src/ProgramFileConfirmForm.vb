@@ -53,7 +53,7 @@ Partial Friend Class ProgramFileConfirmForm
     Private Sub cmdD0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdD0.Click
         Try
             'チェック
-            If FormHelpers.ValidateControlWithDialog(txtFileName, FormHelpers.ValidationRule.TypeString) Then
+            If FormHelpers.ValidateControlWithDialog(txtFileName, FormHelpers.ValidationRule.Required) Then
                 ' A True result stops here: the form stays open and no name is stored.
                 Exit Sub
             End If

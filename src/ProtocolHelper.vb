@@ -255,7 +255,7 @@ Module ProtocolHelper
     ''' <remarks></remarks>
     Public Function FormatNamedAxis(rObject As IPlanItem) As String
         Dim stDisplayName As String
-        stDisplayName = rObject.Name & " (" & FormatAxisName(rObject.Parent) & ")"
+        stDisplayName = rObject.Label & " (" & FormatAxisName(rObject.Parent) & ")"
 
         Return stDisplayName
     End Function
@@ -272,7 +272,7 @@ Module ProtocolHelper
         Dim rDeviceInfoLocal As IWindowHost = rObject.Parent
         ' Unlike FormatNamedAxis, this appends only the parent's file path, joined with "-", and
         ' leaves out the display name.
-        stDisplayName = rObject.Name & "-" & rDeviceInfoLocal.FilePath
+        stDisplayName = rObject.Label & "-" & rDeviceInfoLocal.FilePath
 
         Return stDisplayName
     End Function

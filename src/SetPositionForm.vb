@@ -27,36 +27,36 @@ Friend Class SetPositionForm
         ' left as it is.
         checkInput = False
         If txtPosition0.Text.Length > 0 Then
-            If FormHelpers.ValidateControlWithProvider(txtPosition0, FormHelpers.ValidationRule.auto, InputErrorProvider) Then checkInput = True
+            If FormHelpers.ValidateControlWithProvider(txtPosition0, FormHelpers.ValidationRule.Numeric, InputErrorProvider) Then checkInput = True
         End If
         If txtPosition1.Text.Length > 0 Then
-            If FormHelpers.ValidateControlWithProvider(txtPosition1, FormHelpers.ValidationRule.auto, InputErrorProvider) Then checkInput = True
+            If FormHelpers.ValidateControlWithProvider(txtPosition1, FormHelpers.ValidationRule.Numeric, InputErrorProvider) Then checkInput = True
         End If
         If txtPosition2.Text.Length > 0 Then
-            If FormHelpers.ValidateControlWithProvider(txtPosition2, FormHelpers.ValidationRule.auto, InputErrorProvider) Then checkInput = True
+            If FormHelpers.ValidateControlWithProvider(txtPosition2, FormHelpers.ValidationRule.Numeric, InputErrorProvider) Then checkInput = True
         End If
         '置き換え先が2つ
         If mapTo1 IsNot Nothing Then
             If txtPosition3.Text.Length > 0 Then
-                If FormHelpers.ValidateControlWithProvider(txtPosition3, FormHelpers.ValidationRule.auto, InputErrorProvider) Then checkInput = True
+                If FormHelpers.ValidateControlWithProvider(txtPosition3, FormHelpers.ValidationRule.Numeric, InputErrorProvider) Then checkInput = True
             End If
             If txtPosition4.Text.Length > 0 Then
-                If FormHelpers.ValidateControlWithProvider(txtPosition4, FormHelpers.ValidationRule.auto, InputErrorProvider) Then checkInput = True
+                If FormHelpers.ValidateControlWithProvider(txtPosition4, FormHelpers.ValidationRule.Numeric, InputErrorProvider) Then checkInput = True
             End If
             If txtPosition5.Text.Length > 0 Then
-                If FormHelpers.ValidateControlWithProvider(txtPosition5, FormHelpers.ValidationRule.auto, InputErrorProvider) Then checkInput = True
+                If FormHelpers.ValidateControlWithProvider(txtPosition5, FormHelpers.ValidationRule.Numeric, InputErrorProvider) Then checkInput = True
             End If
         End If
         '置き換え先が3つ
         If mapTo2 IsNot Nothing Then
             If txtPosition6.Text.Length > 0 Then
-                If FormHelpers.ValidateControlWithProvider(txtPosition6, FormHelpers.ValidationRule.auto, InputErrorProvider) Then checkInput = True
+                If FormHelpers.ValidateControlWithProvider(txtPosition6, FormHelpers.ValidationRule.Numeric, InputErrorProvider) Then checkInput = True
             End If
             If txtPosition7.Text.Length > 0 Then
-                If FormHelpers.ValidateControlWithProvider(txtPosition7, FormHelpers.ValidationRule.auto, InputErrorProvider) Then checkInput = True
+                If FormHelpers.ValidateControlWithProvider(txtPosition7, FormHelpers.ValidationRule.Numeric, InputErrorProvider) Then checkInput = True
             End If
             If txtPosition8.Text.Length > 0 Then
-                If FormHelpers.ValidateControlWithProvider(txtPosition8, FormHelpers.ValidationRule.auto, InputErrorProvider) Then checkInput = True
+                If FormHelpers.ValidateControlWithProvider(txtPosition8, FormHelpers.ValidationRule.Numeric, InputErrorProvider) Then checkInput = True
             End If
         End If
     End Function
@@ -73,7 +73,7 @@ Friend Class SetPositionForm
                 ' value. An unchanged entry is accepted even if it lies outside the limits.
                 If dblValue <> cmpValue Then
                     If axis.TrySetScale(dblValue) = False Then '許容範囲をオーバーしている場合
-                        mstrLastError = axis.sLimitMsg1
+                        mstrLastError = axis.GetLastError()
                         CmpInput = False
                         Exit Function
                     End If
@@ -131,7 +131,7 @@ Friend Class SetPositionForm
 
         '軸数チェック
         If mapFrom.Validate(0, 0) = False Then
-            mstrLastError = "[frmSetPosition_SetPosition] " & mapFrom.sMessage2Axis
+            mstrLastError = "[frmSetPosition_SetPosition] " & mapFrom.ErrorMessage
             Return False
         End If
         checkCmp = True
@@ -202,18 +202,18 @@ Friend Class SetPositionForm
                     mapTo2 = mapFrom.GetSlice(2)
             End Select
             ' Table items are one-based, so items 1 to 3 fill rows 0 to 2.
-            lblUnit0.Text = mapFrom(1).sUnitName
-            lblUnit1.Text = mapFrom(2).sUnitName
-            lblUnit2.Text = mapFrom(3).sUnitName
+            lblUnit0.Text = mapFrom(1).GetUnitText()
+            lblUnit1.Text = mapFrom(2).GetUnitText()
+            lblUnit2.Text = mapFrom(3).GetUnitText()
             If mapTo1 IsNot Nothing Then
-                lblUnit3.Text = mapTo1(1).sUnitName
-                lblUnit4.Text = mapTo1(2).sUnitName
-                lblUnit5.Text = mapTo1(3).sUnitName
+                lblUnit3.Text = mapTo1(1).GetUnitText()
+                lblUnit4.Text = mapTo1(2).GetUnitText()
+                lblUnit5.Text = mapTo1(3).GetUnitText()
             End If
             If mapTo2 IsNot Nothing Then
-                lblUnit6.Text = mapTo2(1).sUnitName
-                lblUnit7.Text = mapTo2(2).sUnitName
-                lblUnit8.Text = mapTo2(3).sUnitName
+                lblUnit6.Text = mapTo2(1).GetUnitText()
+                lblUnit7.Text = mapTo2(2).GetUnitText()
+                lblUnit8.Text = mapTo2(3).GetUnitText()
             End If
 
             '現在の座標位置の読み込み

@@ -140,7 +140,7 @@ Friend Class TerminalForm
             'フォームのサイズを保存値に設定
             Me.ClientSize = My.SettingsModule.Settings.frmTerminalClientSize
 
-            If m_CP700Obj.Status = IWindowHost.ProcessState.ON Then
+            If m_CP700Obj.Status = IWindowHost.ProcessState.Running Then
                 'シリアルポートから受信部にデータを書き込む
                 COM_Open(m_CP700Obj)
             End If
@@ -154,7 +154,7 @@ Friend Class TerminalForm
         Try
             If m_CP700Obj Is Nothing = False Then
                 ' Stops the port writing into a closed window.
-                If m_CP700Obj.Status = IWindowHost.ProcessState.ON Then
+                If m_CP700Obj.Status = IWindowHost.ProcessState.Running Then
                     'このフォームが閉じればシリアルポートからの受信も停止する
                     COM_Close(m_CP700Obj)
                 End If

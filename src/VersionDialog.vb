@@ -11,7 +11,7 @@ Friend Class VersionDialog
 
             Me.lblVersion.Text = My.Application.Info.Version.ToString()
 
-            If AppState.Device.IsConnected Then
+            If AppState.Device.IsOnline Then
 
                 ' If the device does not implement IPlanTable, this cast throws. The catch below
                 ' passes the error to FormHelpers.ShowError and the load still completes.
