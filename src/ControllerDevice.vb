@@ -836,7 +836,7 @@ Friend MustInherit Class ControllerDevice
                     Return False
                 End If
                 progress.StatusLabel.Text = String.Format("{0} / {1}", i + 1, parts.Length)
-                If Not SetItemName(i Mod 2, text) OrElse Not SetFlags(i Mod 2, False, False) Then Return False
+                If Not SendText(ProgramWriteCommand & Hex(i Mod 2), text, progress) OrElse Not SetFlags(i Mod 2, False, False) Then Return False
                 Do
                     Application.DoEvents()
                     If AppState.StopRequested Then Return StopProgram()

@@ -882,6 +882,7 @@ Partial Friend Class MainForm
             Application.DoEvents()
             If Not device.SetFlags(GetPlanNumber(), IsExternalStorage(), bStep) Then
                 FinishPlan(device.ErrorMessage)
+                Return
             End If
             ' Blocks the UI thread for one second before polling of the current step starts.
             System.Threading.Thread.Sleep(1000)

@@ -29,9 +29,10 @@ Partial Friend Class MainForm2
     Friend WithEvents DirectionLabel13 As Label
     Friend WithEvents DirectionLabel12 As Label
     Private Sub InitializeControlArrays()
-        ' Two labels per axis, at i * 2 and i * 2 + 1, so 18 labels cover 9 axes.
+        ' Two labels per axis, at i * 2 and i * 2 + 1, so 18 labels cover 9 axes. The designer
+        ' numbers the label pairs row by row and the axes run down the columns, hence the order.
         ' UpdateDirectionLabels writes the sign pair into each slot.
-        _directionLabels = New Label() {Me.DirectionLabel0, DirectionLabel1, DirectionLabel2, DirectionLabel3, DirectionLabel4, DirectionLabel5, DirectionLabel6, DirectionLabel7, DirectionLabel8, DirectionLabel9, DirectionLabel10, DirectionLabel11, DirectionLabel12, DirectionLabel13, DirectionLabel14, DirectionLabel15, DirectionLabel16, DirectionLabel17}
+        _directionLabels = New Label() {Me.DirectionLabel0, DirectionLabel1, DirectionLabel6, DirectionLabel7, DirectionLabel12, DirectionLabel13, DirectionLabel2, DirectionLabel3, DirectionLabel8, DirectionLabel9, DirectionLabel14, DirectionLabel15, DirectionLabel4, DirectionLabel5, DirectionLabel10, DirectionLabel11, DirectionLabel16, DirectionLabel17}
         ' Position i in this array and the other per-axis arrays below must be the same axis.
         ' AxisPanel and the output code index them by axis.
         _positionLabels = New Label() {Me.DisplayLabel6, DisplayLabel3, DisplayLabel2, DisplayLabel8, DisplayLabel10, DisplayLabel12, StatusLabel02, StatusLabel04, StatusLabel06}

@@ -319,13 +319,15 @@ Friend Class PlanGrid
                         Dim col_num As Integer = gridPD.CurrentCell.ColumnIndex
                         ' 選択行をクリップボードへコピー
                         Clipboard.SetText(pmList(tempRow).GetPlanString(PlanVersion))
+                        ' Leaving the cut row first keeps the list's position inside the shorter list.
+                        If tempRow > 0 Then gridPD.CurrentCell = gridPD.Item(col_num, tempRow - 1)
                         ' Programのメンバ削除
                         pmList.RemoveAt(tempRow)
                         ' 行番号付け直し
                         Renumber()
                         gridPD.DataSource = Nothing
                         gridPD.DataSource = pmList
-                        gridPD.CurrentCell = gridPD.Item(col_num, tempRow)
+                        If gridPD.RowCount > 0 Then gridPD.CurrentCell = gridPD.Item(col_num, Math.Min(tempRow, gridPD.RowCount - 1))
                     End If
 
                 ' Codes 3 to 5, and any other value, match no case and return True without
@@ -681,6 +683,7 @@ Friend Class PlanGrid
 
             ' データ無しの場合終了
             If rText.Length = 0 Then
+                pmList = New List(Of PlanData)
                 Return True
             End If
 

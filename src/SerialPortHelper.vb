@@ -294,7 +294,7 @@ Friend Module SerialPortHelper
                     progressForm.SecondaryProgressBar.Minimum = 0
                     progressForm.SecondaryProgressBar.Maximum = UBound(chunks) + 1
                     progressForm.SecondaryProgressBar.Value = 0
-                    progress = progressForm.StatusProgressBar
+                    progress = progressForm.SecondaryProgressBar
                     progressForm.Refresh()
                 End If
             End If
