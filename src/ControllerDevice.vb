@@ -769,25 +769,28 @@ Friend MustInherit Class ControllerDevice
         Return ProgramSizeLimit
     End Function
 
+    ''' <summary>
+    ''' Program numbers come as the main window counts them, 1 to 16 for the controller's 0 to F.
+    ''' </summary>
     Public Function SetItemName(ByVal index As Integer, ByVal name As String) As Boolean Implements IPlanTable.SetItemName
-        Return SendText(ProgramWriteCommand & Hex(index), name, Nothing)
+        Return SendText(ProgramWriteCommand & Hex(index - 1), name, Nothing)
     End Function
 
     Public Function GetItemText(ByVal index As Integer) As String Implements IPlanTable.GetItemText
-        Return If(Query(ProgramReadCommand & Hex(index), TextEnd, True), "")
+        Return If(Query(ProgramReadCommand & Hex(index - 1), TextEnd, True), "")
     End Function
 
     ''' <summary>
     ''' Reads a program from external storage and keeps a copy in the given file.
     ''' </summary>
     Public Function FormatItem(ByVal index As Integer, ByVal format As String) As String Implements IPlanTable.FormatItem
-        Dim text As String = If(Query(ProgramReadCommand & Hex(index) & ExternalFlag, TextEnd, True), "")
+        Dim text As String = If(Query(ProgramReadCommand & Hex(index - 1) & ExternalFlag, TextEnd, True), "")
         If text.Length > 0 Then My.Computer.FileSystem.WriteAllText(format, AppState.PlanMarker & vbCrLf & text, False)
         Return text
     End Function
 
     Public Function SetFlags(ByVal index As Integer, ByVal first As Boolean, ByVal second As Boolean) As Boolean Implements IPlanTable.SetFlags
-        Return SendCommand(ProgramRunCommand & Hex(index) & If(first, ExternalFlag, "") & If(second, StepFlag, ""))
+        Return SendCommand(ProgramRunCommand & Hex(index - 1) & If(first, ExternalFlag, "") & If(second, StepFlag, ""))
     End Function
 
     Public Function StopProgram() As Boolean Implements IPlanTable.StopProgram
@@ -836,7 +839,7 @@ Friend MustInherit Class ControllerDevice
                     Return False
                 End If
                 progress.StatusLabel.Text = String.Format("{0} / {1}", i + 1, parts.Length)
-                If Not SendText(ProgramWriteCommand & Hex(i Mod 2), text, progress) OrElse Not SetFlags(i Mod 2, False, False) Then Return False
+                If Not SendText(ProgramWriteCommand & Hex(i Mod 2), text, progress) OrElse Not SetFlags(i Mod 2 + 1, False, False) Then Return False
                 Do
                     Application.DoEvents()
                     If AppState.StopRequested Then Return StopProgram()

@@ -130,7 +130,8 @@ Friend NotInheritable Class StandIn
     ''' Points the running program's device at the stand-in and runs the connection test.
     ''' </summary>
     Public Sub Connect(form As MainForm)
-        CType(AppState.Device, IPlanTable).IsIndexValid(PortNo)
+        Ui.Answer(Of ConnectionSettingsForm)(Sub(f) CType(AppState.Device, IPlanTable).IsIndexValid(PortNo))
+        Ui.Click(form, "cmdDeviceConfig")
         Ui.Click(form, "cmdConnectTest")
     End Sub
 
@@ -145,7 +146,10 @@ Friend NotInheritable Class StandIn
         If AppState.Device IsNot Nothing Then AppState.Device.Close()
         If Not process.HasExited Then
             Diagnostics.Process.Start("pkill", "-TERM -P " & process.Id).WaitForExit()
-            process.Kill()
+            Try
+                process.Kill()
+            Catch ex As Exception
+            End Try
         End If
         process.WaitForExit()
     End Sub
