@@ -123,8 +123,8 @@ Public Class DeviceTests
             Click(form, "cmdReadFromDevice")
             Assert.Equal({"45", "35"}, {Speed("MEMSWDataGridView1"), Speed("MEMSWDataGridView2")})
 
-            ' cmdInit asks Yes/No first, and a message box closed here answers Cancel: run what Yes runs.
-            form.GetType().GetMethod("InitMEMSW", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, Nothing)
+            Ui.Reply = DialogResult.Yes
+            Click(form, "cmdInit")
             Dim defaults = Device.GetDefaultValues()(3)
             Assert.Equal({defaults, defaults}, {ControllerSpeed(), ControllerSpeed("@1,")})
             Assert.Equal({defaults, defaults}, {Speed("MEMSWDataGridView1"), Speed("MEMSWDataGridView2")})

@@ -10,6 +10,10 @@ Imports System.Reflection
 Friend Module Ui
     Private ReadOnly answers As New List(Of Func(Of Form, Boolean))
     Public ReadOnly Messages As New List(Of String)
+    ''' <summary>
+    ''' The button a message box is answered with.
+    ''' </summary>
+    Public Reply As DialogResult = DialogResult.Cancel
     Private WithEvents watcher As Timer
 
     ''' <summary>
@@ -20,6 +24,7 @@ Friend Module Ui
         If Not keepSettings AndAlso IO.File.Exists(SettingsPath) Then IO.File.Delete(SettingsPath)
         Messages.Clear()
         answers.Clear()
+        Reply = DialogResult.Cancel
         If watcher Is Nothing Then
             watcher = New Timer With {.Interval = 50}
             watcher.Start()
@@ -53,7 +58,7 @@ Friend Module Ui
             If f.GetType().Name = "MessageBoxForm" Then
                 Dim text = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Messages.Add(CStr(If(text?.GetValue(f), f.Text)))
-                f.Close()
+                f.DialogResult = Reply
                 Continue For
             End If
             Dim handler = answers.FirstOrDefault(Function(a) a(f))
