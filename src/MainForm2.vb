@@ -192,9 +192,10 @@ Partial Friend Class MainForm2
 
     Private Sub UpdateDirectionLabels()
         For i As Integer = 0 To _controller.AxesCount - 1
-            ' The controller's axes are numbered from 1 and the control arrays from 0. A reversed
-            ' axis swaps which label of its pair shows plus and which shows minus.
-            If _controller(i + 1).GetReversed() Then
+            ' The controller's axes are numbered from 1 and the control arrays from 0. The first
+            ' label of a pair sits by the forward jog buttons and shows the sign they move the
+            ' controller in: minus when ForwardDirection is minus, swapped for a reversed axis.
+            If _controller(i + 1).GetReversed() Xor AppState.ForwardDirection(i) = AxisConstants.MinusSign Then
                 _directionLabels(i * 2 + 0).Text = "－"
                 _directionLabels(i * 2 + 1).Text = "＋"
             Else
@@ -215,7 +216,8 @@ Partial Friend Class MainForm2
         Call UpdateDirectionLabels()
         For i As Integer = 0 To _controller.AxesCount - 1
             ' Every axis is enabled or disabled together, according to one connection state.
-            Call SetBlockEnabled(i, _controller.IsConnected)
+            ' MonitorAvailable is that state; IsConnected would return the parameters to defaults.
+            Call SetBlockEnabled(i, _controller.MonitorAvailable)
         Next i
         If Not _blockMover Is Nothing Then
             _blockMover.RefreshPositions()
@@ -409,8 +411,10 @@ Partial Friend Class MainForm2
         Try
             Dim index As Integer = Array.IndexOf(_blockMoveSizeTextBoxes, sender)
             ' A True result cancels validation. Focus stays in the box and Validated does not
-            ' fire, so no new size reaches AxisPanel.
-            If FormHelpers.ValidateControlWithDialog(_blockMoveSizeTextBoxes(index), FormHelpers.ValidationRule.Numeric) Then
+            ' fire, so no new size reaches AxisPanel. The boxes of axes the controller lacks stay
+            ' disabled and empty; Mono validates them too when the window closes, so they are
+            ' skipped.
+            If _blockMoveSizeTextBoxes(index).Enabled AndAlso FormHelpers.ValidateControlWithDialog(_blockMoveSizeTextBoxes(index), FormHelpers.ValidationRule.Numeric) Then
                 e.Cancel = True
             End If
         Catch ex As Exception
@@ -423,8 +427,8 @@ Partial Friend Class MainForm2
         Try
             Dim index As Integer = Array.IndexOf(_blockMoveSizeTextBoxes, sender)
             ' This runs only after Validating was not cancelled, so the stored size has passed the
-            ' numeric rule.
-            _blockMover.SetBlockMoveSize(index, _blockMoveSizeTextBoxes(index))
+            ' numeric rule. Disabled boxes belong to no axis of the controller.
+            If _blockMoveSizeTextBoxes(index).Enabled Then _blockMover.SetBlockMoveSize(index, _blockMoveSizeTextBoxes(index))
         Catch ex As Exception
             Call FormHelpers.ShowError(Name + " txtBlockMoveSize_Validated", ex)
         End Try

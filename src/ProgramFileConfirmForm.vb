@@ -54,7 +54,9 @@ Partial Friend Class ProgramFileConfirmForm
         Try
             'チェック
             If FormHelpers.ValidateControlWithDialog(txtFileName, FormHelpers.ValidationRule.Required) Then
-                ' A True result stops here: the form stays open and no name is stored.
+                ' A True result stops here: the form stays open and no name is stored. cmdD0's
+                ' DialogResult OK would close it, so it is taken back.
+                Me.DialogResult = System.Windows.Forms.DialogResult.None
                 Exit Sub
             End If
 

@@ -168,7 +168,6 @@ Partial Class SetPositionForm
         '
         Me.cmdDo.BackColor = System.Drawing.SystemColors.Control
         Me.cmdDo.Cursor = System.Windows.Forms.Cursors.Default
-        Me.cmdDo.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.cmdDo.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 10.2!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.cmdDo.ForeColor = System.Drawing.SystemColors.ControlText
         Me.cmdDo.Location = New System.Drawing.Point(264, 8)

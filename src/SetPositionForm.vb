@@ -140,8 +140,8 @@ Friend Class SetPositionForm
     '置換実行ボタン処理(validationはcmdCancel以外も同じコード)
     Private Sub cmdDo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDo.Click
         Try
-            ' cmdDo has DialogResult OK in the designer. Without this reset, every failed check
-            ' below would still close the dialog with OK.
+            ' cmdDo has no DialogResult in the designer: under Mono setting one raises FormClosed at
+            ' once, which drops the tables even when a check below fails and the dialog stays.
             Me.DialogResult = Windows.Forms.DialogResult.None
 
             If checkInput() = True Then Exit Sub

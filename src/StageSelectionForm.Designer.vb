@@ -62,7 +62,6 @@ Partial Class StageSelectionForm
         '
         Me.cmdSave.BackColor = System.Drawing.SystemColors.Control
         Me.cmdSave.Cursor = System.Windows.Forms.Cursors.Default
-        Me.cmdSave.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.cmdSave.Enabled = False
         Me.cmdSave.ForeColor = System.Drawing.SystemColors.ControlText
         Me.cmdSave.Location = New System.Drawing.Point(257, 6)

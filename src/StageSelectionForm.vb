@@ -707,9 +707,9 @@ Partial Friend Class StageSelectionForm
         Try
             'Select cell changed
             If e.ColumnIndex > 0 AndAlso e.RowIndex = cDG_ROW_STAGE_NAME Then
-                ' Runs when the stage name cell is left, after its value has been committed.
-                ' Column 0 holds only labels.
-                Me.SetSettingItem(CStr(Me.SettingsDataGridView(e.ColumnIndex, 0).Value), e.ColumnIndex)
+                ' Runs when the stage name cell is left. Mono commits the value only after this, so
+                ' the choice is read as edited. Column 0 holds only labels.
+                Me.SetSettingItem(CStr(Me.SettingsDataGridView(e.ColumnIndex, 0).EditedFormattedValue), e.ColumnIndex)
             End If
         Catch ex As System.Exception
             FormHelpers.ShowError(Me.Name & " SettingsDataGridView_CellValidated", ex)
