@@ -437,15 +437,25 @@ Friend MustInherit Class ControllerDevice
 #End Region
 
 #Region "IPlanTable 接続・軸"
+    ''' <summary>
+    ''' Axes from 1: the unit's own, then those of its guests, three to a unit.
+    ''' </summary>
     Default Public ReadOnly Property Item(ByVal index As Integer) As IPlanItem Implements IPlanTable.Item
         Get
-            Return axes(index - 1)
+            Return UnitOf(index - 1).axes((index - 1) Mod axes.Count)
         End Get
     End Property
 
+    ''' <summary>
+    ''' The unit that holds the axis at a 0-based index across this unit and its guests.
+    ''' </summary>
+    Private Function UnitOf(ByVal axisIndex As Integer) As ControllerDevice
+        Return If(axisIndex < axes.Count, Me, guests(axisIndex \ axes.Count - 1))
+    End Function
+
     Public ReadOnly Property AxesCount As Integer Implements IPlanTable.AxesCount
         Get
-            Return axes.Count
+            Return axes.Count * (1 + guests.Count)
         End Get
     End Property
 
@@ -547,8 +557,8 @@ Friend MustInherit Class ControllerDevice
 
     Public Function ReadValues(ByVal positions() As Double) As Boolean Implements IPlanTable.ReadValues
         Try
-            For i As Integer = 0 To Math.Min(positions.Length, axes.Count) - 1
-                positions(i) = axes(i).GetScale()
+            For i As Integer = 0 To Math.Min(positions.Length, AxesCount) - 1
+                positions(i) = Item(i + 1).GetScale()
             Next
             Return True
         Catch ex As Exception
@@ -575,7 +585,7 @@ Friend MustInherit Class ControllerDevice
     ''' Homes every axis.
     ''' </summary>
     Public Function Apply(Optional ByVal force As Boolean = False) As Boolean Implements IPlanTable.Apply
-        Return axes.TrueForAll(Function(axis) axis.Reset(force))
+        Return Enumerable.Range(1, AxesCount).All(Function(i) Item(i).Reset(force))
     End Function
 
     ''' <summary>
@@ -606,9 +616,11 @@ Friend MustInherit Class ControllerDevice
         ' Distance of one pulse for each axis, from the lead and the division in the parameters.
         Dim result As New List(Of Double)
         Try
-            For axis As Integer = 1 To axes.Count
-                Dim lead As Double = CDbl(values(ParameterTable.AxisItemIndex(axis, ParameterTable.LeadOffset)))
-                Dim division As Double = CDbl(values(ParameterTable.AxisItemIndex(axis, ParameterTable.DivisionOffset)))
+            For i As Integer = 0 To AxesCount - 1
+                Dim unit As ControllerDevice = UnitOf(i)
+                Dim axis As Integer = i Mod axes.Count + 1
+                Dim lead As Double = CDbl(unit.values(ParameterTable.AxisItemIndex(axis, ParameterTable.LeadOffset)))
+                Dim division As Double = CDbl(unit.values(ParameterTable.AxisItemIndex(axis, ParameterTable.DivisionOffset)))
                 result.Add(lead / (ParameterTable.StepsPerTurn * division))
             Next
         Catch ex As Exception

@@ -20,6 +20,7 @@ Public Class DialogTests
     Public Sub StageSelectionWritesTheStagesToTheController()
         ' The form reads StageParam.ini beside the program.
         Assert.True(IO.File.Exists(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(StageSelectionForm).Assembly.Location), "StageParam.ini")))
+        Click(form, "Cp700x2MenuItem")
         ctl.Connect(form)
         Dim menu = Member(Of ToolStripMenuItem)(form, "mnuDevice")
         ' Offered once the connection test has read the parameters.
@@ -31,6 +32,9 @@ Public Class DialogTests
                                              Pick(grid, 1, "Linear 50mm (Lead 1)")
                                              Pick(grid, 2, "Linear 100mm (Lead 2)")
                                              Pick(grid, 3, "Linear 25mm (Lead 0.5)")
+                                             For guestAxis = 4 To 6
+                                                 Pick(grid, guestAxis, "Linear 100mm (Lead 2)")
+                                             Next
                                              grid(1, 1).Value = "fast"
                                              Click(f, "cmdSave")
                                              refused = If(f.DialogResult = DialogResult.None, grid(1, 1).ErrorText, Nothing)
@@ -45,6 +49,7 @@ Public Class DialogTests
         Assert.Empty(Ui.Messages)
         Dim values = StandIn.Ask("MR:").Split(","c)
         Assert.Equal({"12", "1", "POS", "20", "2", "NEG"}, {values(3), values(6), values(12), values(24), values(27), values(33)})
+        Assert.Equal("20", StandIn.Ask("@1,MR:").Split(","c)(3))
     End Sub
 
     <Fact>

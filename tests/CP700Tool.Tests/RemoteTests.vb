@@ -100,6 +100,10 @@ Public Class RemoteTests
         Dim z = Hold(forward(8), 2)
         Assert.True(z > 0)
         Assert.True(Hold(backward(8), 2) < z)
+        ' The guests' axes are driven too: axis 4 is the first guest's X.
+        Press(forward(12), "OnMouseDown")
+        WaitFor(Function() StandIn.Ask("@1,Q:").Split(","c)(0) <> "0")
+        Press(forward(12), "OnMouseUp")
     End Sub
 
     <Fact>
