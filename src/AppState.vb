@@ -84,12 +84,15 @@ Friend Module AppState
     ''' </summary>
     Public Function SelectDevice(ByVal deviceName As String) As Boolean
 
+        ' The device replaced lets go of its port, so the new one can open it.
+        Dim previous As IWindowHost = Device
         Select Case deviceName
             Case "CP-310"
                 Device = New Cp310Device
             Case "CP-700"
                 Device = New Cp700Device
         End Select
+        If previous IsNot Nothing AndAlso previous IsNot Device Then previous.Close()
 
         Return Not (Device Is Nothing)
 

@@ -33,7 +33,7 @@ Friend MustInherit Class ControllerDevice
     Public Const ProgramPauseCommand As String = "PP:"
     Public Const ProgramResumeCommand As String = "CP:"
     Public Const ProgramNextCommand As String = "NP:"
-    Public Const ProgramLineCommand As String = "LP:"  ' → 実行中の行番号, -2 終了
+    Public Const ProgramLineCommand As String = "LP:"  ' → 実行中の行番号, -2 終了, -1 実行できない行
     Public Const ServoCommand As String = "SV:"        ' SV: → 1/0, SV:1 / SV:0
     Public Const InterpolationCommand As String = "IP:" ' IP: → 1/0, IP:1 / IP:0
 
@@ -125,6 +125,7 @@ Friend MustInherit Class ControllerDevice
                 lastError = "[" & command & "] " & reply
                 Return Nothing
             End If
+            lastError = ""
             Return reply
         Catch ex As Exception
             lastError = "[" & command & "] " & ex.Message
@@ -531,10 +532,11 @@ Friend MustInherit Class ControllerDevice
     End Function
 
     ''' <summary>
-    ''' True while the controller is busy: an axis moving, a program running or firmware arriving.
+    ''' True while the controller or one of its guests is busy: an axis moving, a program running or
+    ''' firmware arriving.
     ''' </summary>
     Public Function IsLoaded() As Boolean Implements IPlanTable.IsLoaded
-        Return IsOnline AndAlso Query(StatusCommand) = BusyStatus
+        Return IsOnline AndAlso (Query(StatusCommand) = BusyStatus OrElse guests.Exists(Function(guest) guest.IsLoaded()))
     End Function
 
     ''' <summary>
@@ -822,11 +824,13 @@ Friend MustInherit Class ControllerDevice
     End Function
 
     ''' <summary>
-    ''' The line now running, NotSelectedValue once the program has ended, -1 when it can't be read.
+    ''' The line now running, NotSelectedValue once the program has ended, -1 when it can't be read or
+    ''' the controller reports a line it could not run; ErrorMessage then says why.
     ''' </summary>
     Public Function GetStepCount() As Integer Implements IPlanTable.GetStepCount
         Dim reply As String = Query(ProgramLineCommand)
         If reply Is Nothing Then Return -1
+        If CInt(reply) = -1 Then lastError = "[" & ProgramLineCommand & "] " & My.Resources.ResourceStrings.ProgramRunNg
         Return CInt(reply)
     End Function
 

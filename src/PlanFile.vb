@@ -85,11 +85,11 @@ Class PlanFile
                 extension = My.Computer.FileSystem.GetFileInfo(filePath).Extension
                 If extension.Length > 0 Then
 
-                    baseName = My.Computer.FileSystem.SpecialDirectories.Temp & Left(baseName, extension.Length + 1)
+                    baseName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, Left(baseName, extension.Length + 1))
 
                 Else
 
-                    baseName = My.Computer.FileSystem.SpecialDirectories.Temp & baseName
+                    baseName = IO.Path.Combine(My.Computer.FileSystem.SpecialDirectories.Temp, baseName)
 
                 End If
 

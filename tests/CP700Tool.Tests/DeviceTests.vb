@@ -50,6 +50,17 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
+    Public Sub ModelChangeLetsGoOfThePort()
+        Using ctl As New StandIn()
+            ctl.Connect(form)
+            Dim port = CType(AppState.Device, ISerialSettings).Port
+            Assert.True(port.IsOpen)
+            Click(form, "Cp310MenuItem")
+            Assert.False(port.IsOpen)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ConnectionSettingsTakeEffectAndAreKept()
         Dim refused As String = Nothing, stayedOpen As Boolean
         Using ctl As New StandIn()

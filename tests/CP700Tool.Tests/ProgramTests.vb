@@ -119,6 +119,20 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub LineTheControllerCannotRunEndsTheRunWithItsFailureAlone()
+        Using ctl As New StandIn()
+            Dim plan = OpenPlan(ctl, 5)
+            ' An earlier refusal: program 5 is still empty.
+            Click(form, "cmdStartPlan")
+            Assert.StartsWith("[GP:", Status(form))
+            WritePlan(plan, "1,G90,,,,,,," & vbCrLf & "2,G01,1x,,,,,," & vbCrLf & "3,END,,,,,,," & vbCrLf)
+            Click(form, "cmdStartPlan")
+            WaitFor(Function() Not Member(Of Timer)(form, "Timer1").Enabled)
+            Assert.Equal(Res.ProgramRunOk & "[LP:] " & Res.ProgramRunNg, Status(form))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ProgramFileLargerThanAHolderRunsInParts()
         ' 90 lines of about 95 bytes: more than one 8000-byte part.
         Dim lines = Enumerable.Range(1, 90).Select(Function(i) i & ",G01,100.000,200.000,300.000,0,0,100,0,100.000,200.000,300.000,0,0,100.000,200.000,300.000,0,0")
@@ -135,6 +149,9 @@ Public Class ProgramTests
             Assert.Equal(Res.ProgramRunOk, Status(form))
             Assert.Equal("400,500,600", StandIn.Ask("Q:"))
         End Using
+        ' The parts are kept in the temp folder.
+        Dim temp = New Microsoft.VisualBasic.Devices.ServerComputer().FileSystem.SpecialDirectories.Temp
+        Assert.All(PlanFile.CutPlanFile(file, ControllerDevice.ProgramSizeLimit), Sub(part) Assert.Equal(temp, IO.Path.GetDirectoryName(part)))
     End Sub
 
     <Fact>

@@ -107,6 +107,18 @@ Public Class RemoteTests
     End Sub
 
     <Fact>
+    Public Sub GuestAxisShowsItsPositionToTheEndOfABlockMove()
+        Click(form, "Cp700x3MenuItem")
+        ctl.Connect(form)
+        Dim remote = OpenRemote()
+        ' Axis 7 is the second guest's X: 0.1 mm backward is 500 pulses.
+        SetBlockSize(remote, "0.1", 6)
+        Member(Of Button())(remote, "_blockMoveButtons2")(13).PerformClick()
+        WaitFor(Function() StandIn.Ask("@2,Q:") = "500,0,0")
+        WaitFor(Function() Member(Of Label())(remote, "_positionLabels")(6).Text = "0.1", 5)
+    End Sub
+
+    <Fact>
     Public Sub SetPositionSendsNewCoordinatesAndRefusesText()
         ctl.Connect(form)
         Dim remote = OpenRemote()
@@ -230,13 +242,13 @@ Public Class RemoteTests
     End Function
 
     ''' <summary>
-    ''' Types a size in the first axis's block move box and leaves it.
+    ''' Types a size in an axis's block move box (the first axis's unless told) and leaves it.
     ''' </summary>
-    Private Shared Sub SetBlockSize(remote As MainForm2, size As String)
-        Dim box = Member(Of TextBox())(remote, "_blockMoveSizeTextBoxes")(0)
+    Private Shared Sub SetBlockSize(remote As MainForm2, size As String, Optional axis As Integer = 0)
+        Dim box = Member(Of TextBox())(remote, "_blockMoveSizeTextBoxes")(axis)
         remote.ActiveControl = box
         box.Text = size
-        remote.ActiveControl = Member(Of Button())(remote, "_blockMoveButtons2")(0)
+        remote.ActiveControl = Member(Of Button())(remote, "_blockMoveButtons2")(axis * 2)
     End Sub
 
     Private Shared Function Row(n As Integer) As String
