@@ -163,6 +163,8 @@ Friend Class MemswGrid
 
             'Gridの再配置を一旦中止
             mGrid.SuspendLayout()
+            ' An open editor's text is taken first, so that it does not replace the loaded value later.
+            mGrid.EndEdit()
 
             '行数分ループ(先頭行は[MEMSW]のため、1から読み込み）
             '設定情報はページ内の順の前提。
@@ -239,8 +241,6 @@ Friend Class MemswGrid
             mGrid.SuspendLayout()
 
             With mGrid
-                '入力状態にする
-                .EditMode = DataGridViewEditMode.EditOnEnter
                 .AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedCellsExceptHeaders
                 ' With user-added rows allowed, the extra new row would count in RowCount and be
                 ' exported and saved as one more value.
@@ -294,6 +294,11 @@ Friend Class MemswGrid
                 .Columns(COLUMN_NAME).Width = 240
 
                 .Columns(ValueColumn).Width = 100
+
+                '入力状態にする
+                ' Last, once the cells are filled and read-only: an editor opened earlier (Mono) holds an
+                ' empty text on the first cell that can't be committed, and no other cell can be picked.
+                .EditMode = DataGridViewEditMode.EditOnEnter
             End With
 
             '成功

@@ -270,6 +270,8 @@ Friend Class PlanGrid
                 Return False
             End If
 
+            ' An open editor's text goes into its own row before the rows move.
+            gridPD.EndEdit()
             gridPD.SuspendLayout()
 
             Select Case cmd
@@ -715,8 +717,6 @@ Friend Class PlanGrid
         ' for each PlanData property besides the fixed ones.
         gridPD.AutoGenerateColumns = False
 
-        gridPD.DataSource = pml
-
         gridPD.Columns(NUMBER).DataPropertyName = "Number"
         gridPD.Columns(COMMAND).DataPropertyName = "Command"
 
@@ -748,6 +748,9 @@ Friend Class PlanGrid
 
             End If
         End If
+
+        ' The columns are named first: the grid binds only the columns named when the source is set.
+        gridPD.DataSource = pml
 
     End Sub
 

@@ -87,6 +87,49 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub RowCommandsKeepAnOpenCodeEditorOutOfOtherRows()
+        Dim source = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(source, PlanText)
+        Plan.LoadFromFile(source)
+        PlanRows.CurrentCell = PlanRows(1, 0)
+        Click(form, "mnuEditCopy")
+        ' Picking a row by its code cell opens the cell's editor.
+        PlanRows.CurrentCell = PlanRows(1, 1)
+        Assert.True(PlanRows.IsCurrentCellInEditMode)
+        Click(form, "mnuEditInsert")
+        PlanRows.CurrentCell = PlanRows(1, 3)
+        Click(form, "mnuEditInsertPaste")
+        PlanRows.EndEdit()
+        Assert.Equal("1,G90,,,,,,," & vbCrLf & "2,,,,,,,," & vbCrLf & "3,G01,100,200,300,,,," & vbCrLf &
+                     "4,G90,,,,,,," & vbCrLf & "5,END,,,,,,," & vbCrLf, Plan.ToPlanText())
+    End Sub
+
+    <Fact>
+    Public Sub ParameterFileOpenedWhileAValueIsEditedIsTakenWhole()
+        Dim source = IO.Path.GetTempFileName()
+        Dim values = CType(AppState.Device, IPlanTable).GetDefaultValues()
+        values(3) = "25"
+        IO.File.WriteAllLines(source, {AppState.MemswMarker}.Concat(values))
+        ' Clicking a value opens its editor.
+        Dim memswRows = Member(Of DataGridView)(form, "MEMSWDataGridView1")
+        memswRows.CurrentCell = memswRows(2, 3)
+        Assert.Equal("10", memswRows.EditingControl.Text)
+        Assert.True(Member(Of MemswGrid)(form, "mMEMSW").LoadFromFile(source))
+        memswRows.CurrentCell = memswRows(2, 4)
+        Assert.Equal("25", memswRows(2, 3).Value)
+    End Sub
+
+    <Fact>
+    Public Sub SecondControllersAxesAreBoundToThePlan()
+        Dim grid = Plan, target = IO.Path.GetTempFileName()
+        Click(form, "mnuEditAdd")
+        Click(form, "DeviceCount3MenuItem")
+        PlanRows(9, 0).Value = "77"
+        Assert.True(grid.SaveToFile(target))
+        Assert.Equal("[Plan]" & vbCrLf & "1,,,,,,,,,77,,,,,,,,," & vbCrLf, IO.File.ReadAllText(target))
+    End Sub
+
+    <Fact>
     Public Sub GridRefusesCoordinatesOnACommandWithoutThem()
         Dim source = IO.Path.GetTempFileName()
         IO.File.WriteAllText(source, PlanText)
