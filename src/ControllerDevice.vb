@@ -830,8 +830,9 @@ Friend MustInherit Class ControllerDevice
     Public Function GetStepCount() As Integer Implements IPlanTable.GetStepCount
         Dim reply As String = Query(ProgramLineCommand)
         If reply Is Nothing Then Return -1
-        If CInt(reply) = -1 Then lastError = "[" & ProgramLineCommand & "] " & My.Resources.ResourceStrings.ProgramRunNg
-        Return CInt(reply)
+        Dim stepNo As Integer = CInt(reply)
+        If stepNo = -1 Then lastError = "[" & ProgramLineCommand & "] " & My.Resources.ResourceStrings.ProgramRunNg
+        Return stepNo
     End Function
 
     Public Sub Clear() Implements IPlanTable.Clear
