@@ -51,13 +51,7 @@ Public Class DeviceTests
 
     <Fact>
     Public Sub ModelChangeLetsGoOfThePort()
-        Using ctl As New StandIn()
-            ctl.Connect(form)
-            Dim port = CType(AppState.Device, ISerialSettings).Port
-            Assert.True(port.IsOpen)
-            Click(form, "Cp310MenuItem")
-            Assert.False(port.IsOpen)
-        End Using
+        AssertClickReleasesThePort("Cp310MenuItem")
     End Sub
 
     <Fact>
@@ -174,11 +168,18 @@ Public Class DeviceTests
 
     <Fact>
     Public Sub QuitReleasesThePort()
+        AssertClickReleasesThePort("mnuFileQuit")
+    End Sub
+
+    ''' <summary>
+    ''' Connects, then clicks the menu item: the port the device had open must be closed.
+    ''' </summary>
+    Private Sub AssertClickReleasesThePort(item As String)
         Using ctl As New StandIn()
             ctl.Connect(form)
             Dim port = CType(AppState.Device, ISerialSettings).Port
             Assert.True(port.IsOpen)
-            Click(form, "mnuFileQuit")
+            Click(form, item)
             Assert.False(port.IsOpen)
         End Using
     End Sub
