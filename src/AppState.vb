@@ -60,7 +60,7 @@ Friend Module AppState
         Dim formIndex As Integer
         With My.Application
             If .OpenForms.Count > 2 Then
-                For formIndex = .OpenForms.Count To 2 Step -1
+                For formIndex = .OpenForms.Count To 3 Step -1
                     ' Always closes the last entry, because the collection shrinks as forms close.
                     .OpenForms(.OpenForms.Count - 1).Close()
                 Next

@@ -123,8 +123,8 @@ Friend Class AxesSettingForm
         Dim Col As Integer = 0
         With Me.SettingsDataGridView
             setting.SetLabel(CStr(.Item(RowNo, 0).Value))
-            ' CDbl throws on text that is not a number. The exception reaches cmdSave_Click after
-            ' earlier axes have already been written.
+            ' CheckDataGridView has refused a resolution that is not a number before any axis is
+            ' written.
             setting.SetUnitSize(CDbl(.Item(RowNo, 1).Value))
             setting.TrySetText(CStr(.Item(RowNo, 2).Value))
 
@@ -160,6 +160,7 @@ Friend Class AxesSettingForm
             ' Or does not short-circuit, so every cell is validated and all errors are shown at
             ' once.
             Ret = Ret Or FormHelpers.ValidateGridCell(SettingsDataGridView, 0, RowNo, FormHelpers.ValidationRule.Required)
+            Ret = Ret Or FormHelpers.ValidateGridCell(SettingsDataGridView, 1, RowNo, FormHelpers.ValidationRule.Numeric)
             Ret = Ret Or FormHelpers.ValidateGridCell(SettingsDataGridView, 2, RowNo, FormHelpers.ValidationRule.Required)
             Ret = Ret Or FormHelpers.ValidateGridCell(SettingsDataGridView, 15, RowNo, FormHelpers.ValidationRule.MustSelect)
             '
@@ -410,11 +411,13 @@ Friend Class AxesSettingForm
     Private Sub frmAxesSetting_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
 
-            ' Yes runs the same checks and save as the save button. No closes without saving.
+            ' Yes runs the same checks and save as the save button, and the form stays open when
+            ' they fail. No closes without saving.
             If Me.blnDataChanged Then
                 Select Case MessageBox.Show(My.Resources.ResourceStrings.SystemSettingsIsDirty, My.Resources.ResourceStrings.DirtyDialogCaption, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                     Case System.Windows.Forms.DialogResult.Yes
                         cmdSave_Click(Me.cmdSave, New System.EventArgs)
+                        e.Cancel = Me.blnDataChanged
                     Case System.Windows.Forms.DialogResult.Cancel
                         e.Cancel = True
                 End Select

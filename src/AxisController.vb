@@ -142,10 +142,10 @@ Partial Friend Class AxisController
     End Function
 
     Public Sub SetJogSpeed(ByVal value As Double) Implements IPlanItem.SetJogSpeed
-        ' CBool is False only for 0, so a zero step is ignored. Unlike the other setters, this one
-        ' does not set isChanged.
+        ' CBool is False only for 0, so a zero step is ignored.
         If CBool(value) Then
             dbPulse1Distance = value
+            isChanged = True
         End If
     End Sub
 

@@ -87,6 +87,8 @@ Friend Class ConnectionSettingsForm
         Select Case MessageBox.Show(My.Resources.ResourceStrings.SystemSettingsIsDirty, My.Resources.ResourceStrings.DirtyDialogCaption, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
           Case DialogResult.Yes
             cmdSave_Click(cmdSave, New System.EventArgs)
+            ' A refused or failed save leaves the flag set, and the form stays open.
+            e.Cancel = ReocordChanged
           Case DialogResult.Cancel
             e.Cancel = True
         End Select

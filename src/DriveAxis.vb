@@ -109,6 +109,7 @@ Partial Friend Class DriveAxis
     Public Sub SetSpeed2(ByVal value As Double) Implements IPlanItem.SetJogSpeed
         If value <> 0 Then
             blockMoveSize = value
+            settingsChanged = True
         End If
     End Sub
 

@@ -134,6 +134,7 @@ Module ExcelHelper
                 If CType(ws, Excel._Worksheet).Name = sheeet_name Then
                     Return ws
                 End If
+                ReleaseComReference(ws)
             Next
 
             ' A missing sheet is added first and renamed afterwards. If the rename throws, Nothing
@@ -234,6 +235,8 @@ Module ExcelHelper
                 For i = 1 To t1_len
                     r1 = CType(ws.Cells(1, i), Excel.Range)
                     r1.Value() = strTitle1(i - 1)
+                    ReleaseComReference(r1)
+                    r1 = Nothing
                 Next
             End If
 
@@ -243,6 +246,8 @@ Module ExcelHelper
                     ' first group fills A1:C1 and the second fills D1:E1.
                     r1 = CType(ws.Cells(1, i + t1_len), Excel.Range)
                     r1.Value() = strTitle2(i - 1)
+                    ReleaseComReference(r1)
+                    r1 = Nothing
                 Next
             End If
 
@@ -274,18 +279,21 @@ Module ExcelHelper
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
                 End With
 
+                ReleaseComReference(bdr)
                 bdr = .Borders(Excel.XlBordersIndex.xlEdgeRight)
                 With bdr
                     .Weight = Excel.XlBorderWeight.xlThin
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
                 End With
 
+                ReleaseComReference(bdr)
                 bdr = .Borders(Excel.XlBordersIndex.xlEdgeTop)
                 With bdr
                     .Weight = Excel.XlBorderWeight.xlThin
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
                 End With
 
+                ReleaseComReference(bdr)
                 bdr = .Borders(Excel.XlBordersIndex.xlEdgeBottom)
                 With bdr
                     .Weight = Excel.XlBorderWeight.xlThin
@@ -296,6 +304,7 @@ Module ExcelHelper
             Dim app As Excel.Application = ws.Application
             ' A CutCopyMode of 0 clears any copy marquee Excel is showing.
             app.CutCopyMode = CType(0, Excel.XlCutCopyMode)
+            ReleaseComReference(app)
 
             Return True
 

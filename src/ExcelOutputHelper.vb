@@ -14,8 +14,8 @@ Class ExcelOutputHelper
     ' =============================================================
     Public ReadOnly Property LastError() As String
         Get
-            ' Set by the catch blocks below and never cleared on success, so it can describe an
-            ' earlier call.
+            ' Set by the catch blocks below. Only WriteCoordinates clears it first, so after other
+            ' calls it can describe an earlier one.
             Return mFileName
         End Get
     End Property
@@ -44,11 +44,10 @@ Class ExcelOutputHelper
                 .FilterIndex = 1
                 .InitialDirectory = my_path
                 .CheckFileExists = True
-                .ShowDialog()
+                If .ShowDialog() <> DialogResult.OK Then Return ""
             End With
 
-            ' Only a non-empty name is remembered. The return value is whatever FileName holds,
-            ' whether or not the dialog was confirmed.
+            ' Only a non-empty name is remembered.
             If dlg.FileName IsNot Nothing Then
                 If dlg.FileName.Length > 0 Then
                     mLastFileName = dlg.FileName
@@ -118,6 +117,8 @@ Class ExcelOutputHelper
         Dim Range As Excel.Range = Nothing
         Dim rows As Excel.Range = Nothing
 
+        ' Cleared so that LastError tells of this write alone.
+        mFileName = ""
         Try
             excel_app = GetExcelApplication()
             If excel_app.Visible = False Then
@@ -140,6 +141,8 @@ Class ExcelOutputHelper
             For cnt As Integer = 1 To coord.Length - 1
                 cell_c = cell.Offset(0, cnt)
                 cell_c.Value() = coord(cnt)
+                ReleaseComReference(cell_c)
+                cell_c = Nothing
             Next
 
             ' Selecting the cell one row down makes the next call write under this set, e.g.

@@ -321,8 +321,8 @@ Module FormHelpers
 
     ''' <summary>
     ''' Returns 0 when the string has fewer than 順番 - 1 separators, ends in the separator, or the
-    ''' text after it is not numeric. With "10,20" and 順番 2, the separator is at position 3 and Mid
-    ''' from 4 gives 20.
+    ''' field is not numeric. With "10,20,30" and 順番 2, the separator is at position 3 and Mid
+    ''' from 4 up to the next separator gives 20; 順番 1 gives 10.
     ''' </summary>
     Public Function GetCsvValue(ByVal st As String, ByVal 順番 As Integer) As Double
         Dim col As Integer = 1, p As Integer = 0
@@ -334,8 +334,9 @@ Module FormHelpers
             If p > 0 Then col = p + 1
         Next
         Dim ary As String
-        If p > 0 AndAlso p < st.Length Then
-            ary = Mid(st, p + 1)
+        If (p > 0 OrElse 順番 = 1) AndAlso col <= st.Length Then
+            ary = Mid(st, col)
+            If InStr(ary, ListSeparator) > 0 Then ary = Left(ary, InStr(ary, ListSeparator) - 1)
             If IsNumeric(ary) Then
                 Return CDbl(ary)
             Else

@@ -511,12 +511,12 @@ Partial Friend Class MainForm
                 cmdDeviceConfig.Enabled = False
                 cmdAxesSetting.Enabled = False
                 cmdConnectTest.Enabled = False
-                cmdWriteToDevice.Enabled = True
-                cmdReadFromDevice.Enabled = True
+                cmdWriteToDevice.Enabled = False
+                cmdReadFromDevice.Enabled = False
                 cmdStartPlan.Enabled = True
                 cmdPause.Enabled = True
                 cmdRemote.Enabled = False
-                cmdTerminal.Enabled = True
+                cmdTerminal.Enabled = False
                 cmdInit.Enabled = False
                 chkPlanStep.Enabled = False
             Else
@@ -537,8 +537,8 @@ Partial Friend Class MainForm
             End If
         End If
         ' Plan number buttons and the storage target tabs are usable only on the plan tab while
-        ' online.
-        bPlan = bPlan And bOnline
+        ' online and no program runs.
+        bPlan = bPlan And bOnline And cmdStartPlan.Text <> PROGRAM_STOP_BUTTON_TEXT
         SetPlanNumberEnabled(bPlan)
         PlanTargetTabControl.Enabled = bPlan
         ' The edit menu works only on the program grid, so it follows the plan tab and not the
@@ -816,6 +816,8 @@ Partial Friend Class MainForm
             Else
                 planData = device.FormatItem(GetPlanNumber(), tempFile)
             End If
+            ' The text is read; the temp file is not needed any more.
+            My.Computer.FileSystem.DeleteFile(tempFile)
             ' The stop request is checked before the data, so a cancelled read never replaces the
             ' grid.
             If AppState.StopRequested Then
@@ -1079,13 +1081,13 @@ Partial Friend Class MainForm
             Else
                 MessageStatusLabel.Text = My.Resources.ResourceStrings.MemswInitializeNg & " " & device.ErrorMessage
             End If
-            ' Re-enables the buttons disabled above, based on the current state.
-            UpdateControls()
         Catch ex As Exception
             FormHelpers.ShowError(Me.Name & " InitMEMSW", ex)
             MessageStatusLabel.Text = My.Resources.ResourceStrings.MemswInitializeNg
         Finally
             Cursor.Current = Cursors.Default
+            ' Re-enables the buttons disabled above, based on the current state.
+            UpdateControls()
         End Try
     End Sub
 

@@ -133,6 +133,7 @@ Partial Friend Class MainForm2
                 End If
             Else
                 Call _excelHelper.WriteCoordinates(direction)
+                If _excelHelper.LastError.Length > 0 Then Call MsgBox(_excelHelper.LastError, MsgBoxStyle.Exclamation)
             End If
         Catch ex As Exception
             Call FormHelpers.ShowError(Name + " cmdOutputXYZ_Click", ex)

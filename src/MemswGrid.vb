@@ -234,6 +234,10 @@ Friend Class MemswGrid
         ' Clearing the rows first drops any cell values left from an earlier table before the grid
         ' is rebuilt.
         Try
+            ' With user-added rows allowed, the extra new row would count in RowCount and be
+            ' exported and saved as one more value; a grid that allows them also refuses a
+            ' RowCount of 0.
+            mGrid.AllowUserToAddRows = False
             '行をクリアする
             mGrid.RowCount = 0
 
@@ -242,9 +246,6 @@ Friend Class MemswGrid
 
             With mGrid
                 .AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedCellsExceptHeaders
-                ' With user-added rows allowed, the extra new row would count in RowCount and be
-                ' exported and saved as one more value.
-                .AllowUserToAddRows = False
                 .AllowUserToDeleteRows = False
                 .AllowUserToOrderColumns = False
 

@@ -420,7 +420,7 @@ Friend Class PlanData
         Try
             ' Split keeps empty fields, so "3,A,,,,,,," still yields 9 elements.
             Dim vals() As String = raw.Split(","c)
-            If vals.Length >= 8 Then 'データは８列からある
+            If vals.Length >= 9 Then 'データは８列からある
                 ' A non-numeric first field makes CInt throw before anything is assigned, so the
                 ' record stays unchanged and False is returned.
                 mNumber = CInt(vals(0))
@@ -437,14 +437,14 @@ Friend Class PlanData
 
                 ' The second and third groups are read only from longer lines. Otherwise they keep
                 ' their previous values, which are empty on a new PlanData.
-                If vals.Length >= 13 Then '列数13まで,計5列
+                If vals.Length >= 14 Then '列数13まで,計5列
                     mX_2 = vals(9) '9以降はNo行に関わる可能性あり
                     mY_2 = vals(10)
                     mZ_2 = vals(11)
                     mR_2 = vals(12)
                     mOUT_2 = vals(13)
 
-                    If vals.Length >= 18 Then '列数18まで,計5列
+                    If vals.Length >= 19 Then '列数18まで,計5列
                         mX_3 = vals(14)
                         mY_3 = vals(15)
                         mZ_3 = vals(16)
@@ -455,8 +455,8 @@ Friend Class PlanData
                 Return True
             End If
 
-            ' Lines with fewer than 8 fields, an empty line included, fail here, and the raw text
-            ' is kept in LastError.
+            ' Lines with fewer than 9 fields (the number and 8 data fields), an empty line included,
+            ' fail here, and the raw text is kept in LastError.
             mLastError = "[CPlanData_setData] 8列に満たないデータです。 " & raw
             Return False
 

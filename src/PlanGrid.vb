@@ -1634,7 +1634,8 @@ Friend Class PlanGrid
                         coordinatOut += 4
                     End If
 
-                    If coordinatOut = 0 Then
+                    ' A center letter on an axis that does not move is an error.
+                    If (crd_cnt And Not coordinatOut) <> 0 Then
                         If crd_cnt > 0 Then
                             outValue = 5
                             lineErrorMsg = My.Resources.ResourceStrings.PlanGridArcCenterDriveAxisError

@@ -114,7 +114,7 @@ Friend Class PlanTranslator
                 Return True '値なしにして終了
             End If
 
-            mLines = plan.Split(LINE_SPLIT_CHAR) '行単位で分割
+            mLines = plan.Split(New String() {LINE_SPLIT_CHAR}, StringSplitOptions.None) '行単位で分割
             mRowCount = mLines.Length '行数は行単位数の格納数
 
             '内容なし配列なら中止

@@ -16,7 +16,7 @@ Partial Friend Class ProgramFileConfirmForm
 
     ''' <summary>
     ''' Shows the CSV open dialog on the given instance and returns its file name, or an empty
-    ''' string if anything throws.
+    ''' string if it is cancelled or anything throws.
     ''' </summary>
     Private Function GetFileName(ByVal cmn As System.Windows.Forms.OpenFileDialog) As String
         Try
@@ -33,7 +33,7 @@ Partial Friend Class ProgramFileConfirmForm
                 .CheckFileExists = True
 
                 'ダイアログボックスの表示
-                .ShowDialog()
+                If .ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Return ""
 
             End With
             GetFileName = cmn.FileName

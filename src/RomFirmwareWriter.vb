@@ -99,7 +99,7 @@ Friend Class RomFirmwareWriter
         Application.DoEvents()
       Next
       'データ送信中止の場合
-      If AppState.StopRequested = True AndAlso DataIdx < UBound(Data) Then
+      If AppState.StopRequested = True AndAlso DataIdx <= UBound(Data) Then
         m_CommForm.StatusLabel.Text = My.Resources.ResourceStrings.StcMsgSendCancel & vbNewLine & vbNewLine & My.Resources.ResourceStrings.StcMsgReboot
         m_CommForm.CancelButton.Text = "閉じる"
         RemoveHandler m_Serial.DataReceived, AddressOf OnCommReceive
@@ -135,9 +135,10 @@ Friend Class RomFirmwareWriter
       '受信データ判定
       If InStr(m_Message, "OK") > 0 Then
         RemoveHandler m_Serial.DataReceived, AddressOf OnCommReceive
-        m_CommForm.StatusLabel.Text = "ファームウエアを更新しました。" & vbNewLine & vbNewLine &
-                                       "コントローラを再起動し、接続テスト後に『パラメータの初期化』を行ってください。"
         IsUpdated = True
+        ' This runs on the serial port's thread, so the label is set on the window's own thread.
+        m_CommForm.BeginInvoke(Sub() m_CommForm.StatusLabel.Text = "ファームウエアを更新しました。" & vbNewLine & vbNewLine &
+                                       "コントローラを再起動し、接続テスト後に『パラメータの初期化』を行ってください。")
       End If
     Catch ex As Exception
       m_ErrMsg = "[CCP310WaitROMCOMP_OnCommReceive] " & ex.Message

@@ -527,8 +527,8 @@ Partial Friend Class StageSelectionForm
         '入力チェック
         Dim slis As New List(Of String)
         ' Or is used, not OrElse, so every check runs even after one has failed. The literal rows
-        ' 0 to 8 and 11 equal cDG_ROW_STAGE_NAME to cDG_ROW_4TH_SPEED and
-        ' cDG_ROW_ORIGIN_DIRECTION, and must follow any renumbering.
+        ' 0 to 11 equal cDG_ROW_STAGE_NAME to cDG_ROW_ORIGIN_DIRECTION, and must follow any
+        ' renumbering.
         For cidx As Int32 = 1 To mnAxesCount
             '項目チェック
 
@@ -541,6 +541,8 @@ Partial Friend Class StageSelectionForm
             bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 6, cidx, FormHelpers.ValidationRule.Numeric)
             bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 7, cidx, FormHelpers.ValidationRule.Numeric)
             bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 8, cidx, FormHelpers.ValidationRule.Numeric)
+            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 9, cidx, FormHelpers.ValidationRule.Numeric)
+            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 10, cidx, FormHelpers.ValidationRule.Numeric)
             bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 11, cidx, FormHelpers.ValidationRule.Required)
         Next
 

@@ -153,11 +153,10 @@ Friend Class TerminalForm
     Private Sub frmTerminal_FormClosed(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Try
             If m_CP700Obj Is Nothing = False Then
-                ' Stops the port writing into a closed window.
-                If m_CP700Obj.Status = IWindowHost.ProcessState.Running Then
-                    'このフォームが閉じればシリアルポートからの受信も停止する
-                    COM_Close(m_CP700Obj)
-                End If
+                ' Stops the port writing into a closed window, also when the port was closed while
+                ' the window was open.
+                'このフォームが閉じればシリアルポートからの受信も停止する
+                COM_Close(m_CP700Obj)
             End If
 
             'フォームサイズを記録

@@ -36,16 +36,18 @@ Public Class DialogTests
                                                  Pick(grid, guestAxis, "Linear 100mm (Lead 2)")
                                              Next
                                              grid(1, 1).Value = "fast"
+                                             grid(2, 9).Value = "far"
                                              Click(f, "cmdSave")
-                                             refused = If(f.DialogResult = DialogResult.None, grid(1, 1).ErrorText, Nothing)
+                                             refused = If(f.DialogResult = DialogResult.None, grid(1, 1).ErrorText & "|" & grid(2, 9).ErrorText, Nothing)
                                              grid(1, 1).Value = "12"
+                                             grid(2, 9).Value = "0"
                                              Using AnswerInside(Of Form)()
                                                  Click(f, "cmdSave")
                                              End Using
                                          End Sub)
         Click(form, "mnuDeviceAutoConfig")
         menu.HideDropDown()
-        Assert.Equal(Res.InputErrorNumeric, refused)
+        Assert.Equal(Res.InputErrorNumeric & "|" & Res.InputErrorNumeric, refused)
         Assert.Empty(Ui.Messages)
         Dim values = StandIn.Ask("MR:").Split(","c)
         Assert.Equal({"12", "1", "POS", "20", "2", "NEG"}, {values(3), values(6), values(12), values(24), values(27), values(33)})
@@ -71,8 +73,9 @@ Public Class DialogTests
 
     ''' <summary>
     ''' Answers the windows of type T that open while another window is being answered, until
-    ''' disposed; without act, message boxes, whose text goes to Ui.Messages. The watcher's timer
-    ''' does not tick inside its own answer, so this has a timer of its own.
+    ''' disposed; without act, message boxes, whose text goes to Ui.Messages and which are answered
+    ''' with Ui.Reply. The watcher's timer does not tick inside its own answer, so this has a timer
+    ''' of its own.
     ''' </summary>
     Friend Shared Function AnswerInside(Of T As Form)(Optional act As Action(Of T) = Nothing) As IDisposable
         Dim inner As New Timer With {.Interval = 50}
@@ -82,6 +85,8 @@ Public Class DialogTests
                                            act(f)
                                        ElseIf f.GetType().Name = "MessageBoxForm" Then
                                            Ui.Messages.Add(Member(Of String)(f, "msgbox_text"))
+                                           f.DialogResult = Ui.Reply
+                                           Continue For
                                        Else
                                            Continue For
                                        End If

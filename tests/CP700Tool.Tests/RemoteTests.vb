@@ -45,6 +45,16 @@ Public Class RemoteTests
     End Sub
 
     <Fact>
+    Public Sub QuitClosesTheWindowsOpenedBeyondTwo()
+        ctl.Connect(form)
+        For i = 1 To 3
+            Click(form, "cmdRemote")
+        Next
+        Click(form, "mnuFileQuit")
+        Assert.Equal(2, Application.OpenForms.Count)
+    End Sub
+
+    <Fact>
     Public Sub JogsMovesStopsHomesAndSetsTheOrigin()
         ctl.Connect(form)
         Dim remote = OpenRemote()
@@ -150,8 +160,17 @@ Public Class RemoteTests
                                           Dim grid = Member(Of DataGridView)(f, "SettingsDataGridView")
                                           shown = String.Join(",", {0, 1, 2, 15}.Select(Function(r) grid(2, r).Value))
                                           grid(2, 0).Value = ""
+                                          grid(3, 1).Value = "fine"
                                           Click(f, "cmdSave")
-                                          refused = If(f.DialogResult = DialogResult.None, grid(2, 0).ErrorText, Nothing)
+                                          refused = If(f.DialogResult = DialogResult.None, grid(2, 0).ErrorText & "|" & grid(3, 1).ErrorText, Nothing)
+                                          ' Closing and answering Yes to saving runs the same checks.
+                                          Ui.Reply = DialogResult.Yes
+                                          Using DialogTests.AnswerInside(Of Form)()
+                                              f.Close()
+                                          End Using
+                                          Ui.Reply = DialogResult.Cancel
+                                          If Not f.Visible Then refused = Nothing
+                                          grid(3, 1).Value = "0.0002"
                                           grid(2, 0).Value = "Stage"
                                           grid(3, 15).Value = Res.StcDirReverse
                                           Using DialogTests.AnswerInside(Of UnitSelectForm)(Sub(u)
@@ -164,7 +183,7 @@ Public Class RemoteTests
                                       End Sub)
         Click(form, "cmdAxesSetting")
         Assert.Equal("X,0.0002,mm," & Res.StcDirNormal, shown)
-        Assert.Equal(Res.InputErrorBlank, refused)
+        Assert.Equal(Res.InputErrorBlank & "|" & Res.InputErrorNumeric, refused)
         Dim axes = CType(AppState.Device, IPlanTable)
         Assert.Equal({"Stage", "5", "μm", "False", "True"}, {axes(1).Label, CStr(axes(1).GetUnitSize()), axes(1).GetUnitText(), CStr(axes(1).GetReversed()), CStr(axes(2).GetReversed())})
         Click(form, "mnuFileQuit")
@@ -205,6 +224,12 @@ Public Class RemoteTests
         Dim plan = Member(Of DataGridView)(form, "PlanDataGridView")
         Assert.Equal({"1", "-0.5", "0.25"}, {plan(2, 0).Value, plan(3, 0).Value, plan(4, 0).Value})
         Assert.Empty(Ui.Messages)
+        ' Open book, with the dialog cancelled after an earlier pick: nothing is opened.
+        remote.ExcelOpenDialog.FileName = picked
+        Ui.Answer(Of Form)(Sub(d)
+                           End Sub)
+        Click(remote, "ClickButton6")
+        Assert.True(Member(Of RadioButton)(remote, "ModeRadioButton2").Checked)
         For Each file In {book, picked, picked & ".cells.txt"}
             IO.File.Delete(file)
         Next

@@ -1,3 +1,5 @@
+Imports Res = CP700Tool.My.Resources.ResourceStrings
+
 ''' <summary>
 ''' Start, files, the plan grid's edit menu, the controller count and quit (no controller needed).
 ''' </summary>
@@ -140,6 +142,18 @@ Public Class StartTests
         PlanRows.CurrentCell = PlanRows(2, 1)
         Assert.True(PlanRows.IsCurrentCellInEditMode)
         PlanRows.EndEdit()
+    End Sub
+
+    <Fact>
+    Public Sub LeavingThePlanStopsAtAnArcCenteredOnAnAxisThatDoesNotMove()
+        Dim source = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(source, "[Plan]" & vbCrLf & "1,G02,10,20,,I5J5,,," & vbCrLf & "2,G03,10,20,,K5,,," & vbCrLf)
+        Plan.LoadFromFile(source)
+        Dim tabs = Member(Of TabControl)(form, "EditTabControl")
+        tabs.SelectedTab = Member(Of TabPage)(form, "ParamTabPage")
+        Assert.Equal({Res.PlanGridArcCenterDriveAxisError}, Ui.Messages)
+        Assert.Same(Member(Of TabPage)(form, "PlanTabPage"), tabs.SelectedTab)
+        Assert.Equal(1, PlanRows.CurrentCell.RowIndex)
     End Sub
 
     <Fact>
