@@ -70,11 +70,7 @@ Public Class DeviceTests
                     stayedOpen = f.Visible
                     refused = Member(Of ErrorProvider)(f, "InputErrorProvider").GetError(Member(Of TextBox)(f, "txtStopTimeOut"))
                     ' Closing and answering Yes to saving runs the same check.
-                    Ui.Reply = DialogResult.Yes
-                    Using DialogTests.AnswerInside(Of Form)()
-                        f.Close()
-                    End Using
-                    Ui.Reply = DialogResult.Cancel
+                    DialogTests.CloseAnsweringYes(f)
                     stayedOpen = stayedOpen And f.Visible
                     Member(Of TextBox)(f, "txtStopTimeOut").Text = "9"
                     Member(Of Button)(f, "cmdSave").PerformClick()

@@ -98,6 +98,17 @@ Public Class DialogTests
     End Function
 
     ''' <summary>
+    ''' Closes a dialog as its close box does, answering Yes when it asks to save its changes.
+    ''' </summary>
+    Friend Shared Sub CloseAnsweringYes(dialog As Form)
+        Ui.Reply = DialogResult.Yes
+        Using AnswerInside(Of Form)()
+            dialog.Close()
+        End Using
+        Ui.Reply = DialogResult.Cancel
+    End Sub
+
+    ''' <summary>
     ''' Picks a stage in an axis's combo cell and leaves the cell, as a user does.
     ''' </summary>
     Private Shared Sub Pick(grid As DataGridView, axis As Integer, stage As String)

@@ -164,11 +164,7 @@ Public Class RemoteTests
                                           Click(f, "cmdSave")
                                           refused = If(f.DialogResult = DialogResult.None, grid(2, 0).ErrorText & "|" & grid(3, 1).ErrorText, Nothing)
                                           ' Closing and answering Yes to saving runs the same checks.
-                                          Ui.Reply = DialogResult.Yes
-                                          Using DialogTests.AnswerInside(Of Form)()
-                                              f.Close()
-                                          End Using
-                                          Ui.Reply = DialogResult.Cancel
+                                          DialogTests.CloseAnsweringYes(f)
                                           If Not f.Visible Then refused = Nothing
                                           grid(3, 1).Value = "0.0002"
                                           grid(2, 0).Value = "Stage"
