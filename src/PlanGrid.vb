@@ -1636,12 +1636,10 @@ Friend Class PlanGrid
 
                     ' A center letter on an axis that does not move is an error.
                     If (crd_cnt And Not coordinatOut) <> 0 Then
-                        If crd_cnt > 0 Then
-                            outValue = 5
-                            lineErrorMsg = My.Resources.ResourceStrings.PlanGridArcCenterDriveAxisError
-                            Return True
+                        outValue = 5
+                        lineErrorMsg = My.Resources.ResourceStrings.PlanGridArcCenterDriveAxisError
+                        Return True
 
-                        End If
                     End If
 
                 End If
