@@ -197,7 +197,7 @@ Friend Module AppState
             WriteLine(fileNumber, DirectionButtonBackKey, backwardDirections(1))
             WriteLine(fileNumber, DirectionButtonBackKey, backwardDirections(2))
             WriteLine(fileNumber, ProtocolHelper.DeviceTag, Device.DeviceName)
-            If Not Device.CanClose(fileNumber) Then
+            If Not Device.SaveDeviceSettings(fileNumber) Then
                 Return AlwaysFalse
             End If
 

@@ -73,7 +73,7 @@ Friend Class AxesSettingForm
 
     Private Sub CalculatePulseQuantethyDriveItems(ByVal pulse As String)
         Try
-            Dim List As List(Of Double) = AxesSetting.GetAllValues()
+            Dim List As List(Of Double) = AxesSetting.GetDistancesPerPulse()
             ' Unless there is exactly one value per axis, the table's error is shown on the button
             ' and no cell changes.
             If List.Count <> Me.axisCount Then

@@ -295,7 +295,7 @@ Partial Friend Class AxisController
     End Function
 
     Public Function IsValid() As Boolean Implements IPlanItem.IsValid
-        Return rDeviceInfo.IsLoaded()
+        Return rDeviceInfo.IsBusy()
     End Function
 
 
@@ -385,13 +385,13 @@ Partial Friend Class AxisController
             rDeviceInfo.SendCommand(stCommand)
 
             ' With isTerminate the call returns True right after sending. Otherwise the result is
-            ' whatever rDeviceInfo.Validate(0, 0) reports.
+            ' whatever rDeviceInfo.WaitUntilStopped(0, 0) reports.
             If isTerminate Then
                 isResult = True
                 Return isResult
             End If
 
-            isResult = rDeviceInfo.Validate(0, 0)
+            isResult = rDeviceInfo.WaitUntilStopped(0, 0)
         Catch ex As Exception
             ostErrorMessage = "[CCP310J_DriveStop] " & ex.Message
             isResult = False
@@ -555,12 +555,12 @@ Partial Friend Class AxisController
             rDeviceInfo.SendCommand(iStringD)
 
             ' With sstep the method returns True as soon as both commands are sent. Otherwise the
-            ' result comes from rDeviceInfo.Validate(0, 0).
+            ' result comes from rDeviceInfo.WaitUntilStopped(0, 0).
             If sstep Then
                 isResult = True
                 Return isResult
             End If
-            isResult = rDeviceInfo.Validate(0, 0)
+            isResult = rDeviceInfo.WaitUntilStopped(0, 0)
         Catch ex As Exception
             ostErrorMessage = "[CCP310J_Move] " & ex.Message
             isResult = False
@@ -604,7 +604,7 @@ Partial Friend Class AxisController
                 isResult = True
                 Return isResult
             End If
-            isResult = rDeviceInfo.Validate(0, 0)
+            isResult = rDeviceInfo.WaitUntilStopped(0, 0)
         Catch ex As Exception
             ostErrorMessage = "[CCP310J_MoveA] " & ex.Message
             isResult = False
@@ -659,14 +659,14 @@ Partial Friend Class AxisController
             End If
 
             rDeviceInfo.SendCommand(stCommand)
-            ' The level becomes Origin as soon as the command is sent, whether or not Validate
+            ' The level becomes Origin as soon as the command is sent, whether or not WaitUntilStopped
             ' later succeeds.
             ibtSpeedLevel = IPlanItem.PlanItemMode.InitSpeed
             If sstep Then
                 isResult = True
                 Return isResult
             End If
-            isResult = rDeviceInfo.Validate(0, 0)
+            isResult = rDeviceInfo.WaitUntilStopped(0, 0)
         Catch ex As Exception
             ostErrorMessage = "[CCP310J_ReturnH] " & ex.Message
             isResult = False

@@ -124,13 +124,13 @@ Class AxisPanel
     Public Sub ReturnAllAxesHome()
         Try
             If (m_GroupAll Is Nothing) Then Exit Sub
-            ' IsLoaded is treated as busy here, the same test CheckBusy applies to the group.
-            If (m_GroupAll.IsLoaded()) Then Exit Sub
+            ' The same busy test as CheckBusy applies to the group.
+            If (m_GroupAll.IsBusy()) Then Exit Sub
             Cursor.Current = Cursors.WaitCursor
 
             m_AreaAxisIndex = 0
             m_WatchTimer.Enabled = True
-            If (m_GroupAll.Apply(True)) Then
+            If (m_GroupAll.ReturnAllAxesHome(True)) Then
                 If (Not m_WatchTimer.Enabled) Then
                     m_WatchTimer.Enabled = True
                 End If
@@ -241,7 +241,7 @@ Class AxisPanel
                 ' AreaAxisCount and the label count; with 4 group axes and 3 labels it holds 3.
                 Dim mountedPositions(length) As Double
                 Dim i As Integer
-                If (Me.m_GroupAll.ReadValues(mountedPositions)) Then
+                If (Me.m_GroupAll.ReadPositions(mountedPositions)) Then
                     For i = 0 To mountedPositions.Length - 1
                         Me.m_lblCurPositions(i).Text = mountedPositions(i).ToString
                     Next
@@ -254,7 +254,7 @@ Class AxisPanel
             End If
 
             If (Me.m_AreaAxiss.Length > Me.m_GroupAll.AxesCount) Then
-                ' Axes at or beyond the group's count are not covered by ReadValues and are read
+                ' Axes at or beyond the group's count are not covered by ReadPositions and are read
                 ' one by one.
                 For i As Integer = Me.m_GroupAll.AxesCount To Me.m_AreaAxiss.Length - 1
                     If (Me.m_AreaAxiss(i) IsNot Nothing AndAlso Me.m_AreaAxiss(i).Parent.MonitorAvailable) Then
@@ -280,7 +280,7 @@ Class AxisPanel
             Next
         Else
             ' A loaded group counts as busy, and the per-axis checks are then skipped.
-            If (m_GroupAll.IsLoaded()) Then
+            If (m_GroupAll.IsBusy()) Then
                 terminated = False
             Else
                 If (Me.m_AreaAxiss.Length > m_GroupAll.AxesCount) Then

@@ -5,7 +5,7 @@ Friend Class ConnectionSettingsForm
 
 	Private Sub Dspdate()
 		Dim MyObjCP700Device As IWindowHost = CType(objCP700Device, IWindowHost)
-		FormHelpers.SelectComboItem(cmbDeviceConnect, MyObjCP700Device.FilePath)
+		FormHelpers.SelectComboItem(cmbDeviceConnect, MyObjCP700Device.PortName)
 		txtTimeOut.Text = CStr(objCP700Device.TimeOut)
 		txtStopTimeOut.Text = CStr(objCP700Device.StopTimeOut)
 	End Sub
@@ -13,7 +13,7 @@ Friend Class ConnectionSettingsForm
 	Private Sub SetDate()
 		' The port prefix is stripped and the rest must be an integer, or CInt throws and neither
 		' timeout is written.
-		objCP700Device.IsIndexValid(CInt(cmbDeviceConnect.Text.Replace(ProtocolHelper.COM, "")))
+		objCP700Device.SetPortNumber(CInt(cmbDeviceConnect.Text.Replace(ProtocolHelper.COM, "")))
 		objCP700Device.TimeOut = CInt(txtTimeOut.Text)
 		objCP700Device.StopTimeOut = CInt(txtStopTimeOut.Text)
   End Sub
@@ -70,7 +70,7 @@ Friend Class ConnectionSettingsForm
       'サイズ
       Me.ClientSize = My.Settings.frmCP310ClientSize
 
-      ProtocolHelper.FillPortList(cmbDeviceConnect, CType(objCP700Device, IWindowHost).FilePath)
+      ProtocolHelper.FillPortList(cmbDeviceConnect, CType(objCP700Device, IWindowHost).PortName)
       Dspdate()
       ' Dspdate fires the change handlers, so the flag and the save button are reset after it; a
       ' freshly loaded form counts as unchanged.

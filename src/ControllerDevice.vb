@@ -167,7 +167,7 @@ Friend MustInherit Class ControllerDevice
         Return CInt(reply.Split(","c)(id - 1))
     End Function
 
-    Public Sub SetDeviceCount(ByVal count As Integer)
+    Public Sub SetGuestCount(ByVal count As Integer)
         guests.Clear()
         For unit As Integer = 1 To count
             guests.Add(CreateGuest(unit))
@@ -193,7 +193,7 @@ Friend MustInherit Class ControllerDevice
         End Get
     End Property
 
-    Public ReadOnly Property FilePath As String Implements IWindowHost.FilePath
+    Public ReadOnly Property PortName As String Implements IWindowHost.PortName
         Get
             Return ProtocolHelper.COM & Main.portNo
         End Get
@@ -203,7 +203,7 @@ Friend MustInherit Class ControllerDevice
         Get
             Dim m As ControllerDevice = Main
             If Not m.serial.IsOpen Then
-                m.serial.PortName = FilePath
+                m.serial.PortName = PortName
                 If Not SerialPortHelper.OpenPort(m.serial, m.baud, m.parityCode, m.dataBitCount, m.stopBitCount, m.handshakeMode) Then
                     lastError = SerialPortHelper.LastError
                 End If
@@ -218,20 +218,20 @@ Friend MustInherit Class ControllerDevice
         End Get
     End Property
 
-    Public ReadOnly Property Status As IWindowHost.ProcessState Implements IWindowHost.Status
+    Public ReadOnly Property PortState As IWindowHost.ProcessState Implements IWindowHost.PortState
         Get
             Return If(Main.serial.IsOpen, IWindowHost.ProcessState.Running, IWindowHost.ProcessState.Idle)
         End Get
     End Property
 
-    Public Function GetIndex() As Integer Implements IWindowHost.GetIndex
+    Public Function GetUnitNo() As Integer Implements IWindowHost.GetUnitNo
         Return unitNo
     End Function
 
     ''' <summary>
     ''' The terminal's send: the typed line goes out as a command and comes back with its reply.
     ''' </summary>
-    Public Function Translate(ByVal text As String) As String Implements IWindowHost.Translate
+    Public Function SendTerminalLine(ByVal text As String) As String Implements IWindowHost.SendTerminalLine
         Dim reply As String = Query(text)
         Return text & vbCrLf & If(reply, lastError) & vbCrLf
     End Function
@@ -240,7 +240,7 @@ Friend MustInherit Class ControllerDevice
         Return New ConnectionSettingsForm(Me)
     End Function
 
-    Public Function GetRemoteForm() As Form Implements IWindowHost.GetRemoteForm
+    Public Function CreateRemoteForm() As Form Implements IWindowHost.CreateRemoteForm
         Return New MainForm2(Me)
     End Function
 
@@ -253,7 +253,7 @@ Friend MustInherit Class ControllerDevice
     ''' Writes the connection settings, the guest count and every unit's axes into the open
     ''' settings file; LoadDeviceSettings reads them back in the same order.
     ''' </summary>
-    Public Function CanClose(ByVal fileNumber As Integer) As Boolean Implements IWindowHost.CanClose
+    Public Function SaveDeviceSettings(ByVal fileNumber As Integer) As Boolean Implements IWindowHost.SaveDeviceSettings
         Try
             WriteLine(fileNumber, ProtocolHelper.COMPortNo, portNo)
             WriteLine(fileNumber, ProtocolHelper.COMSpeed, baud)
@@ -305,10 +305,10 @@ Friend MustInherit Class ControllerDevice
                     Case AxisConstants.AxisStopTimeOutKey
                         waitTimeOut = CInt(value)
                     Case ProtocolHelper.DevUnitNo
-                        SetDeviceCount(CInt(value))
+                        SetGuestCount(CInt(value))
                     Case AxisConstants.AxisBeginMarker
                         ' Axes come unit by unit, three to a unit.
-                        Dim unit As ControllerDevice = GetSlice(axisIndex \ axes.Count)
+                        Dim unit As ControllerDevice = GetUnit(axisIndex \ axes.Count)
                         If Not LoadAxis(unit.axes(axisIndex Mod axes.Count), fileNumber) Then Return False
                         axisIndex += 1
                     Case ProtocolHelper.DeviceEndTag
@@ -368,7 +368,7 @@ Friend MustInherit Class ControllerDevice
     End Function
 
     Public Function IsReady() As Boolean Implements IWindowHost.IsReady
-        Return IsOnline AndAlso Not IsLoaded()
+        Return IsOnline AndAlso Not IsBusy()
     End Function
 
     Public Sub Refresh() Implements IWindowHost.Refresh
@@ -493,11 +493,11 @@ Friend MustInherit Class ControllerDevice
     ''' <summary>
     ''' Sets the COM port number; the port is opened again under the new name when next used.
     ''' </summary>
-    Public Function IsIndexValid(ByVal index As Integer) As Boolean Implements IPlanTable.IsIndexValid
-        If index < 1 Then Return False
+    Public Function SetPortNumber(ByVal portNo As Integer) As Boolean Implements IPlanTable.SetPortNumber
+        If portNo < 1 Then Return False
         With Main
             .Close()
-            .portNo = index
+            .portNo = portNo
         End With
         Return True
     End Function
@@ -506,7 +506,7 @@ Friend MustInherit Class ControllerDevice
     ''' The connection test: every unit must answer; an interlocked controller still counts as
     ''' connected.
     ''' </summary>
-    Public Function GetResult() As IPlanTable.ResultCode Implements IPlanTable.GetResult
+    Public Function TestConnection() As IPlanTable.ResultCode Implements IPlanTable.TestConnection
         Dim result As IPlanTable.ResultCode = GetStatus()
         For Each guest As ControllerDevice In guests
             If result = IPlanTable.ResultCode.Failed Then Exit For
@@ -535,14 +535,14 @@ Friend MustInherit Class ControllerDevice
     ''' True while the controller or one of its guests is busy: an axis moving, a program running or
     ''' firmware arriving.
     ''' </summary>
-    Public Function IsLoaded() As Boolean Implements IPlanTable.IsLoaded
-        Return IsOnline AndAlso (Query(StatusCommand) = BusyStatus OrElse guests.Exists(Function(guest) guest.IsLoaded()))
+    Public Function IsBusy() As Boolean Implements IPlanTable.IsBusy
+        Return IsOnline AndAlso (Query(StatusCommand) = BusyStatus OrElse guests.Exists(Function(guest) guest.IsBusy()))
     End Function
 
     ''' <summary>
     ''' Waits until the controller has finished moving, at most StopTimeOut seconds.
     ''' </summary>
-    Public Function Validate(Optional ByVal dataCount As Integer = 0, Optional ByVal fileCount As Integer = 0) As Boolean Implements IPlanTable.Validate
+    Public Function WaitUntilStopped(Optional ByVal dataCount As Integer = 0, Optional ByVal fileCount As Integer = 0) As Boolean Implements IPlanTable.WaitUntilStopped
         Dim deadline As Date = Now.AddSeconds(StopTimeOut)
         Do
             Dim reply As String = Query(StatusCommand)
@@ -557,7 +557,7 @@ Friend MustInherit Class ControllerDevice
         Loop
     End Function
 
-    Public Function ReadValues(ByVal positions() As Double) As Boolean Implements IPlanTable.ReadValues
+    Public Function ReadPositions(ByVal positions() As Double) As Boolean Implements IPlanTable.ReadPositions
         Try
             For i As Integer = 0 To Math.Min(positions.Length, AxesCount) - 1
                 positions(i) = Item(i + 1).GetScale()
@@ -569,16 +569,16 @@ Friend MustInherit Class ControllerDevice
         End Try
     End Function
 
-    Public Function ReadValues(ByRef first As Double, ByRef second As Double) As Boolean Implements IPlanTable.ReadValues
+    Public Function ReadPositions(ByRef first As Double, ByRef second As Double) As Boolean Implements IPlanTable.ReadPositions
         Dim positions(1) As Double
-        If Not ReadValues(positions) Then Return False
+        If Not ReadPositions(positions) Then Return False
         first = positions(0) : second = positions(1)
         Return True
     End Function
 
-    Public Function ReadValues(ByRef first As Double, ByRef second As Double, ByRef third As Double) As Boolean Implements IPlanTable.ReadValues
+    Public Function ReadPositions(ByRef first As Double, ByRef second As Double, ByRef third As Double) As Boolean Implements IPlanTable.ReadPositions
         Dim positions(2) As Double
-        If Not ReadValues(positions) Then Return False
+        If Not ReadPositions(positions) Then Return False
         first = positions(0) : second = positions(1) : third = positions(2)
         Return True
     End Function
@@ -586,7 +586,7 @@ Friend MustInherit Class ControllerDevice
     ''' <summary>
     ''' Homes every axis.
     ''' </summary>
-    Public Function Apply(Optional ByVal force As Boolean = False) As Boolean Implements IPlanTable.Apply
+    Public Function ReturnAllAxesHome(Optional ByVal force As Boolean = False) As Boolean Implements IPlanTable.ReturnAllAxesHome
         Return Enumerable.Range(1, AxesCount).All(Function(i) Item(i).Reset(force))
     End Function
 
@@ -598,23 +598,23 @@ Friend MustInherit Class ControllerDevice
         Return axes(0).SetFlag(True, Not force)
     End Function
 
-    Public Function GetSize() As Integer Implements IPlanTable.GetSize
+    Public Function GetGuestCount() As Integer Implements IPlanTable.GetGuestCount
         Return Main.guests.Count
     End Function
 
     ''' <summary>
     ''' 0 is the main unit, 1 and 2 the guests.
     ''' </summary>
-    Public Function GetSlice(ByVal index As Integer) As IPlanTable Implements IPlanTable.GetSlice
-        If index = 0 Then Return Main
-        Return Main.guests(index - 1)
+    Public Function GetUnit(ByVal unitNo As Integer) As IPlanTable Implements IPlanTable.GetUnit
+        If unitNo = 0 Then Return Main
+        Return Main.guests(unitNo - 1)
     End Function
 
-    Public Function GetSummary() As String Implements IPlanTable.GetSummary
+    Public Function GetFirmwareVersion() As String Implements IPlanTable.GetFirmwareVersion
         Return If(Query(VersionCommand), lastError)
     End Function
 
-    Public Function GetAllValues() As List(Of Double) Implements IPlanTable.GetAllValues
+    Public Function GetDistancesPerPulse() As List(Of Double) Implements IPlanTable.GetDistancesPerPulse
         ' Distance of one pulse for each axis, from the lead and the division in the parameters.
         Dim result As New List(Of Double)
         Try
@@ -635,21 +635,17 @@ Friend MustInherit Class ControllerDevice
         Return False
     End Function
 
-    Public Function IsBusy() As Boolean Implements IPlanTable.IsBusy
-        Return IsLoaded()
-    End Function
-
     Public Function IsLocked() As Boolean Implements IPlanTable.IsLocked
         Return GetStatus() = IPlanTable.ResultCode.Interlock
     End Function
 
     Public Function IsServoOn() As Boolean Implements IPlanTable.IsServoOn
         Dim servo As Boolean = False
-        Return TryRead(servo) AndAlso servo
+        Return TryGetServo(servo) AndAlso servo
     End Function
 
     Public Function IsStopped() As Boolean Implements IPlanTable.IsStopped
-        Return Not IsLoaded()
+        Return Not IsBusy()
     End Function
 
     Public Function GetRowCount() As Integer Implements IPlanTable.GetRowCount
@@ -672,7 +668,7 @@ Friend MustInherit Class ControllerDevice
 
     Public Function IsInRange(ByVal minimum As Double, ByVal maximum As Double) As Boolean Implements IPlanTable.IsInRange
         Dim positions(axes.Count - 1) As Double
-        Return ReadValues(positions) AndAlso Array.TrueForAll(positions, Function(p) p >= minimum AndAlso p <= maximum)
+        Return ReadPositions(positions) AndAlso Array.TrueForAll(positions, Function(p) p >= minimum AndAlso p <= maximum)
     End Function
 
     Public Function IsOutOfRange(ByVal minimum As Double, ByVal maximum As Double) As Boolean Implements IPlanTable.IsOutOfRange
@@ -694,7 +690,7 @@ Friend MustInherit Class ControllerDevice
     End Function
 
     Public Function Commit() As Boolean Implements IPlanTable.Commit
-        Return HasData()
+        Return WriteParameters()
     End Function
 
     Public Function SetFlagAt(ByVal value As Boolean, ByVal row As Integer, ByVal column As Integer) As Boolean Implements IPlanTable.SetFlagAt
@@ -740,7 +736,7 @@ Friend MustInherit Class ControllerDevice
     ''' <summary>
     ''' Reads the parameters of every unit from the controller.
     ''' </summary>
-    Public Function IsEmpty() As Boolean Implements IPlanTable.IsEmpty
+    Public Function ReadParameters() As Boolean Implements IPlanTable.ReadParameters
         loaded = ForEachUnit(Function(unit)
                                  Dim reply As String = unit.Query(ParamReadCommand)
                                  If reply Is Nothing Then Return False
@@ -758,76 +754,73 @@ Friend MustInherit Class ControllerDevice
     ''' <summary>
     ''' Writes the parameters of every unit to the controller.
     ''' </summary>
-    Public Function HasData() As Boolean Implements IPlanTable.HasData
+    Public Function WriteParameters() As Boolean Implements IPlanTable.WriteParameters
         Return ForEachUnit(Function(unit) unit.SendCommand(ParamWriteCommand & String.Join(",", unit.values)))
     End Function
 
     ''' <summary>
     ''' Returns every unit's parameters to the controller's defaults and reads them back.
     ''' </summary>
-    Public Function IsConnected() As Boolean Implements IPlanTable.IsConnected
-        Return ForEachUnit(Function(unit) unit.SendCommand(ParamInitCommand)) AndAlso IsEmpty()
+    Public Function InitializeParameters() As Boolean Implements IPlanTable.InitializeParameters
+        Return ForEachUnit(Function(unit) unit.SendCommand(ParamInitCommand)) AndAlso ReadParameters()
     End Function
 
-    Public Function HasChanges() As Boolean Implements IPlanTable.HasChanges
+    Public Function HasParameters() As Boolean Implements IPlanTable.HasParameters
         Return loaded
     End Function
 
-    Public Function IsHomed() As Boolean Implements IPlanTable.IsHomed
-        Return loaded
-    End Function
 #End Region
 
 #Region "IPlanTable プログラム"
-    Public Function GetLength(ByVal index As Integer) As Integer Implements IPlanTable.GetLength
+    Public Function GetProgramSizeLimit(ByVal planNo As Integer) As Integer Implements IPlanTable.GetProgramSizeLimit
         Return ProgramSizeLimit
     End Function
 
     ''' <summary>
     ''' Program numbers come as the main window counts them, 1 to 16 for the controller's 0 to F.
     ''' </summary>
-    Public Function SetItemName(ByVal index As Integer, ByVal name As String) As Boolean Implements IPlanTable.SetItemName
-        Return SendText(ProgramWriteCommand & Hex(index - 1), name, Nothing)
+    Public Function WriteProgram(ByVal planNo As Integer, ByVal text As String) As Boolean Implements IPlanTable.WriteProgram
+        Return SendText(ProgramWriteCommand & Hex(planNo - 1), text, Nothing)
     End Function
 
-    Public Function GetItemText(ByVal index As Integer) As String Implements IPlanTable.GetItemText
-        Return If(Query(ProgramReadCommand & Hex(index - 1), TextEnd, True), "")
+    Public Function ReadProgram(ByVal planNo As Integer) As String Implements IPlanTable.ReadProgram
+        Return If(Query(ProgramReadCommand & Hex(planNo - 1), TextEnd, True), "")
     End Function
 
     ''' <summary>
     ''' Reads a program from external storage and keeps a copy in the given file.
     ''' </summary>
-    Public Function FormatItem(ByVal index As Integer, ByVal format As String) As String Implements IPlanTable.FormatItem
-        Dim text As String = If(Query(ProgramReadCommand & Hex(index - 1) & ExternalFlag, TextEnd, True), "")
-        If text.Length > 0 Then My.Computer.FileSystem.WriteAllText(format, AppState.PlanMarker & vbCrLf & text, False)
+    Public Function ReadExternalProgram(ByVal planNo As Integer, ByVal copyPath As String) As String Implements IPlanTable.ReadExternalProgram
+        Dim text As String = If(Query(ProgramReadCommand & Hex(planNo - 1) & ExternalFlag, TextEnd, True), "")
+        If text.Length > 0 Then My.Computer.FileSystem.WriteAllText(copyPath, AppState.PlanMarker & vbCrLf & text, False)
         Return text
     End Function
 
-    Public Function SetFlags(ByVal index As Integer, ByVal first As Boolean, ByVal second As Boolean) As Boolean Implements IPlanTable.SetFlags
-        Return SendCommand(ProgramRunCommand & Hex(index - 1) & If(first, ExternalFlag, "") & If(second, StepFlag, ""))
+    Public Function StartProgram(ByVal planNo As Integer, ByVal external As Boolean, ByVal stepMode As Boolean) As Boolean Implements IPlanTable.StartProgram
+        Return SendCommand(ProgramRunCommand & Hex(planNo - 1) & If(external, ExternalFlag, "") & If(stepMode, StepFlag, ""))
     End Function
 
     Public Function StopProgram() As Boolean Implements IPlanTable.StopProgram
         Return SendCommand(ProgramStopCommand)
     End Function
 
-    Public Function IsDone() As Boolean Implements IPlanTable.IsDone
+    Public Function PauseProgram() As Boolean Implements IPlanTable.PauseProgram
         Return SendCommand(ProgramPauseCommand)
     End Function
 
-    Public Function IsAvailable() As Boolean Implements IPlanTable.IsAvailable
+    Public Function ResumeProgram() As Boolean Implements IPlanTable.ResumeProgram
         Return SendCommand(ProgramResumeCommand)
     End Function
 
-    Public Function IsRunning() As Boolean Implements IPlanTable.IsRunning
+    Public Function StepProgram() As Boolean Implements IPlanTable.StepProgram
         Return SendCommand(ProgramNextCommand)
     End Function
 
     ''' <summary>
-    ''' The line now running, NotSelectedValue once the program has ended, -1 when it can't be read or
+    ''' The line now running, ProgramEndedLine once the program has ended, -1 when it can't be read or
     ''' the controller reports a line it could not run; ErrorMessage then says why.
     ''' </summary>
-    Public Function GetStepCount() As Integer Implements IPlanTable.GetStepCount
+    Public Function GetRunningLine() As Integer Implements IPlanTable.GetRunningLine
         Dim reply As String = Query(ProgramLineCommand)
         If reply Is Nothing Then Return -1
         Dim stepNo As Integer = CInt(reply)
@@ -835,7 +828,7 @@ Friend MustInherit Class ControllerDevice
         Return stepNo
     End Function
 
-    Public Sub Clear() Implements IPlanTable.Clear
+    Public Sub DiscardBuffers() Implements IPlanTable.DiscardBuffers
         If IsPortOpen Then SerialPortHelper.DiscardBuffers(Main.serial)
     End Sub
 
@@ -843,10 +836,10 @@ Friend MustInherit Class ControllerDevice
     ''' Runs a program file of any size: the parts that PlanFile cuts go in turn to program holders
     ''' 0 and 1, each run to its end before the next, until the file is done or Cancel is pressed.
     ''' </summary>
-    Public Function TryAdd(ByVal name As String) As Boolean Implements IPlanTable.TryAdd
+    Public Function RunProgramFile(ByVal fileName As String) As Boolean Implements IPlanTable.RunProgramFile
         Dim progress As New ExecutionProgressForm
         Try
-            Dim parts() As String = PlanFile.CutPlanFile(name, GetLength(0))
+            Dim parts() As String = PlanFile.CutPlanFile(fileName, GetProgramSizeLimit(0))
             progress.Show(AppState.OwnerForm)
             progress.StatusProgressBar.Maximum = parts.Length
             For i As Integer = 0 To parts.Length - 1
@@ -856,13 +849,13 @@ Friend MustInherit Class ControllerDevice
                     Return False
                 End If
                 progress.StatusLabel.Text = String.Format("{0} / {1}", i + 1, parts.Length)
-                If Not SendText(ProgramWriteCommand & Hex(i Mod 2), text, progress) OrElse Not SetFlags(i Mod 2 + 1, False, False) Then Return False
+                If Not SendText(ProgramWriteCommand & Hex(i Mod 2), text, progress) OrElse Not StartProgram(i Mod 2 + 1, False, False) Then Return False
                 Do
                     Application.DoEvents()
                     If AppState.StopRequested Then Return StopProgram()
                     Threading.Thread.Sleep(100)
-                    Dim stepNo As Integer = GetStepCount()
-                    If stepNo = ProtocolHelper.NotSelectedValue Then Exit Do
+                    Dim stepNo As Integer = GetRunningLine()
+                    If stepNo = ProtocolHelper.ProgramEndedLine Then Exit Do
                     If stepNo < 0 Then Return False
                 Loop
                 progress.StatusProgressBar.Value = i + 1
@@ -876,32 +869,32 @@ Friend MustInherit Class ControllerDevice
         End Try
     End Function
 
-    Public Function TryRead(ByRef value As Boolean) As Boolean Implements IPlanTable.TryRead
+    Public Function TryGetServo(ByRef servoOn As Boolean) As Boolean Implements IPlanTable.TryGetServo
         Dim reply As String = Query(ServoCommand)
-        value = reply = "1"
+        servoOn = reply = "1"
         Return reply IsNot Nothing
     End Function
 
-    Public Function SetVisible(ByVal visible As Boolean) As Boolean Implements IPlanTable.SetVisible
-        Return SendCommand(ServoCommand & If(visible, "1", "0"))
+    Public Function SetServo(ByVal servoOn As Boolean) As Boolean Implements IPlanTable.SetServo
+        Return SendCommand(ServoCommand & If(servoOn, "1", "0"))
     End Function
 
-    Public Function TryGetFlag(ByRef value As Boolean) As Boolean Implements IPlanTable.TryGetFlag
+    Public Function TryGetInterpolation(ByRef interpolation As Boolean) As Boolean Implements IPlanTable.TryGetInterpolation
         Dim reply As String = Query(InterpolationCommand)
-        value = reply = "1"
+        interpolation = reply = "1"
         Return reply IsNot Nothing
     End Function
 
-    Public Function SetAutoMode(ByVal autoMode As Boolean) As Boolean Implements IPlanTable.SetAutoMode
-        Return SendCommand(InterpolationCommand & If(autoMode, "1", "0"))
+    Public Function SetInterpolation(ByVal interpolation As Boolean) As Boolean Implements IPlanTable.SetInterpolation
+        Return SendCommand(InterpolationCommand & If(interpolation, "1", "0"))
     End Function
 
     ''' <summary>
     ''' Writes a firmware file to the controller.
     ''' </summary>
-    Public Function HasName(ByVal name As String) As Boolean Implements IPlanTable.HasName
+    Public Function UpdateFirmware(ByVal fileName As String) As Boolean Implements IPlanTable.UpdateFirmware
         Try
-            Return WriteFirmware(name)
+            Return WriteFirmware(fileName)
         Catch ex As Exception
             lastError = ex.Message
             Return False

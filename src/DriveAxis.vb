@@ -224,7 +224,7 @@ Partial Friend Class DriveAxis
 
 
     Public Function IsValid() As Boolean Implements IPlanItem.IsValid
-        Return device.IsLoaded()
+        Return device.IsBusy()
     End Function
 
     Public Sub SetPosition(ByVal acc As Integer, ByVal strV As Integer, ByVal fstV As Integer) Implements IPlanItem.SetPosition
@@ -287,7 +287,7 @@ Partial Friend Class DriveAxis
 
             If noCheck = True Then Return True
 
-            Return device.Validate(0, 0)
+            Return device.WaitUntilStopped(0, 0)
 
         Catch ex As Exception
             lastError = "[CCP700J_DriveStop] " & ex.Message
@@ -408,7 +408,7 @@ Partial Friend Class DriveAxis
 
 
     ''' <summary>
-    ''' Same commands as DriveStart. Unless noCheck is set, the result comes from device.Validate(0, 0)
+    ''' Same commands as DriveStart. Unless noCheck is set, the result comes from device.WaitUntilStopped(0, 0)
     ''' rather than from sending the command.
     ''' </summary>
     Public Function SetActive(ByVal [step] As Integer, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.SetActive
@@ -434,7 +434,7 @@ Partial Friend Class DriveAxis
 
             If noCheck = True Then Return True
 
-            Return device.Validate(0, 0)
+            Return device.WaitUntilStopped(0, 0)
 
         Catch ex As Exception
             lastError = "[CCP700J_Move] " & ex.Message
@@ -471,7 +471,7 @@ Partial Friend Class DriveAxis
 
             If noCheck = True Then Return True
 
-            Return device.Validate(0, 0)
+            Return device.WaitUntilStopped(0, 0)
         Catch ex As Exception
             lastError = "[CCP700J_MoveA] " & ex.Message
             Return False
@@ -521,7 +521,7 @@ Partial Friend Class DriveAxis
 
             If noCheck = True Then Return True
 
-            Return device.Validate(0, 0)
+            Return device.WaitUntilStopped(0, 0)
 
         Catch ex As Exception
             lastError = "[CCP700J_ReturnH] " & ex.Message

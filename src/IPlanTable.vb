@@ -32,25 +32,25 @@ Friend Interface IPlanTable
 
     Function StopProgram() As Boolean
 
-    Function IsLoaded() As Boolean
+    Function IsBusy() As Boolean
 
     Function GetStatus() As ResultCode
 
-    Function Validate(Optional dataCount As Integer = 0, Optional fileCount As Integer = 0) As Boolean
+    Function WaitUntilStopped(Optional dataCount As Integer = 0, Optional fileCount As Integer = 0) As Boolean
 
-    Function IsIndexValid(index As Integer) As Boolean
+    Function SetPortNumber(portNo As Integer) As Boolean
 
-    Function GetResult() As ResultCode
+    Function TestConnection() As ResultCode
 
     Function GetRowCount() As Integer
 
     Function TryGetSize(ByRef rows As Integer, ByRef columns As Integer) As Boolean
 
-    Function ReadValues(ByRef first As Double, ByRef second As Double) As Boolean
+    Function ReadPositions(ByRef first As Double, ByRef second As Double) As Boolean
 
-    Function ReadValues(ByRef first As Double, ByRef second As Double, ByRef third As Double) As Boolean
+    Function ReadPositions(ByRef first As Double, ByRef second As Double, ByRef third As Double) As Boolean
 
-    Function ReadValues(values() As Double) As Boolean
+    Function ReadPositions(values() As Double) As Boolean
 
     Function SetSpan(start As Integer, count As Integer, Optional force As Boolean = False) As Boolean
 
@@ -66,7 +66,7 @@ Friend Interface IPlanTable
 
     Function SetEnabled(enabled As Boolean, Optional force As Boolean = False) As Boolean
 
-    Function Apply(Optional force As Boolean = False) As Boolean
+    Function ReturnAllAxesHome(Optional force As Boolean = False) As Boolean
 
     Function IsModified() As Boolean
 
@@ -74,7 +74,7 @@ Friend Interface IPlanTable
 
     Function SetFlagAt(value As Boolean, row As Integer, column As Integer) As Boolean
 
-    Function GetSummary() As String
+    Function GetFirmwareVersion() As String
 
     ''' <summary>
     ''' MemswGrid calls this with a 1-based row, the grid row + 1.
@@ -91,7 +91,7 @@ Friend Interface IPlanTable
     ''' </summary>
     Sub SetItemValue(row As Integer, value As String)
 
-    Function HasChanges() As Boolean
+    Function HasParameters() As Boolean
 
     ''' <summary>
     ''' MemswGrid writes entry r into grid row r, so the array must not be longer than the grid's
@@ -105,59 +105,55 @@ Friend Interface IPlanTable
     ''' </summary>
     Function BindGrid(grid As DataGridView, column As Integer) As Boolean
 
-    Function IsEmpty() As Boolean
-
-    Function IsBusy() As Boolean
+    Function ReadParameters() As Boolean
 
     Function IsLocked() As Boolean
 
-    Function IsHomed() As Boolean
-
     Function IsServoOn() As Boolean
 
-    Function GetAllValues() As List(Of Double)
+    Function GetDistancesPerPulse() As List(Of Double)
 
-    Function HasData() As Boolean
+    Function WriteParameters() As Boolean
 
-    Function IsConnected() As Boolean
+    Function InitializeParameters() As Boolean
 
-    Function HasName(name As String) As Boolean
+    Function UpdateFirmware(fileName As String) As Boolean
 
-    Function GetLength(index As Integer) As Integer
+    Function GetProgramSizeLimit(planNo As Integer) As Integer
 
-    Function SetItemName(index As Integer, name As String) As Boolean
+    Function WriteProgram(planNo As Integer, text As String) As Boolean
 
-    Function GetItemText(index As Integer) As String
+    Function ReadProgram(planNo As Integer) As String
 
-    Function FormatItem(index As Integer, format As String) As String
+    Function ReadExternalProgram(planNo As Integer, copyPath As String) As String
 
-    Function SetFlags(index As Integer, first As Boolean, second As Boolean) As Boolean
+    Function StartProgram(planNo As Integer, external As Boolean, stepMode As Boolean) As Boolean
 
-    Function IsRunning() As Boolean
+    Function StepProgram() As Boolean
 
     Function IsStopped() As Boolean
 
-    Function IsDone() As Boolean
+    Function PauseProgram() As Boolean
 
-    Function IsAvailable() As Boolean
+    Function ResumeProgram() As Boolean
 
-    Function GetStepCount() As Integer
+    Function GetRunningLine() As Integer
 
-    Sub Clear()
+    Sub DiscardBuffers()
 
-    Function TryAdd(name As String) As Boolean
+    Function RunProgramFile(fileName As String) As Boolean
 
-    Function TryRead(ByRef value As Boolean) As Boolean
+    Function TryGetServo(ByRef servoOn As Boolean) As Boolean
 
-    Function SetVisible(visible As Boolean) As Boolean
+    Function SetServo(servoOn As Boolean) As Boolean
 
-    Function TryGetFlag(ByRef value As Boolean) As Boolean
+    Function TryGetInterpolation(ByRef interpolation As Boolean) As Boolean
 
-    Function SetAutoMode(autoMode As Boolean) As Boolean
+    Function SetInterpolation(interpolation As Boolean) As Boolean
 
-    Function GetSize() As Integer
+    Function GetGuestCount() As Integer
 
-    Function GetSlice(index As Integer) As IPlanTable
+    Function GetUnit(unitNo As Integer) As IPlanTable
 
     ''' <summary>
     ''' The negative values are the failure codes; None is 0, the value of an unset variable.

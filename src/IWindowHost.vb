@@ -5,11 +5,11 @@ Friend Interface IWindowHost
 
     ReadOnly Property Title As String
 
-    ReadOnly Property Status As ProcessState
+    ReadOnly Property PortState As ProcessState
 
-    Function GetIndex() As Integer
+    Function GetUnitNo() As Integer
 
-    ReadOnly Property FilePath As String
+    ReadOnly Property PortName As String
 
     ReadOnly Property Description As String
 
@@ -28,7 +28,7 @@ Friend Interface IWindowHost
 
     Sub Refresh()
 
-    Function Translate(text As String) As String
+    Function SendTerminalLine(text As String) As String
 
     Function GetForm() As Form
 
@@ -36,7 +36,7 @@ Friend Interface IWindowHost
 
     Function CanOpen(index As Integer) As Boolean
 
-    Function CanClose(index As Integer) As Boolean
+    Function SaveDeviceSettings(fileNumber As Integer) As Boolean
 
     Sub Close()
 
@@ -52,7 +52,7 @@ Friend Interface IWindowHost
 
     Function CreateConfigForm() As Form
 
-    Function GetRemoteForm() As Form
+    Function CreateRemoteForm() As Form
 
     ''' <summary>
     ''' Unknown is 0, the value of an unset variable of this type.

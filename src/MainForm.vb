@@ -89,7 +89,7 @@ Partial Friend Class MainForm
     ''' プログラム番号の選択変更中フラグ
     ''' </summary>
     ''' <remarks></remarks>
-    Private mbChangeDevice As Boolean = False
+    Private mbSelectingPlanNumber As Boolean = False
     ''' <summary>
     ''' フォームのロード
     ''' </summary>
@@ -129,14 +129,14 @@ Partial Friend Class MainForm
             ' Without guest units the plan grid uses one column. With guests it uses three, the
             ' same rule as the model menu.
             Dim nMI As Integer = 1
-            If objCP700.GetSize() > 0 Then
+            If objCP700.GetGuestCount() > 0 Then
                 nMI = 3
             End If
             If Not mPlan.SetColumnCount(nMI) Then
                 MsgBox(mPlan.ErrorMessage)
             End If
             'ユーザーメニューのタブコントロールの追加/削除＆初期化
-            UpdateParameterTabs(objCP700.GetSize())
+            UpdateParameterTabs(objCP700.GetGuestCount())
 
             'コントロールボタンのユーザーメニュー制御
             UpdateControls()
@@ -182,10 +182,10 @@ Partial Friend Class MainForm
         Try
             If Not AppState.Device Is Nothing Then
                 Dim cp700 As IPlanTable = CType(AppState.Device, IPlanTable)
-                ' IsLoaded True means the controller is still busy (the comment below calls it a
-                ' ROM data write), so closing is refused until it finishes. Exceptions are
+                ' While the controller is busy (the comment below calls it a
+                ' ROM data write), closing is refused until it finishes. Exceptions are
                 ' swallowed so a failed check never blocks closing.
-                If cp700.IsLoaded() Then
+                If cp700.IsBusy() Then
                     'ROMデータ書込中なら何もしない
                     e.Cancel = True
                 End If
@@ -218,8 +218,8 @@ Partial Friend Class MainForm
         Timer1.Enabled = False
         Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
         ' The step number is read after Clear, and the grid cursor is left on that row.
-        device.Clear()
-        Dim stepNo As Integer = device.GetStepCount()
+        device.DiscardBuffers()
+        Dim stepNo As Integer = device.GetRunningLine()
         ' Steps are 1-based and rows are 0-based: step 5 selects row index 4. Steps outside the
         ' grid are ignored.
         If stepNo > 0 AndAlso stepNo <= PlanDataGridView.RowCount Then
@@ -430,7 +430,7 @@ Partial Friend Class MainForm
             ' This flag makes optPlanNumber_CheckedChanged ignore the change, so selecting a
             ' button from code does not start a read from the controller. It is cleared in Finally
             ' even if an exception occurs.
-            mbChangeDevice = True
+            mbSelectingPlanNumber = True
             Select Case planNo
                 Case 1
                     optPlanNumber0.Checked = True
@@ -467,7 +467,7 @@ Partial Friend Class MainForm
             End Select
         Catch ex As Exception
         Finally
-            mbChangeDevice = False
+            mbSelectingPlanNumber = False
         End Try
     End Sub
 
@@ -712,7 +712,7 @@ Partial Friend Class MainForm
         Try
             ' GetPlanNumber may prompt for a number here, and the limit depends on it.
             Dim planNo As Integer = GetPlanNumber()
-            Dim maxSize As Integer = CType(AppState.Device, IPlanTable).GetLength(planNo)
+            Dim maxSize As Integer = CType(AppState.Device, IPlanTable).GetProgramSizeLimit(planNo)
             ' The program is measured by saving it to a fixed temp file, so the check uses the
             ' same text form that the file save produces.
             Dim tempFile As String = My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.SpecialDirectories.Temp, "~cp700prog.tmp")
@@ -750,8 +750,8 @@ Partial Friend Class MainForm
                     Return
                 End If
                 Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
-                ' IsLoaded True means the controller is busy, and nothing is sent.
-                If device.IsLoaded() Then
+                ' While the controller is busy, nothing is sent.
+                If device.IsBusy() Then
                     MessageStatusLabel.Text = My.Resources.ResourceStrings.StcBusy
                     Return
                 End If
@@ -765,7 +765,7 @@ Partial Friend Class MainForm
                 Dim planText As String = mPlan.ToPlanText()
                 MessageStatusLabel.Text = My.Resources.ResourceStrings.ProgramWriting
                 ' GetPlanNumber may open an input box here if no plan number button is checked.
-                If device.SetItemName(GetPlanNumber(), planText) Then
+                If device.WriteProgram(GetPlanNumber(), planText) Then
                     ' The transfer can report success even when it was stopped partway, so the
                     ' stop request is checked first.
                     If AppState.StopRequested Then
@@ -798,7 +798,7 @@ Partial Friend Class MainForm
                 Return
             End If
             Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
-            If device.IsLoaded() Then
+            If device.IsBusy() Then
                 MessageStatusLabel.Text = My.Resources.ResourceStrings.StcBusy
                 Return
             End If
@@ -812,9 +812,9 @@ Partial Friend Class MainForm
             ' Inner storage returns the program text directly. External storage uses a temp file
             ' name passed to the device.
             If PlanTargetTabControl.SelectedTab.Equals(InnerStorageTabPage) Then
-                planData = device.GetItemText(GetPlanNumber())
+                planData = device.ReadProgram(GetPlanNumber())
             Else
-                planData = device.FormatItem(GetPlanNumber(), tempFile)
+                planData = device.ReadExternalProgram(GetPlanNumber(), tempFile)
             End If
             ' The text is read; the temp file is not needed any more.
             My.Computer.FileSystem.DeleteFile(tempFile)
@@ -851,7 +851,7 @@ Partial Friend Class MainForm
         Try
             Dim bStep As Boolean
             Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
-            If device.IsLoaded() Then
+            If device.IsBusy() Then
                 MessageStatusLabel.Text = My.Resources.ResourceStrings.StcBusy
                 Return
             End If
@@ -882,7 +882,7 @@ Partial Friend Class MainForm
             ' Lets the disabled buttons and the status message repaint before the blocking device
             ' call below.
             Application.DoEvents()
-            If Not device.SetFlags(GetPlanNumber(), IsExternalStorage(), bStep) Then
+            If Not device.StartProgram(GetPlanNumber(), IsExternalStorage(), bStep) Then
                 FinishPlan(device.ErrorMessage)
                 Return
             End If
@@ -916,7 +916,7 @@ Partial Friend Class MainForm
     ''' </summary>
     Private Sub PausePlan()
         Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
-        device.IsDone()
+        device.PauseProgram()
         ' The button now offers resume. The next click goes to ResumePlan.
         cmdPause.Text = PROGRAM_RESTART_BUTTON_TEXT
     End Sub
@@ -926,7 +926,7 @@ Partial Friend Class MainForm
     ''' </summary>
     Private Sub ResumePlan()
         Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
-        device.IsAvailable()
+        device.ResumeProgram()
         cmdPause.Text = PROGRAM_PAUSE_BUTTON_TEXT
     End Sub
 
@@ -936,7 +936,7 @@ Partial Friend Class MainForm
     Private Sub StepPlan()
         Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
         ' The device error is shown when the next-line command fails. The run itself continues.
-        If Not device.IsRunning() Then
+        If Not device.StepProgram() Then
             MsgBox(device.ErrorMessage, MsgBoxStyle.Exclamation)
         End If
     End Sub
@@ -953,11 +953,11 @@ Partial Friend Class MainForm
             bOK = False
         End If
         ' Guest grids are filled only while their tab is shown, from slices 1 and 2 of the device.
-        If EditTabControl.TabPages.Contains(Guest1TabPage) AndAlso Not mMEMSW1.DisplayMemsw(device.GetSlice(1)) Then
+        If EditTabControl.TabPages.Contains(Guest1TabPage) AndAlso Not mMEMSW1.DisplayMemsw(device.GetUnit(1)) Then
             errMsg = errMsg & mMEMSW1.LastError & " "
             bOK = False
         End If
-        If EditTabControl.TabPages.Contains(Guest2TabPage) AndAlso Not mMEMSW2.DisplayMemsw(device.GetSlice(2)) Then
+        If EditTabControl.TabPages.Contains(Guest2TabPage) AndAlso Not mMEMSW2.DisplayMemsw(device.GetUnit(2)) Then
             errMsg = errMsg & mMEMSW2.LastError & " "
             bOK = False
         End If
@@ -992,15 +992,15 @@ Partial Friend Class MainForm
     Private Sub ReadMEMSWFromDevice()
         Try
             Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
-            If device.IsLoaded() Then
+            If device.IsBusy() Then
                 MessageStatusLabel.Text = My.Resources.ResourceStrings.StcBusy
                 Return
             End If
             Cursor.Current = Cursors.WaitCursor
             MessageStatusLabel.Text = My.Resources.ResourceStrings.MemswReading
-            ' Parameters are shown only when IsEmpty succeeds. Otherwise the device error is
+            ' Parameters are shown only when ReadParameters succeeds. Otherwise the device error is
             ' reported and the grids are left as they were.
-            If device.IsEmpty() Then
+            If device.ReadParameters() Then
                 Dim msg As String = ""
                 If DisplayAllMemsw(device, msg) Then
                     MessageStatusLabel.Text = My.Resources.ResourceStrings.MemswReadOk
@@ -1028,22 +1028,22 @@ Partial Friend Class MainForm
                 Return
             End If
             Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
-            If device.IsLoaded() Then
+            If device.IsBusy() Then
                 MessageStatusLabel.Text = My.Resources.ResourceStrings.StcBusy
                 Return
             End If
             Cursor.Current = Cursors.WaitCursor
             ' Grid values are copied into the device object, and into its slices for visible guest
-            ' tabs, before HasData is called. The result of that call decides the status message.
+            ' tabs, before WriteParameters is called. The result of that call decides the status message.
             mMEMSW.ExportValues(device)
             If EditTabControl.TabPages.Contains(Guest1TabPage) Then
-                mMEMSW1.ExportValues(device.GetSlice(1))
+                mMEMSW1.ExportValues(device.GetUnit(1))
             End If
             If EditTabControl.TabPages.Contains(Guest2TabPage) Then
-                mMEMSW2.ExportValues(device.GetSlice(2))
+                mMEMSW2.ExportValues(device.GetUnit(2))
             End If
             MessageStatusLabel.Text = My.Resources.ResourceStrings.MemswWriting
-            If device.HasData() Then
+            If device.WriteParameters() Then
                 MessageStatusLabel.Text = My.Resources.ResourceStrings.MemswWriteOk
             Else
                 MessageStatusLabel.Text = My.Resources.ResourceStrings.MemswWriteNg & device.ErrorMessage
@@ -1062,16 +1062,16 @@ Partial Friend Class MainForm
     Private Sub InitMEMSW()
         Try
             Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
-            If device.IsLoaded() Then
+            If device.IsBusy() Then
                 MessageStatusLabel.Text = My.Resources.ResourceStrings.StcBusy
                 Return
             End If
             Cursor.Current = Cursors.WaitCursor
             SetCommandButtonsEnabled(False)
             MessageStatusLabel.Text = My.Resources.ResourceStrings.MemswInitializing
-            ' After IsConnected succeeds, the grids are refilled from the device so they show the
+            ' After InitializeParameters succeeds, the grids are refilled from the device so they show the
             ' initialized values.
-            If device.IsConnected() Then
+            If device.InitializeParameters() Then
                 Dim msg As String = ""
                 If DisplayAllMemsw(device, msg) Then
                     MessageStatusLabel.Text = My.Resources.ResourceStrings.MemswInitializeOk
@@ -1230,7 +1230,7 @@ Partial Friend Class MainForm
             ' the controller. It is re-enabled in Finally on every path.
             Me.Enabled = False
             ' The completion dialog is shown only when the write succeeded and was not stopped.
-            If device.HasName(fileName) Then
+            If device.UpdateFirmware(fileName) Then
                 If Not AppState.StopRequested Then
                     Cursor.Current = Cursors.Default
                     Using frm As New FirmwareUpdateCompleteForm()
@@ -1274,7 +1274,7 @@ Partial Friend Class MainForm
         End If
         If AppState.Device.IsOnline Then
             Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
-            If device.IsLoaded() Then
+            If device.IsBusy() Then
                 mnuDeviceConnectTest.Enabled = False
                 mnuDeviceRemote.Enabled = False
                 mnuDeviceDeviceConfig.Enabled = False
@@ -1286,9 +1286,9 @@ Partial Friend Class MainForm
                 mnuDeviceRemote.Enabled = True
                 mnuDeviceDeviceConfig.Enabled = True
                 mnuDeviceAxesSetting.Enabled = True
-                ' Stage selection depends on HasChanges and is offered only while online and not
+                ' Stage selection depends on HasParameters and is offered only while online and not
                 ' busy.
-                mnuDeviceAutoConfig.Enabled = device.HasChanges()
+                mnuDeviceAutoConfig.Enabled = device.HasParameters()
                 mnuDeviceTerminal.Enabled = True
             End If
         Else
@@ -1308,7 +1308,7 @@ Partial Friend Class MainForm
             Cursor.Current = Cursors.WaitCursor
             Dim result As IPlanTable.ResultCode
             Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
-            result = device.GetResult()
+            result = device.TestConnection()
             Select Case result
                 ' Interlock counts as a successful connection, so the first parameter load still
                 ' runs. The interlock warning is shown afterwards.
@@ -1319,14 +1319,13 @@ Partial Friend Class MainForm
                     If mbLoading Then
                         '起動後初回の接続ではパラメータを読込む
                         Dim msg As String
-                        If device.IsEmpty() Then
-                            Dim bHomed As Boolean = device.IsHomed()
-                            ' The first-connection load is treated as done only when IsEmpty
-                            ' succeeds and IsHomed is True. Otherwise mbLoading stays True, and
+                        If device.ReadParameters() Then
+                            ' The first-connection load is treated as done only when ReadParameters
+                            ' succeeds and HasParameters is True. Otherwise mbLoading stays True, and
                             ' the next connection test tries the parameter read again.
-                            mbLoading = Not bHomed
+                            mbLoading = Not device.HasParameters()
                         End If
-                        UpdateParameterTabs(device.GetSize())
+                        UpdateParameterTabs(device.GetGuestCount())
                         msg = ""
                         If Not DisplayAllMemsw(device, msg) Then
                             MsgBox(msg)
@@ -1356,9 +1355,9 @@ Partial Friend Class MainForm
         Try
             If TypeOf AppState.Device Is Cp700Device Then
                 Dim cp700 As Cp700Device = CType(AppState.Device, Cp700Device)
-                ' GetSize counts guest units: 0 means one controller, 1 means two, and more means
+                ' GetGuestCount counts guest units: 0 means one controller, 1 means two, and more means
                 ' three.
-                Select Case cp700.GetSize()
+                Select Case cp700.GetGuestCount()
                     Case 0
                         Cp700MenuItem.Checked = True
                         Cp700x2MenuItem.Checked = False
@@ -1400,9 +1399,9 @@ Partial Friend Class MainForm
                 If Not Cp700x2MenuItem.Checked Then
                     AppState.SelectDevice("CP-700")
                     cp700 = CType(AppState.Device, Cp700Device)
-                    ' SetDeviceCount takes the number of guest units: 1 for two controllers in
+                    ' SetGuestCount takes the number of guest units: 1 for two controllers in
                     ' total, 2 for three.
-                    cp700.SetDeviceCount(1)
+                    cp700.SetGuestCount(1)
                     bChanged = True
                     deviceCount = 1
                 End If
@@ -1410,7 +1409,7 @@ Partial Friend Class MainForm
                 If Not Cp700x3MenuItem.Checked Then
                     AppState.SelectDevice("CP-700")
                     cp700 = CType(AppState.Device, Cp700Device)
-                    cp700.SetDeviceCount(2)
+                    cp700.SetGuestCount(2)
                     bChanged = True
                     deviceCount = 2
                 End If
@@ -1506,7 +1505,7 @@ Partial Friend Class MainForm
                 MsgBox(My.Resources.ResourceStrings.StcInterlock, MsgBoxStyle.Exclamation)
                 Return
             End If
-            frm = CType(AppState.Device.GetRemoteForm(), MainForm2)
+            frm = CType(AppState.Device.CreateRemoteForm(), MainForm2)
             frm.Show()
         Catch ex As Exception
             FormHelpers.ShowError(Me.Name & " mnuDeviceRemote_Click", ex)
@@ -1662,7 +1661,7 @@ Partial Friend Class MainForm
                 bServoOn = False
                 ' The servo state is read from the controller each time the menu opens. A failed
                 ' read shows unchecked.
-                If device.TryRead(bServoOn) Then
+                If device.TryGetServo(bServoOn) Then
                     ServoOnMenuItem.Checked = bServoOn
                 Else
                     ServoOnMenuItem.Checked = False
@@ -1676,7 +1675,7 @@ Partial Friend Class MainForm
                 bInterpolation = False
                 ' The interpolation state is also read on every open. A failed read shows
                 ' unchecked.
-                If device.TryGetFlag(bInterpolation) Then
+                If device.TryGetInterpolation(bInterpolation) Then
                     InterpolationMenuItem.Checked = bInterpolation
                 Else
                     InterpolationMenuItem.Checked = False
@@ -1702,9 +1701,9 @@ Partial Friend Class MainForm
             AppState.StopRequested = False
             Cursor.Current = Cursors.WaitCursor
             device = CType(AppState.Device, IPlanTable)
-            ' Clearing StopRequested beforehand lets a stop during TryAdd show as cancelled
+            ' Clearing StopRequested beforehand lets a stop during RunProgramFile show as cancelled
             ' instead of completed.
-            If device.TryAdd(fileName) Then
+            If device.RunProgramFile(fileName) Then
                 If AppState.StopRequested Then
                     MessageStatusLabel.Text = My.Resources.ResourceStrings.ProgramRunCancel
                 Else
@@ -1729,7 +1728,7 @@ Partial Friend Class MainForm
             ' The requested state is the inverse of the check mark. The mark itself is not changed
             ' here and is refreshed from the device the next time the menu opens.
             bServoOn = Not ServoOnMenuItem.Checked
-            If Not device.SetVisible(bServoOn) Then
+            If Not device.SetServo(bServoOn) Then
                 MsgBox(device.ErrorMessage, MsgBoxStyle.Exclamation)
             End If
         Catch ex As Exception
@@ -1747,7 +1746,7 @@ Partial Friend Class MainForm
             If bInterpolation Then
                 MessageBox.Show(My.Resources.ResourceStrings.StcMsgInterpolationLimit)
             End If
-            If Not device.SetAutoMode(bInterpolation) Then
+            If Not device.SetInterpolation(bInterpolation) Then
                 MsgBox(device.ErrorMessage, MsgBoxStyle.Exclamation)
             End If
         Catch ex As Exception
@@ -1862,7 +1861,7 @@ Partial Friend Class MainForm
                 optPlanNumber12.CheckedChanged, optPlanNumber13.CheckedChanged, optPlanNumber14.CheckedChanged, optPlanNumber15.CheckedChanged
         Try
             ' The change comes from SelectPlanNumber, not from the user, so no read is triggered.
-            If mbChangeDevice Then
+            If mbSelectingPlanNumber Then
                 Return
             End If
             ' CheckedChanged fires for both the button being cleared and the one being set. Only
@@ -1961,7 +1960,7 @@ Partial Friend Class MainForm
             ' when the device is online again.
             If AppState.Device IsNot Nothing AndAlso AppState.Device.IsOnline Then
                 device = CType(AppState.Device, IPlanTable)
-                stepNo = device.GetStepCount()
+                stepNo = device.GetRunningLine()
                 Select Case stepNo
                     ' A positive value is the 1-based line now running. The grid follows it so the
                     ' user can see progress.
@@ -1970,8 +1969,8 @@ Partial Friend Class MainForm
                         If stepNo > 0 AndAlso stepNo <= PlanDataGridView.RowCount Then
                             PlanDataGridView.CurrentCell = PlanDataGridView(0, stepNo - 1)
                         End If
-                    ' NotSelectedValue marks normal completion.
-                    Case ProtocolHelper.NotSelectedValue
+                    ' ProgramEndedLine marks normal completion.
+                    Case ProtocolHelper.ProgramEndedLine
                         FinishPlan(My.Resources.ResourceStrings.ProgramRunOk)
                     ' Any other non-positive value ends the run, and the device error is appended
                     ' to the completion message.

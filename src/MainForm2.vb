@@ -105,7 +105,7 @@ Partial Friend Class MainForm2
             Dim direction() As Double
             ' ReDim takes an upper bound, so size 0 gives 3 values, size 1 gives 6, and any other
             ' size gives 9.
-            Select Case _controller.GetSize()
+            Select Case _controller.GetGuestCount()
                 Case 0
                     ReDim direction(2)
                 Case 1
@@ -160,7 +160,7 @@ Partial Friend Class MainForm2
         Try
             ' The control arrays must exist before InitializeBlockMover, because it passes them to
             ' AxisPanel.
-            Call SetFormWidth(_controller.GetSize())
+            Call SetFormWidth(_controller.GetGuestCount())
             Call InitializeControlArrays()
 
             Call InitializeBlockMover()
@@ -173,7 +173,7 @@ Partial Friend Class MainForm2
         Try
             ' Closing is refused while the controller reports it is loaded. An exception is only
             ' logged, and the close then goes ahead.
-            If Not _controller Is Nothing AndAlso _controller.IsLoaded() Then
+            If Not _controller Is Nothing AndAlso _controller.IsBusy() Then
                 e.Cancel = True
             End If
         Catch ex As Exception
@@ -217,7 +217,7 @@ Partial Friend Class MainForm2
         Call UpdateDirectionLabels()
         For i As Integer = 0 To _controller.AxesCount - 1
             ' Every axis is enabled or disabled together, according to one connection state.
-            ' MonitorAvailable is that state; IsConnected would return the parameters to defaults.
+            ' MonitorAvailable is that state; InitializeParameters would return the parameters to defaults.
             Call SetBlockEnabled(i, _controller.MonitorAvailable)
         Next i
         If Not _blockMover Is Nothing Then

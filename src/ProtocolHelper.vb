@@ -36,7 +36,7 @@ Module ProtocolHelper
     Public ReadOnly COMStopbit As String = "COMStopbit"
     Public ReadOnly COMHandshaking As String = "COMHandshaking"
 
-    Public ReadOnly NotSelectedValue As Integer = -2
+    Public ReadOnly ProgramEndedLine As Integer = -2
     Public ReadOnly NoneLabel As String = "なし"
     Public ReadOnly UnselectedLabel As String = "(未選択)"
 #End Region
@@ -225,9 +225,9 @@ Module ProtocolHelper
     ''' <remarks></remarks>
     Public Function FormatAxisName(rDeviceInfo As IWindowHost) As String
         Dim stDeviceName As String
-        ' Gives "<DisplayName> - <FilePath>". FormatNamedAxis places this text in parentheses
+        ' Gives "<DisplayName> - <PortName>". FormatNamedAxis places this text in parentheses
         ' after the item name.
-        stDeviceName = rDeviceInfo.DisplayName & " - " & rDeviceInfo.FilePath
+        stDeviceName = rDeviceInfo.DisplayName & " - " & rDeviceInfo.PortName
 
         Return stDeviceName
     End Function
@@ -240,8 +240,8 @@ Module ProtocolHelper
     ''' <remarks></remarks>
     Public Function FormatAxisWithNo(rDeviceInfo As IWindowHost) As String
         Dim stDeviceName As String
-        ' The number in parentheses comes from GetIndex, for example "<DisplayName>(2)".
-        stDeviceName = rDeviceInfo.DisplayName & "(" & rDeviceInfo.GetIndex() & ")"
+        ' The number in parentheses comes from GetUnitNo, for example "<DisplayName>(2)".
+        stDeviceName = rDeviceInfo.DisplayName & "(" & rDeviceInfo.GetUnitNo() & ")"
 
         Return stDeviceName
     End Function
@@ -272,7 +272,7 @@ Module ProtocolHelper
         Dim rDeviceInfoLocal As IWindowHost = rObject.Parent
         ' Unlike FormatNamedAxis, this appends only the parent's file path, joined with "-", and
         ' leaves out the display name.
-        stDisplayName = rObject.Label & "-" & rDeviceInfoLocal.FilePath
+        stDisplayName = rObject.Label & "-" & rDeviceInfoLocal.PortName
 
         Return stDisplayName
     End Function

@@ -9,7 +9,7 @@ Friend Class SetPositionForm
     'フォーム変数定義
     Private mapFrom As IPlanTable = Nothing '軸別座標データコレクション(置換元)
     ''' <summary>
-    ''' Set in Form_Load from GetSlice(1) or GetSlice(2). When Nothing, axes 4 to 9 are neither
+    ''' Set in Form_Load from GetUnit(1) or GetUnit(2). When Nothing, axes 4 to 9 are neither
     ''' shown nor checked.
     ''' </summary>
     Private mapTo1 As IPlanTable = Nothing  '軸別座標データコレクション(置換先1)
@@ -130,7 +130,7 @@ Friend Class SetPositionForm
         End If
 
         '軸数チェック
-        If mapFrom.Validate(0, 0) = False Then
+        If mapFrom.WaitUntilStopped(0, 0) = False Then
             mstrLastError = "[frmSetPosition_SetPosition] " & mapFrom.ErrorMessage
             Return False
         End If
@@ -145,9 +145,9 @@ Friend Class SetPositionForm
             Me.DialogResult = Windows.Forms.DialogResult.None
 
             If checkInput() = True Then Exit Sub
-            ' While mapFrom reports IsLoaded, the replacement is refused and the user is asked to
+            ' While mapFrom reports IsBusy, the replacement is refused and the user is asked to
             ' retry.
-            If mapFrom.IsLoaded() = True Then
+            If mapFrom.IsBusy() = True Then
                 MsgBox(My.Resources.ResourceStrings.StcBusyRetry, MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -189,17 +189,17 @@ Friend Class SetPositionForm
             ' 0 means three axes only. The panels for axes 4 to 9 are hidden and the form is
             ' shrunk by their heights so no gap is left. 1 adds axes 4 to 6, and 2 adds axes 4 to
             ' 9. Any other size sets neither slice.
-            Select Case mapFrom.GetSize()
+            Select Case mapFrom.GetGuestCount()
                 Case 0
                     Me.Height = Me.Height - BodyPanel2.Height - BodyPanel3.Height
                     BodyPanel2.Visible = False : BodyPanel3.Visible = False
                 Case 1
-                    mapTo1 = mapFrom.GetSlice(1)
+                    mapTo1 = mapFrom.GetUnit(1)
                     Me.Height = Me.Height - BodyPanel3.Height
                     BodyPanel3.Visible = False
                 Case 2
-                    mapTo1 = mapFrom.GetSlice(1)
-                    mapTo2 = mapFrom.GetSlice(2)
+                    mapTo1 = mapFrom.GetUnit(1)
+                    mapTo2 = mapFrom.GetUnit(2)
             End Select
             ' Table items are one-based, so items 1 to 3 fill rows 0 to 2.
             lblUnit0.Text = mapFrom(1).GetUnitText()
@@ -217,19 +217,19 @@ Friend Class SetPositionForm
             End If
 
             '現在の座標位置の読み込み
-            If mapFrom.ReadValues(dblValue0, dblValue1, dblValue2) Then
+            If mapFrom.ReadPositions(dblValue0, dblValue1, dblValue2) Then
                 ' Under Option Strict Off, the Double is converted to text with the current
                 ' culture. CmpInput later compares entries against this text.
                 lblPosition0.Text = (dblValue0)
                 lblPosition1.Text = (dblValue1)
                 lblPosition2.Text = (dblValue2)
                 If mapTo1 IsNot Nothing Then
-                    If mapTo1.ReadValues(dblValue0, dblValue1, dblValue2) Then
+                    If mapTo1.ReadPositions(dblValue0, dblValue1, dblValue2) Then
                         lblPosition3.Text = (dblValue0)
                         lblPosition4.Text = (dblValue1)
                         lblPosition5.Text = (dblValue2)
                         If mapTo2 IsNot Nothing Then
-                            If mapTo2.ReadValues(dblValue0, dblValue1, dblValue2) Then
+                            If mapTo2.ReadPositions(dblValue0, dblValue1, dblValue2) Then
                                 lblPosition6.Text = (dblValue0)
                                 lblPosition7.Text = (dblValue1)
                                 lblPosition8.Text = (dblValue2)

@@ -62,7 +62,7 @@ Partial Friend Class StageSelectionForm
     Private Const cDG_ROW_ORIGIN_DIRECTION As Int32 = 11
 
     ''' <summary>
-    ''' Holds axes 1 to 3; GetSlice(1) and GetSlice(2) hold further groups of three. It is set only
+    ''' Holds axes 1 to 3; GetUnit(1) and GetUnit(2) hold further groups of three. It is set only
     ''' by New(xstage).
     ''' </summary>
     Private mXStage As IPlanTable = Nothing
@@ -320,23 +320,23 @@ Partial Friend Class StageSelectionForm
     End Function
 
     ''' <summary>
-    ''' Each table holds three axes. mXStage fills columns 1 to 3, GetSlice(1) columns 4 to 6 and
-    ''' GetSlice(2) columns 7 to 9. With size 0 only the first group is shown.
+    ''' Each table holds three axes. mXStage fills columns 1 to 3, GetUnit(1) columns 4 to 6 and
+    ''' GetUnit(2) columns 7 to 9. With size 0 only the first group is shown.
     ''' </summary>
     Private Sub DispSetting()
         DispSetting(mXStage, 1)
 
-        Select Case mXStage.GetSize()
+        Select Case mXStage.GetGuestCount()
 
             Case 0
                 Exit Sub
 
             Case 1
-                DispSetting(mXStage.GetSlice(1), 4)
+                DispSetting(mXStage.GetUnit(1), 4)
 
             Case Else
-                DispSetting(mXStage.GetSlice(1), 4)
-                DispSetting(mXStage.GetSlice(2), 7)
+                DispSetting(mXStage.GetUnit(1), 4)
+                DispSetting(mXStage.GetUnit(2), 7)
 
         End Select
 
@@ -406,27 +406,27 @@ Partial Friend Class StageSelectionForm
 #Region "設定内容の保存"
 
     ''' <summary>
-    ''' Column group 1 goes to mXStage itself, 4 to GetSlice(1) and 7 to GetSlice(2). The result is
-    ''' what HasData reports after the writes.
+    ''' Column group 1 goes to mXStage itself, 4 to GetUnit(1) and 7 to GetUnit(2). The result is
+    ''' what WriteParameters reports after the writes.
     ''' </summary>
     Private Function SaveSetting(ByVal bFlipY As Boolean) As Boolean
 
         SaveSetting(mXStage, 1, bFlipY)
 
-        Select Case mXStage.GetSize()
+        Select Case mXStage.GetGuestCount()
 
             Case 0
 
             Case 1
-                SaveSetting(mXStage.GetSlice(1), 4, bFlipY)
+                SaveSetting(mXStage.GetUnit(1), 4, bFlipY)
 
             Case 2
-                SaveSetting(mXStage.GetSlice(1), 4, bFlipY)
-                SaveSetting(mXStage.GetSlice(2), 7, bFlipY)
+                SaveSetting(mXStage.GetUnit(1), 4, bFlipY)
+                SaveSetting(mXStage.GetUnit(2), 7, bFlipY)
 
         End Select
 
-        Return mXStage.HasData()
+        Return mXStage.WriteParameters()
 
     End Function
 
@@ -662,8 +662,8 @@ Partial Friend Class StageSelectionForm
                 Exit Sub
             End If
 
-            ' Checks run first. While IsLoaded reports True, nothing is written.
-            If mXStage.IsLoaded() Then
+            ' Checks run first. While IsBusy reports True, nothing is written.
+            If mXStage.IsBusy() Then
                 MsgBox(My.Resources.ResourceStrings.StcBusy & "しばらく時間をおいて再実行してください。", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If

@@ -96,7 +96,7 @@ Friend Class TerminalForm
             If txtSendData.Text.Length = 0 Then Exit Sub 'テキストがカラであること
 
             '送信文字列をデジタルマイク用の文字列にする
-            Dim cnvstr As String = m_CP700Obj.Translate(txtSendData.Text)
+            Dim cnvstr As String = m_CP700Obj.SendTerminalLine(txtSendData.Text)
 
             ' An empty translation adds nothing to the log, but the input is still cleared.
             If cnvstr.Length > 0 Then
@@ -140,7 +140,7 @@ Friend Class TerminalForm
             'フォームのサイズを保存値に設定
             Me.ClientSize = My.SettingsModule.Settings.frmTerminalClientSize
 
-            If m_CP700Obj.Status = IWindowHost.ProcessState.Running Then
+            If m_CP700Obj.PortState = IWindowHost.ProcessState.Running Then
                 'シリアルポートから受信部にデータを書き込む
                 COM_Open(m_CP700Obj)
             End If

@@ -16,23 +16,23 @@ Friend Class VersionDialog
                 ' If the device does not implement IPlanTable, this cast throws. The catch below
                 ' passes the error to FormHelpers.ShowError and the load still completes.
                 Dim pDisk As IPlanTable = CType(AppState.Device, IPlanTable)
-                Me.lblFirmwareVersion.Text = pDisk.GetSummary()
+                Me.lblFirmwareVersion.Text = pDisk.GetFirmwareVersion()
 
                 ' Slices are read from index 1. A size of 1 fills only the first guest row, and a
                 ' size of 2 or more shows slices 1 and 2, ignoring any further ones.
-                Select Case pDisk.GetSize()
+                Select Case pDisk.GetGuestCount()
                     Case 0
                         LabelGuest1.Visible = False
                         lblFirmwareVersionGuest1.Visible = False
                         Me.LabelGuest2.Visible = False
                         Me.lblFirmwareVersionGuest2.Visible = False
                     Case 1
-                        lblFirmwareVersionGuest1.Text = pDisk.GetSlice(1).GetSummary()
+                        lblFirmwareVersionGuest1.Text = pDisk.GetUnit(1).GetFirmwareVersion()
                         Me.LabelGuest2.Visible = False
                         Me.lblFirmwareVersionGuest2.Visible = False
                     Case Else
-                        lblFirmwareVersionGuest1.Text = pDisk.GetSlice(1).GetSummary()
-                        Me.lblFirmwareVersionGuest2.Text = pDisk.GetSlice(2).GetSummary()
+                        lblFirmwareVersionGuest1.Text = pDisk.GetUnit(1).GetFirmwareVersion()
+                        Me.lblFirmwareVersionGuest2.Text = pDisk.GetUnit(2).GetFirmwareVersion()
                 End Select
 
             Else

@@ -39,7 +39,7 @@ Public Class DeviceTests
     Public Sub ModelMenuSetsGuestsAndDeviceKind()
         Click(form, "Cp700x2MenuItem")
         Assert.IsType(Of Cp700Device)(AppState.Device)
-        Assert.Equal(1, Device.GetSize())
+        Assert.Equal(1, Device.GetGuestCount())
         Assert.True(HasTab("Guest1TabPage"))
         Assert.False(HasTab("Guest2TabPage"))
         Assert.Equal(3, Member(Of PlanGrid)(form, "mPlan").PlanVersion)
@@ -85,7 +85,7 @@ Public Class DeviceTests
         End Using
         Dim again = Ui.Start(keepSettings:=True)
         Try
-            Assert.Equal("COM7", AppState.Device.FilePath)
+            Assert.Equal("COM7", AppState.Device.PortName)
             Assert.Equal({3, 9}, {Device.TimeOut, Device.StopTimeOut})
         Finally
             again.Close()
@@ -95,7 +95,7 @@ Public Class DeviceTests
     <Fact>
     Public Sub ConnectionTestReadsParametersOrSaysWhyNot()
         Using ctl As New StandIn()
-            Device.IsIndexValid(StandIn.PortNo)
+            Device.SetPortNumber(StandIn.PortNo)
             Dim values = Device.GetDefaultValues()
             values(3) = "25"
             StandIn.Ask("MW:" & String.Join(",", values))

@@ -175,12 +175,12 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub FirmwareGoesToCp700AndCp310UnlessCancelled()
-        ' The handler asks in ConfirmationForm, then for the file in an OpenFileDialog, then calls HasName.
+        ' The handler asks in ConfirmationForm, then for the file in an OpenFileDialog, then calls UpdateFirmware.
         Dim mot = IO.Path.ChangeExtension(IO.Path.GetTempFileName(), ".mot")
         IO.File.WriteAllText(mot, "S00600004844521B" & vbCrLf & "S1130000285F245F2212226A000424290008237C2A" & vbCrLf & "S9030000FC" & vbCrLf)
         Using ctl As New StandIn()
             ctl.Connect(form)
-            Assert.True(Device.HasName(mot))
+            Assert.True(Device.UpdateFirmware(mot))
             Assert.EndsWith("(fw " & IO.File.ReadAllText(mot).Length & " bytes)", StandIn.Ask("V:"))
         End Using
 
@@ -189,7 +189,7 @@ Public Class ProgramTests
         Click(form, "Cp310MenuItem")
         Using ctl As New StandIn("--model", "CP-310")
             ctl.Connect(form)
-            Assert.True(Device.HasName(rom))
+            Assert.True(Device.UpdateFirmware(rom))
             Assert.True(Application.OpenForms.OfType(Of FirmwareUpdateForm)().Single().Visible)
             ' The stand-in says OK once the data has stopped coming.
             WaitFor(Function() CType(AppState.Device, ISerialSettings).Port.BytesToRead > 0)

@@ -167,14 +167,14 @@ Public Class StartTests
 
     <Fact>
     Public Sub QuitWritesSettingsThatTheNextStartReads()
-        CType(AppState.Device, IPlanTable).IsIndexValid(5)
+        CType(AppState.Device, IPlanTable).SetPortNumber(5)
         Click(form, "mnuFileQuit")
         Assert.True(form.IsDisposed)
         Assert.Null(AppState.Device)
         Assert.Contains("""COMPortNo"",5", IO.File.ReadAllText(Ui.SettingsPath))
         Dim again = Ui.Start(keepSettings:=True)
         Try
-            Assert.Equal("COM5", AppState.Device.FilePath)
+            Assert.Equal("COM5", AppState.Device.PortName)
         Finally
             again.Close()
         End Try

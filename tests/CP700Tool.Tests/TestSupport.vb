@@ -135,7 +135,7 @@ Friend NotInheritable Class StandIn
     ''' Points the running program's device at the stand-in and runs the connection test.
     ''' </summary>
     Public Sub Connect(form As MainForm)
-        Ui.Answer(Of ConnectionSettingsForm)(Sub(f) CType(AppState.Device, IPlanTable).IsIndexValid(PortNo))
+        Ui.Answer(Of ConnectionSettingsForm)(Sub(f) CType(AppState.Device, IPlanTable).SetPortNumber(PortNo))
         Ui.Click(form, "cmdDeviceConfig")
         Ui.Click(form, "cmdConnectTest")
     End Sub
