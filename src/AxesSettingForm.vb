@@ -41,9 +41,9 @@ Friend Class AxesSettingForm
                 ' 3, 6, 9 and 12, ending at row 14. CellBeginEdit and CellPainting treat this same
                 ' range as read-only.
                 StartCol = RowIdxLead1 + (idx - 2) * 3
-                ' When GetLeadDivMultiply returns False, the three cells keep their previous
+                ' When TryGetPresetSpeeds returns False, the three cells keep their previous
                 ' contents.
-                If setting.TryGetPosition(CType(idx, IPlanItem.PlanItemMode), LeadValue, DivideValue, MultiplyValue) Then
+                If setting.TryGetPresetSpeeds(CType(idx, IPlanItem.PlanItemMode), LeadValue, DivideValue, MultiplyValue) Then
                     .Item(RowNo, StartCol).Value = LeadValue
                     .Item(RowNo, StartCol + 1).Value = DivideValue
                     .Item(RowNo, StartCol + 2).Value = MultiplyValue
@@ -126,7 +126,7 @@ Friend Class AxesSettingForm
             ' CheckDataGridView has refused a resolution that is not a number before any axis is
             ' written.
             setting.SetUnitSize(CDbl(.Item(RowNo, 1).Value))
-            setting.TrySetText(CStr(.Item(RowNo, 2).Value))
+            setting.TrySetUnitText(CStr(.Item(RowNo, 2).Value))
 
             ' Any text other than the normal direction, including an empty cell, is stored as
             ' clockwise.

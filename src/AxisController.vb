@@ -119,7 +119,7 @@ Partial Friend Class AxisController
 
     Public Sub SetPulseUnit(ByVal value As Double) Implements IPlanItem.SetUnitSize
         ' Zero is ignored because this coefficient is the divisor when distances are turned into
-        ' pulse counts in TrySetScale, SetSpeed and SetLimit.
+        ' pulse counts in SetCurrentPosition, MoveRelativeDistance and MoveAbsoluteDistance.
         If value <> 0 Then
             dbSpeedCoefficient = value
             isChanged = True
@@ -137,11 +137,11 @@ Partial Friend Class AxisController
         End If
     End Sub
 
-    Public Function GetJogSpeed() As Double Implements IPlanItem.GetJogSpeed
+    Public Function GetBlockMoveSize() As Double Implements IPlanItem.GetBlockMoveSize
         Return dbPulse1Distance
     End Function
 
-    Public Sub SetJogSpeed(ByVal value As Double) Implements IPlanItem.SetJogSpeed
+    Public Sub SetBlockMoveSize(ByVal value As Double) Implements IPlanItem.SetBlockMoveSize
         ' CBool is False only for 0, so a zero step is ignored.
         If CBool(value) Then
             dbPulse1Distance = value
@@ -200,18 +200,18 @@ Partial Friend Class AxisController
     ''' <summary>
     ''' コントローラのパルス数（反転設定を反映）
     ''' </summary>
-    Public Function GetCount() As Integer Implements IPlanItem.GetCount
+    Public Function GetPulseCount() As Integer Implements IPlanItem.GetPulseCount
         Dim iPulse As Integer = rDeviceInfo.GetPulseCount(iDeviceID)
         If isDataReverse Then iPulse = 0 - iPulse
         Return iPulse
     End Function
 
-    Public Function TrySetText(ByVal value As String) As Boolean Implements IPlanItem.TrySetText
+    Public Function TrySetUnitText(ByVal value As String) As Boolean Implements IPlanItem.TrySetUnitText
         SetUnitLabel(value)
         Return True
     End Function
 
-    Private Property Text As String Implements IPlanItem.Text
+    Private Property StageId As String Implements IPlanItem.StageId
         Get
             Return strStageId
         End Get
@@ -237,8 +237,8 @@ Partial Friend Class AxisController
     ''' <param name="iobtAccelDecel"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function TryGetPosition(ByVal ibtLevel As IPlanItem.PlanItemMode, _
-                                   ByRef iobtDivision As Integer, ByRef iomtSpeedLimit As Integer, ByRef iobtAccelDecel As Integer) As Boolean Implements IPlanItem.TryGetPosition
+    Public Function TryGetPresetSpeeds(ByVal ibtLevel As IPlanItem.PlanItemMode, _
+                                   ByRef iobtDivision As Integer, ByRef iomtSpeedLimit As Integer, ByRef iobtAccelDecel As Integer) As Boolean Implements IPlanItem.TryGetPresetSpeeds
 
         Dim ibtResult As Boolean
 
@@ -267,8 +267,8 @@ Partial Friend Class AxisController
     ''' <param name="iobtAccelDecel">加減速時間</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function TrySetPosition(ByVal ibtLevel As IPlanItem.PlanItemMode, _
-                                   ByVal ibtDivision As Integer, ByVal iomtSpeedLimit As Integer, ByVal iobtAccelDecel As Integer) As Boolean Implements IPlanItem.TrySetPosition
+    Public Function TrySetPresetSpeeds(ByVal ibtLevel As IPlanItem.PlanItemMode, _
+                                   ByVal ibtDivision As Integer, ByVal iomtSpeedLimit As Integer, ByVal iobtAccelDecel As Integer) As Boolean Implements IPlanItem.TrySetPresetSpeeds
 
         Dim isResult As Boolean
 
@@ -278,8 +278,8 @@ Partial Friend Class AxisController
             arrSpeedLevel(ibtLevel).ThirdValue = iobtAccelDecel
 
             ' Changing the values of the active preset resets the recorded level to Origin, so
-            ' GetMode never reports a level whose stored values differ from those last sent by
-            ' SetMode. Only memory changes here; nothing is sent to the controller.
+            ' GetSpeedPreset never reports a level whose stored values differ from those last sent by
+            ' SetSpeedPreset. Only memory changes here; nothing is sent to the controller.
             If ibtLevel = ibtSpeedLevel Then
                 ibtSpeedLevel = IPlanItem.PlanItemMode.InitSpeed
             End If
@@ -294,7 +294,7 @@ Partial Friend Class AxisController
         Return isResult
     End Function
 
-    Public Function IsValid() As Boolean Implements IPlanItem.IsValid
+    Public Function IsBusy() As Boolean Implements IPlanItem.IsBusy
         Return rDeviceInfo.IsBusy()
     End Function
 
@@ -310,7 +310,7 @@ Partial Friend Class AxisController
     ''' <param name="ibtSpeedLimit"></param>
     ''' <param name="ibtAccelDecel"></param>
     ''' <remarks></remarks>
-    Public Sub SetPosition(ByVal ibtDivision As Integer, ByVal ibtSpeedLimit As Integer, ByVal ibtAccelDecel As Integer) Implements IPlanItem.SetPosition
+    Public Sub SetDriveSpeed(ByVal ibtDivision As Integer, ByVal ibtSpeedLimit As Integer, ByVal ibtAccelDecel As Integer) Implements IPlanItem.SetDriveSpeed
         ' A division of 0 is sent as 1; the other values are passed on as given.
         If ibtDivision = 0 Then
             ibtDivision = 1
@@ -370,7 +370,7 @@ Partial Friend Class AxisController
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function SetFlag(ByVal isEscape As Boolean, Optional ByVal isTerminate As Boolean = False) As Boolean Implements IPlanItem.SetFlag
+    Public Function StopDrive(ByVal isEscape As Boolean, Optional ByVal isTerminate As Boolean = False) As Boolean Implements IPlanItem.StopDrive
         Dim isResult As Boolean
 
         Try
@@ -424,20 +424,20 @@ Partial Friend Class AxisController
         Return isResult
     End Function
 
-    Public Sub SetMode(ByVal ibtLevel As IPlanItem.PlanItemMode) Implements IPlanItem.SetMode
+    Public Sub SetSpeedPreset(ByVal ibtLevel As IPlanItem.PlanItemMode) Implements IPlanItem.SetSpeedPreset
         ' Out-of-range levels and send failures are not caught here and reach the caller. The
         ' level is recorded only after SetPosition returns.
-        Call SetPosition(arrSpeedLevel(ibtLevel).FirstValue, arrSpeedLevel(ibtLevel).SecondValue, arrSpeedLevel(ibtLevel).ThirdValue)
+        Call SetDriveSpeed(arrSpeedLevel(ibtLevel).FirstValue, arrSpeedLevel(ibtLevel).SecondValue, arrSpeedLevel(ibtLevel).ThirdValue)
         ibtSpeedLevel = ibtLevel
     End Sub
 
-    Public Function GetMode() As IPlanItem.PlanItemMode Implements IPlanItem.GetMode
+    Public Function GetSpeedPreset() As IPlanItem.PlanItemMode Implements IPlanItem.GetSpeedPreset
         Return ibtSpeedLevel
     End Function
 
-    Public Function GetDistance() As Double Implements IPlanItem.GetScale
+    Public Function GetPosition() As Double Implements IPlanItem.GetPosition
         Dim rResult As Double
-        Dim dbPulse As Integer = GetCount()
+        Dim dbPulse As Integer = GetPulseCount()
 
         ' Example: 5000 pulses at the default 0.0002 per pulse give 1.0 in the unit held by
         ' strSpeedCoefficientUnit.
@@ -445,7 +445,7 @@ Partial Friend Class AxisController
         Return rResult
     End Function
 
-    Public Function IsEnabled() As Boolean Implements IPlanItem.IsEnabled
+    Public Function ResetPosition() As Boolean Implements IPlanItem.ResetPosition
         Dim isResult As Boolean
 
         Dim stCommand As String
@@ -457,7 +457,7 @@ Partial Friend Class AxisController
         Return isResult
     End Function
 
-    Public Function TrySetScale(ByVal dbtDistanceUnit As Double) As Boolean Implements IPlanItem.TrySetScale
+    Public Function SetCurrentPosition(ByVal dbtDistanceUnit As Double) As Boolean Implements IPlanItem.SetCurrentPosition
         Dim iPlsCnt As Integer
         ' CInt rounds half to even. Example: 0.5 at 0.0002 per pulse gives 2500, sent as
         ' "RC:1+P2500" for unit 1, or as "RC:1-P2500" when reversal is on. There is no Try here,
@@ -529,7 +529,7 @@ Partial Friend Class AxisController
 
 #Region "定量移動"
 
-    Public Function SetActive(ByVal icPosition As Integer, Optional ByVal sstep As Boolean = False) As Boolean Implements IPlanItem.SetActive
+    Public Function MoveRelative(ByVal icPosition As Integer, Optional ByVal sstep As Boolean = False) As Boolean Implements IPlanItem.MoveRelative
         Dim isResult As Boolean
 
         Try
@@ -567,19 +567,19 @@ Partial Friend Class AxisController
         End Try
         Return isResult
     End Function
-    Public Function SetSpeed(ByVal dbtDistanceUnit As Double) As Boolean Implements IPlanItem.SetSpeed
+    Public Function MoveRelativeDistance(ByVal dbtDistanceUnit As Double) As Boolean Implements IPlanItem.MoveRelativeDistance
         Dim icPosition As Integer
         ' Example: 1.0 / 0.0002 gives 5000 pulses. A quotient beyond the Integer range throws
-        ' here, outside SetActive's handler.
+        ' here, outside MoveRelative's handler.
         icPosition = CInt(dbtDistanceUnit / dbSpeedCoefficient)
-        Dim Resu As Boolean = SetActive(icPosition, False)
+        Dim Resu As Boolean = MoveRelative(icPosition, False)
         Return Resu
     End Function
 
 #End Region
 
 #Region "絶対定位置"
-    Public Function SetLevel(ByVal icPosition As Integer, Optional ByVal sstep As Boolean = False) As Boolean Implements IPlanItem.SetLevel
+    Public Function MoveAbsolute(ByVal icPosition As Integer, Optional ByVal sstep As Boolean = False) As Boolean Implements IPlanItem.MoveAbsolute
 
         Dim isResult As Boolean
         Try
@@ -612,10 +612,10 @@ Partial Friend Class AxisController
 
         Return isResult
     End Function
-    Public Function SetLimit(dbtDistanceUnit As Double) As Boolean Implements IPlanItem.SetLimit
-        ' Converts a distance to pulses the same way as SetSpeed; for example, 2.0 at 0.0002 per
-        ' pulse targets 10000. The conversion runs outside SetLevel's handler.
-        Dim iResult As Boolean = SetLevel(CInt(dbtDistanceUnit / dbSpeedCoefficient), False)
+    Public Function MoveAbsoluteDistance(dbtDistanceUnit As Double) As Boolean Implements IPlanItem.MoveAbsoluteDistance
+        ' Converts a distance to pulses the same way as MoveRelativeDistance; for example, 2.0 at 0.0002 per
+        ' pulse targets 10000. The conversion runs outside MoveAbsolute's handler.
+        Dim iResult As Boolean = MoveAbsolute(CInt(dbtDistanceUnit / dbSpeedCoefficient), False)
         Return iResult
     End Function
 #End Region
@@ -626,18 +626,18 @@ Partial Friend Class AxisController
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function SetTag(byDirection As String, Optional ByVal sstep As Boolean = False) As Boolean Implements IPlanItem.SetTag
+    Public Function BlockMove(byDirection As String, Optional ByVal sstep As Boolean = False) As Boolean Implements IPlanItem.BlockMove
         Dim itPos As Integer
         If byDirection = "+" Then
             ' One jog step is dbPulse1Distance pulses, rounded by CInt. With the default of 1000,
-            ' "+" sends "M:<unit>+P1000". SetActive flips the sign again when reversal is on, and
+            ' "+" sends "M:<unit>+P1000". MoveRelative flips the sign again when reversal is on, and
             ' a step that rounds to 0 sends nothing.
             itPos = CInt(dbPulse1Distance)
         Else
             itPos = CInt(-dbPulse1Distance)
         End If
 
-        Dim iRes As Boolean = SetActive(itPos, sstep)
+        Dim iRes As Boolean = MoveRelative(itPos, sstep)
         Return iRes
     End Function
 
@@ -646,7 +646,7 @@ Partial Friend Class AxisController
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function Reset(Optional ByVal sstep As Boolean = False) As Boolean Implements IPlanItem.Reset
+    Public Function ReturnHome(Optional ByVal sstep As Boolean = False) As Boolean Implements IPlanItem.ReturnHome
         Dim isResult As Boolean
 
         Try
@@ -813,15 +813,15 @@ Partial Friend Class AxisController
         strOperationFileName = OperationFileName
 
         ' 仮値の設定
-        TrySetPosition(IPlanItem.PlanItemMode.Speed2, 200, 200, 0)
-        TrySetPosition(IPlanItem.PlanItemMode.Speed3, 500, 1000, 10)
-        TrySetPosition(IPlanItem.PlanItemMode.Speed4, 1000, 3000, 100)
-        TrySetPosition(IPlanItem.PlanItemMode.Speed5, 1000, 6000, 150)
-        TrySetPosition(IPlanItem.PlanItemMode.InitSpeed, 1000, 5000, 150)
-        TrySetPosition(IPlanItem.PlanItemMode.Speed1, 200, 200, 0)
+        TrySetPresetSpeeds(IPlanItem.PlanItemMode.Speed2, 200, 200, 0)
+        TrySetPresetSpeeds(IPlanItem.PlanItemMode.Speed3, 500, 1000, 10)
+        TrySetPresetSpeeds(IPlanItem.PlanItemMode.Speed4, 1000, 3000, 100)
+        TrySetPresetSpeeds(IPlanItem.PlanItemMode.Speed5, 1000, 6000, 150)
+        TrySetPresetSpeeds(IPlanItem.PlanItemMode.InitSpeed, 1000, 5000, 150)
+        TrySetPresetSpeeds(IPlanItem.PlanItemMode.Speed1, 200, 200, 0)
 
 
-        ' Each TrySetPosition call above sets isChanged, so the flag is cleared here to leave a
+        ' Each TrySetPresetSpeeds call above sets isChanged, so the flag is cleared here to leave a
         ' new axis with default presets counted as unmodified.
         isChanged = False
 

@@ -37,7 +37,7 @@ Class AxisPanel
 
             targetPosition(i).Text = m_AreaAxiss(i).GetUnitText()
             ' Shown in position units, the inverse of the conversion in SetBlockMoveSize.
-            blockSize(i).Text = m_AreaAxiss(i).GetJogSpeed() * m_AreaAxiss(i).GetUnitSize()
+            blockSize(i).Text = m_AreaAxiss(i).GetBlockMoveSize() * m_AreaAxiss(i).GetUnitSize()
         Next
         m_WatchTimer = watchTimer
         m_WatchTimer.Interval = m_WatchTimerInterval
@@ -46,7 +46,7 @@ Class AxisPanel
         Dim i As Integer
         For i = 0 To m_AreaAxiss.Length - 1
             If (m_AreaAxiss(i) IsNot Nothing) Then
-                If (m_AreaAxiss(i).IsValid()) Then
+                If (m_AreaAxiss(i).IsBusy()) Then
                     Return True
                 End If
             End If
@@ -56,19 +56,19 @@ Class AxisPanel
     Public Sub StartBlockMove(ByVal axisIndex As Integer, ByVal dir As String)
         Try
             Dim axis As IPlanItem = Me.m_AreaAxiss(axisIndex)
-            ' A new command is ignored while IsValid() reports True, the test IsAnyAxisBusy uses
+            ' A new command is ignored while IsBusy() reports True, the test IsAnyAxisBusy uses
             ' for busy.
-            If (axis.IsValid()) Then Exit Sub
+            If (axis.IsBusy()) Then Exit Sub
             Cursor.Current = Cursors.WaitCursor
 
             m_AreaAxisIndex = axisIndex
             ' The timer starts before the command so the readouts follow it; the catch turns it
             ' off again if the command throws.
             m_WatchTimer.Enabled = True
-            If (axis.GetMode() <> IPlanItem.PlanItemMode.Speed1) Then
-                axis.SetMode(IPlanItem.PlanItemMode.Speed1)
+            If (axis.GetSpeedPreset() <> IPlanItem.PlanItemMode.Speed1) Then
+                axis.SetSpeedPreset(IPlanItem.PlanItemMode.Speed1)
             End If
-            axis.SetTag(dir, True)
+            axis.BlockMove(dir, True)
 
         Catch ex As Exception
             m_WatchTimer.Enabled = False
@@ -80,12 +80,12 @@ Class AxisPanel
     Public Sub ResetAxisPosition(ByVal axisIndex As Integer)
         Try
             Dim axis As IPlanItem = Me.m_AreaAxiss(axisIndex)
-            If (axis.IsValid()) Then Exit Sub
+            If (axis.IsBusy()) Then Exit Sub
             Cursor.Current = Cursors.WaitCursor
 
             ' Unlike the other commands this refreshes once directly instead of starting the
             ' timer.
-            axis.IsEnabled()
+            axis.ResetPosition()
             m_AreaAxisIndex = axisIndex
             RefreshPositions()
 
@@ -99,14 +99,14 @@ Class AxisPanel
     Public Sub ReturnAxisHome(ByVal axisIndex As Integer)
         Try
             Dim axis As IPlanItem = Me.m_AreaAxiss(axisIndex)
-            If (axis.IsValid()) Then Exit Sub
+            If (axis.IsBusy()) Then Exit Sub
             Cursor.Current = Cursors.WaitCursor
 
             m_AreaAxisIndex = axisIndex
             m_WatchTimer.Enabled = True
             ' False means no homing was started, so polling stops at once; on True the timer is
             ' kept on for the move.
-            If (axis.Reset(True)) Then
+            If (axis.ReturnHome(True)) Then
                 If (Not m_WatchTimer.Enabled) Then
                     m_WatchTimer.Enabled = True
                 End If
@@ -149,15 +149,15 @@ Class AxisPanel
     Public Sub ReturnAxisToReference(ByVal axisIndex As Integer)
         Try
             Dim axis As IPlanItem = Me.m_AreaAxiss(axisIndex)
-            If (axis.IsValid()) Then Exit Sub
+            If (axis.IsBusy()) Then Exit Sub
             Cursor.Current = Cursors.WaitCursor
 
             m_AreaAxisIndex = axisIndex
             m_WatchTimer.Enabled = True
-            If (axis.GetMode() <> IPlanItem.PlanItemMode.Speed1) Then
-                axis.SetMode(IPlanItem.PlanItemMode.Speed1)
+            If (axis.GetSpeedPreset() <> IPlanItem.PlanItemMode.Speed1) Then
+                axis.SetSpeedPreset(IPlanItem.PlanItemMode.Speed1)
             End If
-            axis.SetLevel(0, True) '0 : return to r.
+            axis.MoveAbsolute(0, True) '0 : return to r.
 
         Catch ex As Exception
             m_WatchTimer.Enabled = False
@@ -171,7 +171,7 @@ Class AxisPanel
             Dim axis As IPlanItem = Me.m_AreaAxiss(axisIndex)
             ' A True result leaves the timer running so the stopping axis is watched until
             ' CheckBusy finds nothing busy.
-            If (Not axis.SetFlag(False, True)) Then
+            If (Not axis.StopDrive(False, True)) Then
                 m_WatchTimer.Enabled = False
             End If
             Cursor.Current = Cursors.Default
@@ -186,7 +186,7 @@ Class AxisPanel
     Public Sub StartMove(ByVal axisIndex As Integer, ByVal k As Integer, ByVal pos As String)
         Try
             Dim axis As IPlanItem = Me.m_AreaAxiss(axisIndex)
-            If (axis.IsValid()) Then Exit Sub
+            If (axis.IsBusy()) Then Exit Sub
             m_AreaAxisIndex = axisIndex
 
             m_WatchTimer.Enabled = True
@@ -194,8 +194,8 @@ Class AxisPanel
             ' k is an offset from Speed2 within PlanItemMode, so k = 0 selects Speed2 and k = 2 the value
             ' two past it.
             Dim mode As IPlanItem.PlanItemMode = IPlanItem.PlanItemMode.Speed2 + k
-            If (axis.GetMode() <> mode) Then
-                axis.SetMode(mode)
+            If (axis.GetSpeedPreset() <> mode) Then
+                axis.SetSpeedPreset(mode)
             End If
 
             axis.MoveStart(pos)
@@ -211,7 +211,7 @@ Class AxisPanel
             ' Kept as the current axis so RefreshPositions updates this axis's label when no group
             ' is set.
             m_AreaAxisIndex = axisIndex
-            If (Not Me.m_AreaAxiss(Me.m_AreaAxisIndex).SetFlag(False, True)) Then
+            If (Not Me.m_AreaAxiss(Me.m_AreaAxisIndex).StopDrive(False, True)) Then
                 m_WatchTimer.Enabled = False
             End If
 
@@ -226,7 +226,7 @@ Class AxisPanel
         CheckBusy()
         If (m_GroupAll Is Nothing) Then
             If (Me.m_AreaAxiss(Me.m_AreaAxisIndex) IsNot Nothing AndAlso Me.m_AreaAxiss(Me.m_AreaAxisIndex).Parent.MonitorAvailable) Then
-                Me.m_lblCurPositions(Me.m_AreaAxisIndex).Text = Me.m_AreaAxiss(Me.m_AreaAxisIndex).GetScale()
+                Me.m_lblCurPositions(Me.m_AreaAxisIndex).Text = Me.m_AreaAxiss(Me.m_AreaAxisIndex).GetPosition()
             End If
         Else
             'update all axises.
@@ -258,7 +258,7 @@ Class AxisPanel
                 ' one by one.
                 For i As Integer = Me.m_GroupAll.AxesCount To Me.m_AreaAxiss.Length - 1
                     If (Me.m_AreaAxiss(i) IsNot Nothing AndAlso Me.m_AreaAxiss(i).Parent.MonitorAvailable) Then
-                        Me.m_lblCurPositions(i).Text = Me.m_AreaAxiss(i).GetScale()
+                        Me.m_lblCurPositions(i).Text = Me.m_AreaAxiss(i).GetPosition()
                     End If
                 Next
             End If
@@ -272,7 +272,7 @@ Class AxisPanel
             For i As Integer = 0 To Me.m_AreaAxiss.Length - 1
                 If (Me.m_AreaAxiss(i) IsNot Nothing) Then
                     axis = Me.m_AreaAxiss(i)
-                    If (axis.IsValid()) Then
+                    If (axis.IsBusy()) Then
                         terminated = False
                         Exit For
                     End If
@@ -287,7 +287,7 @@ Class AxisPanel
                     For i As Integer = m_GroupAll.AxesCount To Me.m_AreaAxiss.Length - 1
                         If (Me.m_AreaAxiss(i) IsNot Nothing) Then
                             axis = Me.m_AreaAxiss(i)
-                            If (axis.IsValid()) Then
+                            If (axis.IsBusy()) Then
                                 terminated = False
                                 Exit For
                             End If
@@ -318,7 +318,7 @@ Class AxisPanel
                 stepCount = CInt(stepCount / ax.GetUnitSize())
                 txtbox.Text = CStr(stepCount * ax.GetUnitSize())
 
-                ax.SetJogSpeed(stepCount)
+                ax.SetBlockMoveSize(stepCount)
             End If
 
         Catch ex As Exception

@@ -560,7 +560,7 @@ Friend MustInherit Class ControllerDevice
     Public Function ReadPositions(ByVal positions() As Double) As Boolean Implements IPlanTable.ReadPositions
         Try
             For i As Integer = 0 To Math.Min(positions.Length, AxesCount) - 1
-                positions(i) = Item(i + 1).GetScale()
+                positions(i) = Item(i + 1).GetPosition()
             Next
             Return True
         Catch ex As Exception
@@ -587,7 +587,7 @@ Friend MustInherit Class ControllerDevice
     ''' Homes every axis.
     ''' </summary>
     Public Function ReturnAllAxesHome(Optional ByVal force As Boolean = False) As Boolean Implements IPlanTable.ReturnAllAxesHome
-        Return Enumerable.Range(1, AxesCount).All(Function(i) Item(i).Reset(force))
+        Return Enumerable.Range(1, AxesCount).All(Function(i) Item(i).ReturnHome(force))
     End Function
 
     ''' <summary>
@@ -595,7 +595,7 @@ Friend MustInherit Class ControllerDevice
     ''' </summary>
     Public Function SetEnabled(ByVal enabled As Boolean, Optional ByVal force As Boolean = False) As Boolean Implements IPlanTable.SetEnabled
         If enabled Then Return True
-        Return axes(0).SetFlag(True, Not force)
+        Return axes(0).StopDrive(True, Not force)
     End Function
 
     Public Function GetGuestCount() As Integer Implements IPlanTable.GetGuestCount
@@ -677,14 +677,14 @@ Friend MustInherit Class ControllerDevice
 
     Public Function SetValues(ByVal positions() As Double, ByVal count As Integer) As Boolean Implements IPlanTable.SetValues
         For i As Integer = 0 To Math.Min(count, axes.Count) - 1
-            If Not axes(i).TrySetScale(positions(i)) Then Return False
+            If Not axes(i).SetCurrentPosition(positions(i)) Then Return False
         Next
         Return True
     End Function
 
     Public Function FillValues(ByVal positions() As Double, ByVal count As Integer) As Boolean Implements IPlanTable.FillValues
         For i As Integer = 0 To Math.Min(count, axes.Count) - 1
-            If Not axes(i).SetLimit(positions(i)) Then Return False
+            If Not axes(i).MoveAbsoluteDistance(positions(i)) Then Return False
         Next
         Return True
     End Function

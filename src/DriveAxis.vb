@@ -101,12 +101,12 @@ Partial Friend Class DriveAxis
     End Sub
 
 
-    Public Function GetSpeed() As Double Implements IPlanItem.GetJogSpeed
+    Public Function GetBlockMoveSize() As Double Implements IPlanItem.GetBlockMoveSize
         Return blockMoveSize
     End Function
 
 
-    Public Sub SetSpeed2(ByVal value As Double) Implements IPlanItem.SetJogSpeed
+    Public Sub SetBlockMoveSize(ByVal value As Double) Implements IPlanItem.SetBlockMoveSize
         If value <> 0 Then
             blockMoveSize = value
             settingsChanged = True
@@ -147,14 +147,14 @@ Partial Friend Class DriveAxis
     ''' <summary>
     ''' The controller's pulse count for this axis, in the axis's own direction.
     ''' </summary>
-    Public Function GetCount() As Integer Implements IPlanItem.GetCount
+    Public Function GetPulseCount() As Integer Implements IPlanItem.GetPulseCount
         Dim pulses As Integer = device.GetPulseCount(driverId)
         If isReverse = True Then pulses = -pulses
         Return pulses
     End Function
 
 
-    Public Function TrySetText(ByVal value As String) As Boolean Implements IPlanItem.TrySetText
+    Public Function TrySetUnitText(ByVal value As String) As Boolean Implements IPlanItem.TrySetUnitText
         SetUnitText(value)
         Return True
     End Function
@@ -176,7 +176,7 @@ Partial Friend Class DriveAxis
     End Property
 
 
-    Private Property Note As String Implements IPlanItem.Text
+    Private Property StageId As String Implements IPlanItem.StageId
         Set(ByVal value As String)
             If unitName <> value Then
                 unitName = value
@@ -189,7 +189,7 @@ Partial Friend Class DriveAxis
     End Property
 
 
-    Public Function TryGetPosition(ByVal pos As PlanItemMode, ByRef dataS As Integer, ByRef dataF As Integer, ByRef dataR As Integer) As Boolean Implements IPlanItem.TryGetPosition
+    Public Function TryGetPresetSpeeds(ByVal pos As PlanItemMode, ByRef dataS As Integer, ByRef dataF As Integer, ByRef dataR As Integer) As Boolean Implements IPlanItem.TryGetPresetSpeeds
         Try
             dataS = speedSettings(pos).FirstValue
             dataF = speedSettings(pos).SecondValue
@@ -202,12 +202,12 @@ Partial Friend Class DriveAxis
     End Function
 
 
-    Public Function TrySetPosition(ByVal pos As PlanItemMode, ByVal dataS As Integer, ByVal dataF As Integer, ByVal dataR As Integer) As Boolean Implements IPlanItem.TrySetPosition
+    Public Function TrySetPresetSpeeds(ByVal pos As PlanItemMode, ByVal dataS As Integer, ByVal dataF As Integer, ByVal dataR As Integer) As Boolean Implements IPlanItem.TrySetPresetSpeeds
         Try
             speedSettings(pos).FirstValue = dataS
             speedSettings(pos).SecondValue = dataF
             speedSettings(pos).ThirdValue = dataR
-            ' If the edited preset is the one last sent, GetMode falls back to InitSpeed so it no
+            ' If the edited preset is the one last sent, GetSpeedPreset falls back to InitSpeed so it no
             ' longer reports values the controller never received.
             If pos = lastPreset Then
                 lastPreset = PlanItemMode.InitSpeed
@@ -223,15 +223,15 @@ Partial Friend Class DriveAxis
     End Function
 
 
-    Public Function IsValid() As Boolean Implements IPlanItem.IsValid
+    Public Function IsBusy() As Boolean Implements IPlanItem.IsBusy
         Return device.IsBusy()
     End Function
 
-    Public Sub SetPosition(ByVal acc As Integer, ByVal strV As Integer, ByVal fstV As Integer) Implements IPlanItem.SetPosition
+    Public Sub SetDriveSpeed(ByVal slow As Integer, ByVal fast As Integer, ByVal rate As Integer) Implements IPlanItem.SetDriveSpeed
         ' A zero first value is never sent; 1 goes in its place. For example, SetPosition(0, 500,
         ' 1000) on axis 1 sends "D:1S1F500R1000".
-        If acc = 0 Then acc = 1
-        Dim cmd As String = String.Format("D:{0}S{1}F{2}R{3}", driverId, acc, strV, fstV)
+        If slow = 0 Then slow = 1
+        Dim cmd As String = String.Format("D:{0}S{1}F{2}R{3}", driverId, slow, fast, rate)
         device.SendCommand(cmd)
     End Sub
 
@@ -273,12 +273,12 @@ Partial Friend Class DriveAxis
 
 
     ''' <summary>
-    ''' limsw True sends "L:E" without an axis number; False sends "L:" for this axis only.
+    ''' stopAll True sends "L:E" without an axis number; False sends "L:" for this axis only.
     ''' </summary>
-    Public Function SetFlag(ByVal limsw As Boolean, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.SetFlag
+    Public Function StopDrive(ByVal stopAll As Boolean, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.StopDrive
         Try
             Dim cmd As String
-            If limsw = True Then
+            If stopAll = True Then
                 cmd = "L:E"
             Else
                 cmd = "L:" & driverId
@@ -317,28 +317,28 @@ Partial Friend Class DriveAxis
     ''' <summary>
     ''' Sends the preset's three values and records it as the preset in effect.
     ''' </summary>
-    Public Sub SetMode(ByVal stPos As PlanItemMode) Implements IPlanItem.SetMode
-        SetPosition(speedSettings(stPos).FirstValue, speedSettings(stPos).SecondValue, speedSettings(stPos).ThirdValue)
+    Public Sub SetSpeedPreset(ByVal stPos As PlanItemMode) Implements IPlanItem.SetSpeedPreset
+        SetDriveSpeed(speedSettings(stPos).FirstValue, speedSettings(stPos).SecondValue, speedSettings(stPos).ThirdValue)
         lastPreset = stPos
     End Sub
 
-    Public Function GetMode() As PlanItemMode Implements IPlanItem.GetMode
+    Public Function GetSpeedPreset() As PlanItemMode Implements IPlanItem.GetSpeedPreset
         Return lastPreset
     End Function
 
     ''' <summary>
     ''' Pulse count times pitch: 5000 pulses at 0.0002 gives 1.0 in the current unit.
     ''' </summary>
-    Public Function GetPosition() As Double Implements IPlanItem.GetScale
+    Public Function GetPosition() As Double Implements IPlanItem.GetPosition
         Dim [step] As Integer
-        [step] = GetCount()
+        [step] = GetPulseCount()
         Return [step] * pitch
     End Function
 
     ''' <summary>
     ''' Sends the "R:" command and always returns True without reading a reply.
     ''' </summary>
-    Public Function IsEnabled() As Boolean Implements IPlanItem.IsEnabled
+    Public Function ResetPosition() As Boolean Implements IPlanItem.ResetPosition
         Dim cmd As String
         cmd = "R:" & driverId
         device.SendCommand(cmd)
@@ -351,7 +351,7 @@ Partial Friend Class DriveAxis
     ''' "RC:1+P2500". There is no Try here, so a result outside the Integer range throws to the
     ''' caller.
     ''' </summary>
-    Public Function TrySetScale(ByVal rVal As Double) As Boolean Implements IPlanItem.TrySetScale
+    Public Function SetCurrentPosition(ByVal rVal As Double) As Boolean Implements IPlanItem.SetCurrentPosition
         Dim st As Integer
         st = rVal / pitch
 
@@ -411,7 +411,7 @@ Partial Friend Class DriveAxis
     ''' Same commands as DriveStart. Unless noCheck is set, the result comes from device.WaitUntilStopped(0, 0)
     ''' rather than from sending the command.
     ''' </summary>
-    Public Function SetActive(ByVal [step] As Integer, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.SetActive
+    Public Function MoveRelative(ByVal [step] As Integer, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.MoveRelative
         Try
             If [step] = 0 Then Return True
 
@@ -442,16 +442,16 @@ Partial Friend Class DriveAxis
         End Try
     End Function
 
-    Public Function SetSpeed(ByVal distance As Double) As Boolean Implements IPlanItem.SetSpeed
+    Public Function MoveRelativeDistance(ByVal distance As Double) As Boolean Implements IPlanItem.MoveRelativeDistance
         Dim [step] As Integer = distance / pitch
-        Dim ret As Boolean = SetActive([step])
+        Dim ret As Boolean = MoveRelative([step])
         Return ret
     End Function
 
     ''' <summary>
     ''' Absolute move: "A:" instead of "M:". Zero is sent here, unlike in the relative moves.
     ''' </summary>
-    Public Function SetLevel(ByVal [step] As Integer, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.SetLevel
+    Public Function MoveAbsolute(ByVal [step] As Integer, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.MoveAbsolute
         Try
             If isReverse = True Then
                 [step] = -[step]
@@ -478,15 +478,15 @@ Partial Friend Class DriveAxis
         End Try
     End Function
 
-    Public Function SetLimit(ByVal distance As Double) As Boolean Implements IPlanItem.SetLimit
-        ' distance / pitch is converted to Integer before SetLevel runs, so an overflow throws
-        ' here, outside SetLevel's Try.
-        Dim ret As Boolean = SetLevel(distance / pitch)
+    Public Function MoveAbsoluteDistance(ByVal distance As Double) As Boolean Implements IPlanItem.MoveAbsoluteDistance
+        ' distance / pitch is converted to Integer before MoveAbsolute runs, so an overflow throws
+        ' here, outside MoveAbsolute's Try.
+        Dim ret As Boolean = MoveAbsolute(distance / pitch)
         Return ret
     End Function
 
 
-    Public Function SetTag(ByVal direction As String, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.SetTag
+    Public Function BlockMove(ByVal direction As String, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.BlockMove
         Dim st As Integer
 
         If direction = "+" Then
@@ -497,7 +497,7 @@ Partial Friend Class DriveAxis
             st = -blockMoveSize
         End If
 
-        Dim ret As Boolean = SetActive(st, noCheck)
+        Dim ret As Boolean = MoveRelative(st, noCheck)
         Return ret
 
     End Function
@@ -507,7 +507,7 @@ Partial Friend Class DriveAxis
     ''' Homing direction follows isReverse: "-" is added only when reversed. After homing, the
     ''' preset in effect is taken as InitSpeed.
     ''' </summary>
-    Public Function Reset(Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.Reset
+    Public Function ReturnHome(Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.ReturnHome
         Try
             Dim cmd As String
             If isReverse = True Then
@@ -623,18 +623,18 @@ Partial Friend Class DriveAxis
 
 
     ''' <summary>
-    ''' Default presets. The flag is cleared at the end because each TrySetPosition call sets it.
+    ''' Default presets. The flag is cleared at the end because each TrySetPresetSpeeds call sets it.
     ''' </summary>
     Public Sub New(ByVal cp700 As Cp700Device, ByVal pid As Integer, ByVal name As String)
         device = cp700
         driverId = pid
         objectName = name
-        TrySetPosition(PlanItemMode.Speed2, 200, 200, 0)
-        TrySetPosition(PlanItemMode.Speed3, 500, 1000, 10)
-        TrySetPosition(PlanItemMode.Speed4, 1000, 3000, 100)
-        TrySetPosition(PlanItemMode.Speed5, 1000, 6000, 150)
-        TrySetPosition(PlanItemMode.InitSpeed, 1000, 5000, 150)
-        TrySetPosition(PlanItemMode.Speed1, 200, 200, 0)
+        TrySetPresetSpeeds(PlanItemMode.Speed2, 200, 200, 0)
+        TrySetPresetSpeeds(PlanItemMode.Speed3, 500, 1000, 10)
+        TrySetPresetSpeeds(PlanItemMode.Speed4, 1000, 3000, 100)
+        TrySetPresetSpeeds(PlanItemMode.Speed5, 1000, 6000, 150)
+        TrySetPresetSpeeds(PlanItemMode.InitSpeed, 1000, 5000, 150)
+        TrySetPresetSpeeds(PlanItemMode.Speed1, 200, 200, 0)
         settingsChanged = False
     End Sub
 

@@ -6,27 +6,27 @@ Friend Interface IPlanItem
 
     Sub SetLabel(value As String)
 
-    Property Text As String
+    Property StageId As String
 
-    Function IsValid() As Boolean
-
-    ''' <summary>
-    ''' Positions are passed as Integer here, while scale, speed and limit are Double.
-    ''' </summary>
-    Sub SetPosition(xPos As Integer, yPos As Integer, zPos As Integer)
-
-    Sub SetMode(mode As PlanItemMode)
-
-    Function GetMode() As PlanItemMode
+    Function IsBusy() As Boolean
 
     ''' <summary>
-    ''' Positions come back through the ByRef arguments, with the Boolean result beside them.
+    ''' The speeds and the rate are passed as Integer here, while positions and distances are Double.
     ''' </summary>
-    Function TryGetPosition(mode As PlanItemMode, ByRef xPos As Integer, ByRef yPos As Integer, ByRef zPos As Integer) As Boolean
+    Sub SetDriveSpeed(slow As Integer, fast As Integer, rate As Integer)
 
-    Function TrySetPosition(mode As PlanItemMode, xPos As Integer, yPos As Integer, zPos As Integer) As Boolean
+    Sub SetSpeedPreset(preset As PlanItemMode)
 
-    Function GetCount() As Integer
+    Function GetSpeedPreset() As PlanItemMode
+
+    ''' <summary>
+    ''' The preset's speeds come back through the ByRef arguments, with the Boolean result beside them.
+    ''' </summary>
+    Function TryGetPresetSpeeds(preset As PlanItemMode, ByRef slow As Integer, ByRef fast As Integer, ByRef rate As Integer) As Boolean
+
+    Function TrySetPresetSpeeds(preset As PlanItemMode, slow As Integer, fast As Integer, rate As Integer) As Boolean
+
+    Function GetPulseCount() As Integer
 
     Function MoveStart(direction As String) As Boolean
 
@@ -36,9 +36,9 @@ Friend Interface IPlanItem
 
     Sub SetUnitSize(value As Double)
 
-    Function GetJogSpeed() As Double
+    Function GetBlockMoveSize() As Double
 
-    Sub SetJogSpeed(value As Double)
+    Sub SetBlockMoveSize(value As Double)
 
     Function GetReversed() As Boolean
 
@@ -46,27 +46,27 @@ Friend Interface IPlanItem
 
     Function GetLastError() As String
 
-    Function GetScale() As Double
+    Function GetPosition() As Double
 
-    Function IsEnabled() As Boolean
+    Function ResetPosition() As Boolean
 
-    Function TrySetScale(value As Double) As Boolean
+    Function SetCurrentPosition(position As Double) As Boolean
 
-    Function TrySetText(value As String) As Boolean
+    Function TrySetUnitText(value As String) As Boolean
 
-    Function SetActive(index As Integer, Optional force As Boolean = False) As Boolean
+    Function MoveRelative(pulses As Integer, Optional noCheck As Boolean = False) As Boolean
 
-    Function SetSpeed(value As Double) As Boolean
+    Function MoveRelativeDistance(distance As Double) As Boolean
 
-    Function SetLevel(level As Integer, Optional force As Boolean = False) As Boolean
+    Function MoveAbsolute(pulses As Integer, Optional noCheck As Boolean = False) As Boolean
 
-    Function SetLimit(value As Double) As Boolean
+    Function MoveAbsoluteDistance(distance As Double) As Boolean
 
-    Function SetTag(tag As String, Optional force As Boolean = False) As Boolean
+    Function BlockMove(direction As String, Optional noCheck As Boolean = False) As Boolean
 
-    Function SetFlag(value As Boolean, Optional force As Boolean = False) As Boolean
+    Function StopDrive(stopAll As Boolean, Optional noCheck As Boolean = False) As Boolean
 
-    Function Reset(Optional force As Boolean = False) As Boolean
+    Function ReturnHome(Optional noCheck As Boolean = False) As Boolean
 
     ''' <summary>
     ''' Values are explicit from 0 to 5, so each mode keeps its number if members are reordered.

@@ -72,7 +72,7 @@ Friend Class SetPositionForm
                 ' The limit check runs only when the entry differs from the displayed current
                 ' value. An unchanged entry is accepted even if it lies outside the limits.
                 If dblValue <> cmpValue Then
-                    If axis.TrySetScale(dblValue) = False Then '許容範囲をオーバーしている場合
+                    If axis.SetCurrentPosition(dblValue) = False Then '許容範囲をオーバーしている場合
                         mstrLastError = axis.GetLastError()
                         CmpInput = False
                         Exit Function

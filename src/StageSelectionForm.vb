@@ -352,7 +352,7 @@ Partial Friend Class StageSelectionForm
         With SettingsDataGridView
             Dim nCol As Int32 = nDiv
 
-            .Item(nCol, cDG_ROW_STAGE_NAME).Value = xstage(1).Text
+            .Item(nCol, cDG_ROW_STAGE_NAME).Value = xstage(1).StageId
             .Item(nCol, cDG_ROW_MAX_SPEED).Value = CDbl(xstage.GetItemValue(cITEM_MAX_SPEED))
             .Item(nCol, cDG_ROW_START_SPEED).Value = CDbl(xstage.GetItemValue(cITEM_START_SPEED))
             .Item(nCol, cDG_ROW_RATE).Value = CDbl(xstage.GetItemValue(cITEM_RATE))
@@ -368,7 +368,7 @@ Partial Friend Class StageSelectionForm
 
             nCol += 1
 
-            .Item(nCol, cDG_ROW_STAGE_NAME).Value = xstage(2).Text
+            .Item(nCol, cDG_ROW_STAGE_NAME).Value = xstage(2).StageId
             .Item(nCol, cDG_ROW_MAX_SPEED).Value = CDbl(xstage.GetItemValue(cITEM2_MAX_SPEED))
             .Item(nCol, cDG_ROW_START_SPEED).Value = CDbl(xstage.GetItemValue(cITEM2_START_SPEED))
             .Item(nCol, cDG_ROW_RATE).Value = CDbl(xstage.GetItemValue(cITEM2_RATE))
@@ -383,7 +383,7 @@ Partial Friend Class StageSelectionForm
 
             nCol += 1
 
-            .Item(nCol, cDG_ROW_STAGE_NAME).Value = xstage(3).Text
+            .Item(nCol, cDG_ROW_STAGE_NAME).Value = xstage(3).StageId
             .Item(nCol, cDG_ROW_MAX_SPEED).Value = CDbl(xstage.GetItemValue(cITEM3_MAX_SPEED))
             .Item(nCol, cDG_ROW_START_SPEED).Value = CDbl(xstage.GetItemValue(cITEM3_START_SPEED))
             .Item(nCol, cDG_ROW_RATE).Value = CDbl(xstage.GetItemValue(cITEM3_RATE))
@@ -438,7 +438,7 @@ Partial Friend Class StageSelectionForm
         With SettingsDataGridView
             Dim nCol As Int32 = nDiv
 
-            xstage(1).Text = CStr(.Item(nCol, cDG_ROW_STAGE_NAME).Value)
+            xstage(1).StageId = CStr(.Item(nCol, cDG_ROW_STAGE_NAME).Value)
             xstage.SetItemValue(cITEM_MAX_SPEED, CStr(.Item(nCol, cDG_ROW_MAX_SPEED).Value))
             xstage.SetItemValue(cITEM_START_SPEED, CStr(.Item(nCol, cDG_ROW_START_SPEED).Value))
             xstage.SetItemValue(cITEM_RATE, CStr(.Item(nCol, cDG_ROW_RATE).Value))
@@ -456,7 +456,7 @@ Partial Friend Class StageSelectionForm
             ' 3, not column 1.
             If Not bFlipY Then nCol += 1
 
-            xstage(2).Text = CStr(.Item(nCol, cDG_ROW_STAGE_NAME).Value)
+            xstage(2).StageId = CStr(.Item(nCol, cDG_ROW_STAGE_NAME).Value)
             xstage.SetItemValue(cITEM2_MAX_SPEED, CStr(.Item(nCol, cDG_ROW_MAX_SPEED).Value))
             xstage.SetItemValue(cITEM2_START_SPEED, CStr(.Item(nCol, cDG_ROW_START_SPEED).Value))
             xstage.SetItemValue(cITEM2_RATE, CStr(.Item(nCol, cDG_ROW_RATE).Value))
@@ -471,7 +471,7 @@ Partial Friend Class StageSelectionForm
 
             If Not bFlipY Then nCol += 1
 
-            xstage(3).Text = CStr(.Item(nCol, cDG_ROW_STAGE_NAME).Value)
+            xstage(3).StageId = CStr(.Item(nCol, cDG_ROW_STAGE_NAME).Value)
             xstage.SetItemValue(cITEM3_MAX_SPEED, CStr(.Item(nCol, cDG_ROW_MAX_SPEED).Value))
             xstage.SetItemValue(cITEM3_START_SPEED, CStr(.Item(nCol, cDG_ROW_START_SPEED).Value))
             xstage.SetItemValue(cITEM3_RATE, CStr(.Item(nCol, cDG_ROW_RATE).Value))
