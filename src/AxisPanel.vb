@@ -13,16 +13,16 @@ Class AxisPanel
     Private m_WatchTimer As Timer
     Private m_AreaAxisIndex As Integer = 0
 
-    Public Sub New(ByVal abstract As IPlanTable, _
+    Public Sub New(ByVal controller As IPlanTable, _
                    ByVal watchTimer As Timer, _
                    ByVal curPositions() As Label, _
-                   ByVal targetPosition() As Label, _
-                   ByVal blockSize() As TextBox)
+                   ByVal unitLabels() As Label, _
+                   ByVal blockMoveSizeTextBoxes() As TextBox)
         Dim i As Integer
 
-        m_GroupAll = abstract
+        m_GroupAll = controller
         m_AreaAxisCount = m_GroupAll.AxesCount
-        ' Only as many axes are tracked as there are position labels; targetPosition and blockSize
+        ' Only as many axes are tracked as there are position labels; unitLabels and blockMoveSizeTextBoxes
         ' must be at least this long too.
         If (m_AreaAxisCount > curPositions.Length) Then
             m_AreaAxisCount = curPositions.Length
@@ -35,9 +35,9 @@ Class AxisPanel
             m_AreaAxiss(i) = m_GroupAll.Item(i + 1)
             m_lblCurPositions(i) = curPositions(i)
 
-            targetPosition(i).Text = m_AreaAxiss(i).GetUnitText()
+            unitLabels(i).Text = m_AreaAxiss(i).GetUnitText()
             ' Shown in position units, the inverse of the conversion in SetBlockMoveSize.
-            blockSize(i).Text = m_AreaAxiss(i).GetBlockMoveSize() * m_AreaAxiss(i).GetUnitSize()
+            blockMoveSizeTextBoxes(i).Text = m_AreaAxiss(i).GetBlockMoveSize() * m_AreaAxiss(i).GetUnitSize()
         Next
         m_WatchTimer = watchTimer
         m_WatchTimer.Interval = m_WatchTimerInterval

@@ -36,16 +36,16 @@ Partial Friend Class MainForm2
         ' Position i in this array and the other per-axis arrays below must be the same axis.
         ' AxisPanel and the output code index them by axis.
         _positionLabels = New Label() {Me.DisplayLabel6, DisplayLabel3, DisplayLabel2, DisplayLabel8, DisplayLabel10, DisplayLabel12, StatusLabel02, StatusLabel04, StatusLabel06}
-        _directionLabels2 = New Label() {Me.DisplayLabel5, DisplayLabel4, DisplayLabel1, DisplayLabel7, DisplayLabel9, DisplayLabel11, StatusLabel01, StatusLabel03, StatusLabel05}
+        _unitLabels = New Label() {Me.DisplayLabel5, DisplayLabel4, DisplayLabel1, DisplayLabel7, DisplayLabel9, DisplayLabel11, StatusLabel01, StatusLabel03, StatusLabel05}
         _blockMoveSizeTextBoxes = New TextBox() {Me.ValidatedTextBox4, ValidatedTextBox3, ValidatedTextBox2, ValidatedTextBox1, InputBox1, InputBox2, InputTextBox01, InputTextBox02, InputTextBox03}
-        '-- (2)ボタン配列の初期化
-        _blockMoveButtons = New Button() {Me.ClickButton30, ClickButton19, ClickButton18, ClickButton12, ActionButton7, ActionButton13, ClickButton06, ClickButton122, ClickButton182}
+        '-- ボタン配列の初期化
+        _resetButtons = New Button() {Me.ClickButton30, ClickButton19, ClickButton18, ClickButton12, ActionButton7, ActionButton13, ClickButton06, ClickButton122, ClickButton182}
         _returnHButtons = New Button() {Me.ClickButton28, ClickButton21, ClickButton16, ClickButton10, ActionButton5, ActionButton11, ClickButton04, ClickButton102, ClickButton162}
-        _resetButtons = New Button() {Me.ClickButton29, ClickButton20, ClickButton17, ClickButton11, ActionButton6, ActionButton12, ClickButton05, ClickButton112, ClickButton172}
-        _returnHomeButtons = New Button() {Me.ClickButton25, ClickButton24, ClickButton13, ClickButton7, ActionButton2, ActionButton8, ClickButton01, ClickButton07, ClickButton132}
+        _returnRButtons = New Button() {Me.ClickButton29, ClickButton20, ClickButton17, ClickButton11, ActionButton6, ActionButton12, ClickButton05, ClickButton112, ClickButton172}
+        _stopButtons = New Button() {Me.ClickButton25, ClickButton24, ClickButton13, ClickButton7, ActionButton2, ActionButton8, ClickButton01, ClickButton07, ClickButton132}
         ' Two entries per axis: an even index jogs the block forward and an odd index backward,
         ' and index \ 2 is the axis. For example, index 5 is axis 2, backward.
-        _blockMoveButtons2 = New Button() {Me.ClickButton27, ClickButton26, ClickButton22, ClickButton23, ClickButton15, ClickButton14, ClickButton9, ClickButton8, ActionButton4, ActionButton3, ActionButton10, ActionButton9, ClickButton03, ClickButton02, ClickButton09, ClickButton08, ClickButton152, ClickButton142}
+        _blockMoveButtons = New Button() {Me.ClickButton27, ClickButton26, ClickButton22, ClickButton23, ClickButton15, ClickButton14, ClickButton9, ClickButton8, ActionButton4, ActionButton3, ActionButton10, ActionButton9, ClickButton03, ClickButton02, ClickButton09, ClickButton08, ClickButton152, ClickButton142}
         ' Four entries per axis: index \ 4 is the axis and index Mod 4 picks which of the four
         ' forward jog buttons was pressed. For example, index 13 is axis 3, slot 1.
         _moveFButtons = New Button() {Me.HoldButton17, HoldButton18, PadButton1, PadButton2, PadButton10, PadButton9, PadButton8, PadButton7, HoldButton16, HoldButton15, HoldButton14, HoldButton13, HoldButton8, HoldButton7, HoldButton6, HoldButton5, PadButton22, PadButton21, PadButton20, PadButton19, MouseKey02, MouseKey01, PadButton28, PadButton27, MouseKey10, MouseKey09, MouseKey08, MouseKey07, MouseKey18, MouseKey17, MouseKey16, MouseKey15, MouseKey26, MouseKey25, MouseKey24, MouseKey23}
@@ -58,10 +58,10 @@ Partial Friend Class MainForm2
     End Sub
 #End Region
 
-    Private Sub SetFormWidth(ByVal gridSize As Integer)
-        Select Case gridSize
+    Private Sub SetFormWidth(ByVal guestCount As Integer)
+        Select Case guestCount
             Case 0
-                ' Any size other than 0 or 1 keeps the width set in the designer.
+                ' Any guest count other than 0 or 1 keeps the width set in the designer.
                 Me.Width = 422
             Case 1
                 Me.Width = 842
@@ -74,7 +74,7 @@ Partial Friend Class MainForm2
                 Call MsgBox(_excelHelper.LastError, MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
-            ' Selecting the first mode sends later coordinate output to the workbook that was just
+            ' Selecting Excel (optOutputTo1) sends later coordinate output to the workbook that was just
             ' opened.
             ModeRadioButton1.Checked = True
         Catch ex As Exception
@@ -84,13 +84,13 @@ Partial Friend Class MainForm2
 
     Private Sub OpenBookFromDialogClick(ByVal sender As Object, ByVal e As EventArgs) Handles ClickButton6.Click
         Try
-            Dim FILE_DIALOG As String
-            FILE_DIALOG = _excelHelper.SelectExcelFile(ExcelOpenDialog)
+            Dim bookPath As String
+            bookPath = _excelHelper.SelectExcelFile(ExcelOpenDialog)
             ' An empty path ends here and opens nothing.
-            If FILE_DIALOG.Length <= 0 Then
+            If bookPath.Length <= 0 Then
                 Exit Sub
             End If
-            If Not _excelHelper.OpenDataSheet(FILE_DIALOG) Then
+            If Not _excelHelper.OpenDataSheet(bookPath) Then
                 Call MsgBox(_excelHelper.LastError, MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
@@ -102,37 +102,37 @@ Partial Friend Class MainForm2
 
     Private Sub OutputXyzClick(ByVal sender As Object, ByVal e As EventArgs) Handles ClickButton4.Click
         Try
-            Dim direction() As Double
-            ' ReDim takes an upper bound, so size 0 gives 3 values, size 1 gives 6, and any other
-            ' size gives 9.
+            Dim coordinates() As Double
+            ' ReDim takes an upper bound, so guest count 0 gives 3 values, 1 gives 6, and any other
+            ' count gives 9.
             Select Case _controller.GetGuestCount()
                 Case 0
-                    ReDim direction(2)
+                    ReDim coordinates(2)
                 Case 1
-                    ReDim direction(5)
+                    ReDim coordinates(5)
                 Case Else
-                    ReDim direction(8)
+                    ReDim coordinates(8)
             End Select
-            For i As Integer = 0 To direction.Length - 1
+            For i As Integer = 0 To coordinates.Length - 1
                 ' ReDim fills the array with zeros, so an empty or non-numeric label sends 0.0 in
                 ' that slot.
                 If _positionLabels(i).Text.Length > 0 Then
                     If IsNumeric(_positionLabels(i).Text) Then
-                        direction(i) = CDbl(_positionLabels(i).Text)
+                        coordinates(i) = CDbl(_positionLabels(i).Text)
                     End If
                 End If
             Next i
-            ' Only the second mode writes to the plan grid. Every other state writes to Excel.
+            ' Only CP700Tool (optOutputTo0) writes to the plan grid. Otherwise the output goes to Excel.
             If ModeRadioButton2.Checked = True Then
                 Dim grid As PlanGrid = AppState.OwnerForm.GetPlanEditor()
                 ' If there is no plan grid, nothing is written and no message is shown.
                 If Not grid Is Nothing Then
-                    If Not grid.SetCoordinates(direction) Then
+                    If Not grid.SetCoordinates(coordinates) Then
                         Call MsgBox(grid.ErrorMessage, MsgBoxStyle.Exclamation)
                     End If
                 End If
             Else
-                Call _excelHelper.WriteCoordinates(direction)
+                Call _excelHelper.WriteCoordinates(coordinates)
                 If _excelHelper.LastError.Length > 0 Then Call MsgBox(_excelHelper.LastError, MsgBoxStyle.Exclamation)
             End If
         Catch ex As Exception
@@ -146,8 +146,8 @@ Partial Friend Class MainForm2
         Try
             ' The Using block disposes the dialog. Positions are refreshed only when it returns
             ' OK.
-            Using Dlg As New SetPositionForm(_controller)
-                If Dlg.ShowDialog() = DialogResult.OK Then
+            Using dialog As New SetPositionForm(_controller)
+                If dialog.ShowDialog() = DialogResult.OK Then
                     _blockMover.RefreshPositions()
                 End If
             End Using
@@ -212,32 +212,32 @@ Partial Friend Class MainForm2
             ' and controls.
             _blockMover = Nothing
         End If
-        _blockMover = New AxisPanel(_controller, PollTimer, _positionLabels, _directionLabels2, _blockMoveSizeTextBoxes)
+        _blockMover = New AxisPanel(_controller, PollTimer, _positionLabels, _unitLabels, _blockMoveSizeTextBoxes)
 
         Call UpdateDirectionLabels()
         For i As Integer = 0 To _controller.AxesCount - 1
             ' Every axis is enabled or disabled together, according to one connection state.
             ' MonitorAvailable is that state; InitializeParameters would return the parameters to defaults.
-            Call SetBlockEnabled(i, _controller.MonitorAvailable)
+            Call SetAxisControlsEnabled(i, _controller.MonitorAvailable)
         Next i
         If Not _blockMover Is Nothing Then
             _blockMover.RefreshPositions()
         End If
     End Sub
 
-    Private Sub SetBlockEnabled(ByVal i As Integer, ByVal isEnabled As Boolean)
+    Private Sub SetAxisControlsEnabled(ByVal i As Integer, ByVal isEnabled As Boolean)
         ' Only this button's state decides whether the axis needs updating. If it already matches,
         ' the axis's other controls are left as they are.
-        If _blockMoveButtons(i).Enabled = isEnabled Then
+        If _resetButtons(i).Enabled = isEnabled Then
             Exit Sub
         End If
-        _blockMoveButtons(i).Enabled = isEnabled
         _resetButtons(i).Enabled = isEnabled
+        _returnRButtons(i).Enabled = isEnabled
 
-        _blockMoveButtons2(i * 2 + 0).Enabled = isEnabled
-        _blockMoveButtons2(i * 2 + 1).Enabled = isEnabled
+        _blockMoveButtons(i * 2 + 0).Enabled = isEnabled
+        _blockMoveButtons(i * 2 + 1).Enabled = isEnabled
         _returnHButtons(i).Enabled = isEnabled
-        _returnHomeButtons(i).Enabled = isEnabled
+        _stopButtons(i).Enabled = isEnabled
         _blockMoveSizeTextBoxes(i).Enabled = isEnabled
         _setPositionButtons(i).Enabled = isEnabled
         ' This shared all-axes home button takes the state from the last call that passed the
@@ -255,7 +255,7 @@ Partial Friend Class MainForm2
             ClickButton26.Click, ClickButton27.Click, ActionButton3.Click, ActionButton4.Click, ActionButton9.Click, ActionButton10.Click, _
             ClickButton02.Click, ClickButton03.Click, ClickButton08.Click, ClickButton09.Click, ClickButton142.Click, ClickButton152.Click
         Try
-            Dim index As Integer = Array.IndexOf(_blockMoveButtons2, sender)
+            Dim index As Integer = Array.IndexOf(_blockMoveButtons, sender)
             ' Array.IndexOf gives -1 for a sender not in the array. In VB, -1 Mod 2 is -1, so no
             ' case matches and no move starts.
             Select Case index Mod 2
@@ -338,7 +338,7 @@ Partial Friend Class MainForm2
     Private Sub ResetClick(ByVal sender As Object, ByVal e As EventArgs) Handles _
             ClickButton12.Click, ClickButton18.Click, ClickButton19.Click, ClickButton30.Click, ActionButton7.Click, ActionButton13.Click, ClickButton06.Click, ClickButton122.Click, ClickButton182.Click
         Try
-            Dim index As Integer = Array.IndexOf(_blockMoveButtons, sender)
+            Dim index As Integer = Array.IndexOf(_resetButtons, sender)
             _blockMover.ResetAxisPosition(index)
         Catch ex As Exception
             Cursor.Current = Cursors.Default
@@ -369,7 +369,7 @@ Partial Friend Class MainForm2
     Private Sub ReturnRClick(ByVal sender As Object, ByVal e As EventArgs) Handles _
             ClickButton11.Click, ClickButton17.Click, ClickButton20.Click, ClickButton29.Click, ActionButton6.Click, ActionButton12.Click, ClickButton05.Click, ClickButton112.Click, ClickButton172.Click
         Try
-            Dim index As Integer = Array.IndexOf(_resetButtons, sender)
+            Dim index As Integer = Array.IndexOf(_returnRButtons, sender)
             _blockMover.ReturnAxisToReference(index)
         Catch ex As Exception
             Cursor.Current = Cursors.Default
@@ -380,7 +380,7 @@ Partial Friend Class MainForm2
     Private Sub StopClick(ByVal sender As Object, ByVal e As EventArgs) Handles _
             ClickButton7.Click, ClickButton13.Click, ClickButton24.Click, ClickButton25.Click, ActionButton2.Click, ActionButton8.Click, ClickButton01.Click, ClickButton07.Click, ClickButton132.Click
         Try
-            Dim index As Integer = Array.IndexOf(_returnHomeButtons, sender)
+            Dim index As Integer = Array.IndexOf(_stopButtons, sender)
             _blockMover.StopJog(index)
         Catch ex As Exception
             Cursor.Current = Cursors.Default

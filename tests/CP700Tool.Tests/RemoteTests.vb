@@ -31,7 +31,7 @@ Public Class RemoteTests
         Dim remote = OpenRemote()
         Dim positions = Member(Of Label())(remote, "_positionLabels")
         Assert.Equal({"1", "-0.5", "0"}, positions.Take(3).Select(Function(l) l.Text))
-        Assert.Equal({"mm", "mm", "mm"}, Member(Of Label())(remote, "_directionLabels2").Take(3).Select(Function(l) l.Text))
+        Assert.Equal({"mm", "mm", "mm"}, Member(Of Label())(remote, "_unitLabels").Take(3).Select(Function(l) l.Text))
         ' Opening the window leaves the controller's parameters alone.
         Assert.Equal(String.Join(",", parameters), StandIn.Ask("MR:"))
         ' Homing all axes: the timer polls the labels while the axes move back to 0.
@@ -123,7 +123,7 @@ Public Class RemoteTests
         Dim remote = OpenRemote()
         ' Axis 7 is the second guest's X: 0.1 mm backward is 500 pulses.
         SetBlockSize(remote, "0.1", 6)
-        Member(Of Button())(remote, "_blockMoveButtons2")(13).PerformClick()
+        Member(Of Button())(remote, "_blockMoveButtons")(13).PerformClick()
         WaitFor(Function() StandIn.Ask("@2,Q:") = "500,0,0")
         WaitFor(Function() Member(Of Label())(remote, "_positionLabels")(6).Text = "0.1", 5)
     End Sub
@@ -269,7 +269,7 @@ Public Class RemoteTests
         Dim box = Member(Of TextBox())(remote, "_blockMoveSizeTextBoxes")(axis)
         remote.ActiveControl = box
         box.Text = size
-        remote.ActiveControl = Member(Of Button())(remote, "_blockMoveButtons2")(axis * 2)
+        remote.ActiveControl = Member(Of Button())(remote, "_blockMoveButtons")(axis * 2)
     End Sub
 
     Private Shared Function Row(n As Integer) As String
