@@ -44,7 +44,7 @@ Friend Module AppState
     Public OwnerForm As MainForm = Nothing ' AppMainForm
 
     Public Device As IWindowHost = Nothing ' Personal設定
-    Public StopRequested As Boolean = AlwaysFalse
+    Public StopRequested As Boolean = False
 
 
     Public Sub CloseAllForms()
@@ -107,18 +107,18 @@ Friend Module AppState
         Try
             ' Defaults are set before reading, so a missing or short file still gives all three
             ' axes a value.
-            forwardDirections(0) = "-"
-            backwardDirections(0) = "+"
-            forwardDirections(1) = "-"
-            backwardDirections(1) = "+"
-            forwardDirections(2) = "-"
-            backwardDirections(2) = "+"
+            forwardDirections(0) = AxisConstants.MinusSign
+            backwardDirections(0) = AxisConstants.PlusSign
+            forwardDirections(1) = AxisConstants.MinusSign
+            backwardDirections(1) = AxisConstants.PlusSign
+            forwardDirections(2) = AxisConstants.MinusSign
+            backwardDirections(2) = AxisConstants.PlusSign
 
             ' Cleared so that only a device named in the file is kept. Otherwise CP-700 is chosen
             ' below.
             Device = Nothing
 
-            Dim settingsPath As String = My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData, "cp700tool.ini")
+            Dim settingsPath As String = My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData, SettingsFileName)
             If My.Computer.FileSystem.FileExists(settingsPath) Then
                 ' Read errors are swallowed: whatever was read before the error stays in effect,
                 ' and the file is still closed.
@@ -150,7 +150,7 @@ Friend Module AppState
                                     ' The device goes on reading from the same file position, so
                                     ' everything after the device entry is consumed by the device.
                                     If Not Device.LoadDeviceSettings(fileNumber) Then
-                                        Return AlwaysFalse
+                                        Return False
                                     End If
                                 End If
                         End Select
@@ -166,15 +166,15 @@ Friend Module AppState
 
             If Device Is Nothing Then
                 If Not SelectDevice("CP-700") Then
-                    Return AlwaysFalse
+                    Return False
                 End If
             End If
 
-            Return AlwaysTrue
+            Return True
 
         Catch ex As Exception
 
-            Return AlwaysFalse
+            Return False
         End Try
 
     End Function
@@ -187,7 +187,7 @@ Friend Module AppState
 
         Dim fileNumber As Integer = 0
         Try
-            Dim settingsPath As String = My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData, "cp700tool.ini")
+            Dim settingsPath As String = My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData, SettingsFileName)
             fileNumber = FreeFile()
             FileOpen(fileNumber, settingsPath, OpenMode.Output)
             WriteLine(fileNumber, DirectionButtonForwardKey, forwardDirections(0))
@@ -198,14 +198,14 @@ Friend Module AppState
             WriteLine(fileNumber, DirectionButtonBackKey, backwardDirections(2))
             WriteLine(fileNumber, ProtocolHelper.DeviceTag, Device.DeviceName)
             If Not Device.SaveDeviceSettings(fileNumber) Then
-                Return AlwaysFalse
+                Return False
             End If
 
-            Return AlwaysTrue
+            Return True
 
         Catch ex As Exception
 
-            Return AlwaysFalse
+            Return False
         Finally
             If fileNumber > 0 Then
                 FileClose(fileNumber)

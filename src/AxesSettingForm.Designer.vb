@@ -116,9 +116,9 @@ Partial Class AxesSettingForm
         Me.Controls.Add(Me.SettingsDataGridView)
         Me.Controls.Add(Me.TopPanel)
         Me.Controls.Add(Me.BottomPanel)
-        Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", My.MySettings.Instance, "frmAxesSettingLocation", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", My.MySettings.Default, "frmAxesSettingLocation", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 10.5!)
-        Me.Location = My.MySettings.Instance.frmAxesSettingLocation
+        Me.Location = My.MySettings.Default.frmAxesSettingLocation
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmAxesSetting"

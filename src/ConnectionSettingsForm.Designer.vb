@@ -224,9 +224,9 @@ Partial Class ConnectionSettingsForm
         Me.Controls.Add(Me.TopPanel)
         Me.Controls.Add(Me.BottomPanel)
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", Global.CP700Tool.My.MySettings.Instance, "frmCP310Location", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", Global.CP700Tool.My.MySettings.Default, "frmCP310Location", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Location = Global.CP700Tool.My.MySettings.Instance.frmCP310Location
+        Me.Location = Global.CP700Tool.My.MySettings.Default.frmCP310Location
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmCP310"

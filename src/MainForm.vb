@@ -28,7 +28,7 @@ Partial Friend Class MainForm
     ''' プログラム再開ボタンのテキスト
     ''' </summary>
     ''' <remarks></remarks>
-    Private Const PROGRAM_RESTART_BUTTON_TEXT As String = "プログラム再開"
+    Private Const PROGRAM_RESUME_BUTTON_TEXT As String = "プログラム再開"
 
     ''' <summary>
     ''' 一時停止ボタン（プログラムステップ実行時のテキスト)
@@ -54,14 +54,14 @@ Partial Friend Class MainForm
     ''' パラメータデータの管理オブジェクト（GUEST1）
     ''' </summary>
     ''' <remarks></remarks>
-    Private mMEMSW1 As MemswGrid = Nothing
+    Private mGuest1Memsw As MemswGrid = Nothing
 
 
     ''' <summary>
     ''' パラメータデータの管理オブジェクト（GUEST2）
     ''' </summary>
     ''' <remarks></remarks>
-    Private mMEMSW2 As MemswGrid = Nothing
+    Private mGuest2Memsw As MemswGrid = Nothing
 
 
     ''' <summary>
@@ -109,34 +109,34 @@ Partial Friend Class MainForm
             mbLoading = True
             'パラメータと各種データグリッドなどの関連付け
             mMEMSW = New MemswGrid(MEMSWDataGridView1)
-            mMEMSW1 = New MemswGrid(MEMSWDataGridView2)
-            mMEMSW2 = New MemswGrid(MEMSWDataGridView3)
+            mGuest1Memsw = New MemswGrid(MEMSWDataGridView2)
+            mGuest2Memsw = New MemswGrid(MEMSWDataGridView3)
             mPlan = New PlanGrid(PlanDataGridView)
             'データグリッドを初期化する
-            Dim objCP700 As IPlanTable = CType(AppState.Device, IPlanTable)
-            If Not mMEMSW.InitGrid(objCP700) Then
+            Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
+            If Not mMEMSW.InitGrid(device) Then
                 MsgBox(mMEMSW.LastError)
             End If
-            If Not mMEMSW1.InitGrid(objCP700) Then
-                MsgBox(mMEMSW1.LastError)
+            If Not mGuest1Memsw.InitGrid(device) Then
+                MsgBox(mGuest1Memsw.LastError)
             End If
-            If Not mMEMSW2.InitGrid(objCP700) Then
-                MsgBox(mMEMSW2.LastError)
+            If Not mGuest2Memsw.InitGrid(device) Then
+                MsgBox(mGuest2Memsw.LastError)
             End If
             If Not mPlan.InitGrid() Then
                 MsgBox(mPlan.ErrorMessage)
             End If
             ' Without guest units the plan grid uses one column. With guests it uses three, the
             ' same rule as the model menu.
-            Dim nMI As Integer = 1
-            If objCP700.GetGuestCount() > 0 Then
-                nMI = 3
+            Dim columnGroups As Integer = 1
+            If device.GetGuestCount() > 0 Then
+                columnGroups = 3
             End If
-            If Not mPlan.SetColumnCount(nMI) Then
+            If Not mPlan.SetColumnCount(columnGroups) Then
                 MsgBox(mPlan.ErrorMessage)
             End If
             'ユーザーメニューのタブコントロールの追加/削除＆初期化
-            UpdateParameterTabs(objCP700.GetGuestCount())
+            UpdateParameterTabs(device.GetGuestCount())
 
             'コントロールボタンのユーザーメニュー制御
             UpdateControls()
@@ -163,8 +163,8 @@ Partial Friend Class MainForm
         'オブジェクト削除
         mPlan = Nothing
         mMEMSW = Nothing
-        mMEMSW1 = Nothing
-        mMEMSW2 = Nothing
+        mGuest1Memsw = Nothing
+        mGuest2Memsw = Nothing
         mGuest1Tab = Nothing
         mGuest2Tab = Nothing
 
@@ -181,11 +181,11 @@ Partial Friend Class MainForm
         Handles Me.FormClosing
         Try
             If Not AppState.Device Is Nothing Then
-                Dim cp700 As IPlanTable = CType(AppState.Device, IPlanTable)
+                Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
                 ' While the controller is busy (the comment below calls it a
                 ' ROM data write), closing is refused until it finishes. Exceptions are
                 ' swallowed so a failed check never blocks closing.
-                If cp700.IsBusy() Then
+                If device.IsBusy() Then
                     'ROMデータ書込中なら何もしない
                     e.Cancel = True
                 End If
@@ -391,7 +391,7 @@ Partial Friend Class MainForm
             Dim planNo As Integer = 0
             ' Used only when no plan number button is checked. A hex digit 0-F is entered and
             ' mapped to 1-16.
-            Dim input As String = InputBox("プログラム番号が選択されていません。" & vbCrLf & "0 ～ F のプログラム番号を入力してください", "", CStr(0))
+            Dim input As String = InputBox("プログラム番号が選択されていません。" & vbCrLf & "0 ～ F のプログラム番号を入力してください", "", "0")
             If Integer.TryParse(input, planNo) Then
                 ' Numeric input is shifted by one to the 1-based plan number, e.g. "3" becomes 4.
                 planNo = planNo + 1
@@ -586,10 +586,10 @@ Partial Friend Class MainForm
     ''' <summary>
     ''' コントローラ数に応じたパラメータタブの追加/削除
     ''' </summary>
-    Private Sub UpdateParameterTabs(ByVal deviceCount As Integer)
+    Private Sub UpdateParameterTabs(ByVal guestCount As Integer)
         Dim bAdded As Boolean = False
         ' 0 devices shows no guest tab, 1 shows GUEST1, and 2 or more show GUEST1 and GUEST2.
-        Select Case deviceCount
+        Select Case guestCount
             Case 0
                 If EditTabControl.TabPages.Contains(Guest1TabPage) Then
                     ' The removed page is kept in mGuest1Tab so it can be added back later.
@@ -638,7 +638,6 @@ Partial Friend Class MainForm
         If bAdded Then
             'プログラムタブを最後に並べ直す
             Dim bSelected As Boolean = False
-            Dim planTab As TabPage = PlanTabPage
             ' Selection moves off the program tab before it is removed and is restored after it is
             ' added again, so the user stays on that tab.
             If EditTabControl.SelectedTab.Equals(PlanTabPage) Then
@@ -646,7 +645,7 @@ Partial Friend Class MainForm
                 bSelected = True
             End If
             EditTabControl.TabPages.Remove(PlanTabPage)
-            EditTabControl.TabPages.Add(planTab)
+            EditTabControl.TabPages.Add(PlanTabPage)
             If bSelected Then
                 EditTabControl.SelectedTab = PlanTabPage
             End If
@@ -678,9 +677,9 @@ Partial Friend Class MainForm
         If EditTabControl.SelectedTab.Equals(ParamTabPage) Then
             Return mMEMSW
         ElseIf EditTabControl.SelectedTab.Equals(Guest1TabPage) Then
-            Return mMEMSW1
+            Return mGuest1Memsw
         ElseIf EditTabControl.SelectedTab.Equals(Guest2TabPage) Then
-            Return mMEMSW2
+            Return mGuest2Memsw
         Else
             Return Nothing
         End If
@@ -708,7 +707,7 @@ Partial Friend Class MainForm
     ''' <summary>
     ''' プログラムサイズのチェック
     ''' </summary>
-    Private Function IsSizeErr() As Boolean
+    Private Function IsPlanTooLarge() As Boolean
         Try
             ' GetPlanNumber may prompt for a number here, and the limit depends on it.
             Dim planNo As Integer = GetPlanNumber()
@@ -719,7 +718,7 @@ Partial Friend Class MainForm
             If mPlan.SaveToFile(tempFile) Then
                 ' The saved file starts with a "[Plan]" header line plus CR/LF, which is not
                 ' counted against the limit. For example, a 1,008-byte file counts as 1,000 bytes.
-                Dim size As Long = FileLen(tempFile) - ("[Plan]".Length + 2)
+                Dim size As Long = FileLen(tempFile) - (AppState.PlanMarker.Length + 2)
                 If size > maxSize Then
                     Dim msg As String = My.Resources.ResourceStrings.ProgramFileSizeError & vbCrLf & String.Format("size：{0:#,0} bytes", size) & vbCrLf & String.Format("max_size：{0:#,0} bytes", maxSize)
                     MsgBox(msg, MsgBoxStyle.Exclamation)
@@ -746,7 +745,7 @@ Partial Friend Class MainForm
                 End If
                 ' Rows are validated first, then size is checked, then busy state. The size check
                 ' saves the grid, which needs valid rows.
-                If IsSizeErr() Then
+                If IsPlanTooLarge() Then
                     Return
                 End If
                 Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
@@ -918,7 +917,7 @@ Partial Friend Class MainForm
         Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
         device.PauseProgram()
         ' The button now offers resume. The next click goes to ResumePlan.
-        cmdPause.Text = PROGRAM_RESTART_BUTTON_TEXT
+        cmdPause.Text = PROGRAM_RESUME_BUTTON_TEXT
     End Sub
 
     ''' <summary>
@@ -953,12 +952,12 @@ Partial Friend Class MainForm
             bOK = False
         End If
         ' Guest grids are filled only while their tab is shown, from slices 1 and 2 of the device.
-        If EditTabControl.TabPages.Contains(Guest1TabPage) AndAlso Not mMEMSW1.DisplayMemsw(device.GetUnit(1)) Then
-            errMsg = errMsg & mMEMSW1.LastError & " "
+        If EditTabControl.TabPages.Contains(Guest1TabPage) AndAlso Not mGuest1Memsw.DisplayMemsw(device.GetUnit(1)) Then
+            errMsg = errMsg & mGuest1Memsw.LastError & " "
             bOK = False
         End If
-        If EditTabControl.TabPages.Contains(Guest2TabPage) AndAlso Not mMEMSW2.DisplayMemsw(device.GetUnit(2)) Then
-            errMsg = errMsg & mMEMSW2.LastError & " "
+        If EditTabControl.TabPages.Contains(Guest2TabPage) AndAlso Not mGuest2Memsw.DisplayMemsw(device.GetUnit(2)) Then
+            errMsg = errMsg & mGuest2Memsw.LastError & " "
             bOK = False
         End If
         Return bOK
@@ -975,10 +974,10 @@ Partial Friend Class MainForm
         Dim value As String = ""
         For row As Integer = 0 To dgv.RowCount - 1
             ' Column 2 holds the parameter value. The first empty value is reported and focused.
-            value = CStr(dgv(2, row).Value)
+            value = CStr(dgv(MemswGrid.ValueColumn, row).Value)
             If value.Length = 0 Then
                 MsgBox(My.Resources.ResourceStrings.MemswEmptyError, MsgBoxStyle.Exclamation)
-                dgv.CurrentCell = dgv(2, row)
+                dgv.CurrentCell = dgv(MemswGrid.ValueColumn, row)
                 dgv.Focus()
                 Return True
             End If
@@ -1037,10 +1036,10 @@ Partial Friend Class MainForm
             ' tabs, before WriteParameters is called. The result of that call decides the status message.
             mMEMSW.ExportValues(device)
             If EditTabControl.TabPages.Contains(Guest1TabPage) Then
-                mMEMSW1.ExportValues(device.GetUnit(1))
+                mGuest1Memsw.ExportValues(device.GetUnit(1))
             End If
             If EditTabControl.TabPages.Contains(Guest2TabPage) Then
-                mMEMSW2.ExportValues(device.GetUnit(2))
+                mGuest2Memsw.ExportValues(device.GetUnit(2))
             End If
             MessageStatusLabel.Text = My.Resources.ResourceStrings.MemswWriting
             If device.WriteParameters() Then
@@ -1133,7 +1132,7 @@ Partial Friend Class MainForm
             End Using
             ' The type comes from the file header, not from the tab or dialog used. A parameter
             ' file opened from the plan tab switches to the main parameter tab first.
-            If InStr(firstLine, "[MEMSW]") > 0 Then
+            If InStr(firstLine, AppState.MemswMarker) > 0 Then
                 If EditTabControl.SelectedTab.Equals(PlanTabPage) Then
                     EditTabControl.SelectedTab = ParamTabPage
                 End If
@@ -1146,7 +1145,7 @@ Partial Friend Class MainForm
                     MessageStatusLabel.Text = My.Resources.ResourceStrings.MemswFileReadNg & memsw.LastError
                 End If
                 UpdateControls()
-            ElseIf InStr(firstLine, "[Plan]") > 0 Then
+            ElseIf InStr(firstLine, AppState.PlanMarker) > 0 Then
                 If Not EditTabControl.SelectedTab.Equals(PlanTabPage) Then
                     EditTabControl.SelectedTab = PlanTabPage
                 End If
@@ -1387,7 +1386,7 @@ Partial Friend Class MainForm
         Try
             Dim bChanged As Boolean = False
             Dim cp700 As Cp700Device
-            Dim deviceCount As Integer = 0
+            Dim guestCount As Integer = 0
             cp700 = Nothing
             If sender.Equals(Cp700MenuItem) Then
                 ' Clicking the model that is already checked changes nothing.
@@ -1403,7 +1402,7 @@ Partial Friend Class MainForm
                     ' total, 2 for three.
                     cp700.SetGuestCount(1)
                     bChanged = True
-                    deviceCount = 1
+                    guestCount = 1
                 End If
             ElseIf sender.Equals(Cp700x3MenuItem) Then
                 If Not Cp700x3MenuItem.Checked Then
@@ -1411,14 +1410,14 @@ Partial Friend Class MainForm
                     cp700 = CType(AppState.Device, Cp700Device)
                     cp700.SetGuestCount(2)
                     bChanged = True
-                    deviceCount = 2
+                    guestCount = 2
                 End If
             ElseIf sender.Equals(Cp310MenuItem) AndAlso Not Cp310MenuItem.Checked Then
                 AppState.SelectDevice("CP-310")
                 bChanged = True
             End If
             If bChanged Then
-                UpdateParameterTabs(deviceCount)
+                UpdateParameterTabs(guestCount)
                 Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
                 ' The main grid is rebuilt only when the new model has a different number of
                 ' parameters than the rows shown.
@@ -1428,14 +1427,14 @@ Partial Friend Class MainForm
                 ' The plan column layout changes only while the program grid is empty, so loaded
                 ' program rows are never reformatted.
                 If PlanDataGridView.RowCount < 1 Then
-                    Dim nMI As Integer = 1
+                    Dim columnGroups As Integer = 1
                     ' A single controller uses a one-column layout. Two or three controllers share
                     ' the three-column layout.
-                    If deviceCount > 0 Then
-                        nMI = 3
+                    If guestCount > 0 Then
+                        columnGroups = 3
                     End If
-                    If mPlan.PlanVersion <> nMI Then
-                        mPlan.SetColumnCount(nMI)
+                    If mPlan.PlanVersion <> columnGroups Then
+                        mPlan.SetColumnCount(columnGroups)
                     End If
                 End If
             End If
@@ -1498,15 +1497,13 @@ Partial Friend Class MainForm
             If AppState.Device Is Nothing Then
                 Return
             End If
-            Dim frm As MainForm2
             Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
             ' An interlocked controller does not open the remote window.
             If device.GetStatus() = IPlanTable.ResultCode.Interlock Then
                 MsgBox(My.Resources.ResourceStrings.StcInterlock, MsgBoxStyle.Exclamation)
                 Return
             End If
-            frm = CType(AppState.Device.CreateRemoteForm(), MainForm2)
-            frm.Show()
+            AppState.Device.CreateRemoteForm().Show()
         Catch ex As Exception
             FormHelpers.ShowError(Me.Name & " mnuDeviceRemote_Click", ex)
         End Try

@@ -2959,11 +2959,11 @@ Partial Friend Class MainForm2
 		Me.Controls.Add(Me.ClickButton4)
 		Me.Controls.Add(Me.ModeGroupBox)
 		Me.Cursor = System.Windows.Forms.Cursors.Default
-		Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", Global.CP700Tool.My.MySettings.Instance, "frmSTRemoteLocation", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+		Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", Global.CP700Tool.My.MySettings.Default, "frmSTRemoteLocation", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
 		Me.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
 		Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
 		Me.KeyPreview = True
-		Me.Location = Global.CP700Tool.My.MySettings.Instance.frmSTRemoteLocation
+		Me.Location = Global.CP700Tool.My.MySettings.Default.frmSTRemoteLocation
 		Me.MaximizeBox = False
 		Me.MinimizeBox = False
 		Me.Name = "frmSTRemote"

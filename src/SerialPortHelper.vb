@@ -8,9 +8,6 @@ Friend Module SerialPortHelper
 
     Public LastError As String = ""
 
-    Public Const AlwaysTrue = True
-    Public Const AlwaysFalse = False
-
     ''' <summary>
     ''' Returns False with the exception message in LastError if any setting or Open fails; an
     ''' already open port is closed and reopened so the new settings take effect.
@@ -73,12 +70,12 @@ Friend Module SerialPortHelper
                 port.Open()
             End If
 
-            Return AlwaysTrue
+            Return True
 
         Catch ex As Exception
             LastError = ex.Message
 
-            Return AlwaysFalse
+            Return False
         End Try
 
     End Function
@@ -226,17 +223,17 @@ Friend Module SerialPortHelper
             Do Until port.BytesToWrite < 1
                 If Date.Compare(System.DateTime.Now, deadline) > 0 Then
                     LastError = CommErrorTimeOutMessage
-                    Return AlwaysFalse
+                    Return False
                 End If
             Loop
 
-            Return AlwaysTrue
+            Return True
 
 
         Catch ex As Exception
 
             LastError = ex.Message
-            Return AlwaysFalse
+            Return False
 
         End Try
 
@@ -276,7 +273,7 @@ Friend Module SerialPortHelper
             ' A progress bar is shown only for four or more pieces, because UBound must exceed 2.
             ' A stop request ends the loop and still returns True.
             If UBound(chunks) > 2 Then
-                StopRequested = AlwaysFalse
+                StopRequested = False
 
                 ' A dialog created here is owned by OwnerForm and closed in Finally on every exit
                 ' path, including timeouts.
@@ -310,7 +307,7 @@ Friend Module SerialPortHelper
                 Do Until port.BytesToWrite < 1
                     If Date.Compare(Now, deadline) > 0 Then
                         LastError = "[ModMsComm_CommWriteWithStateForm] " & CommErrorTimeOutMessage
-                        Return AlwaysFalse
+                        Return False
                     End If
                 Loop
 
@@ -327,13 +324,13 @@ Friend Module SerialPortHelper
                 End If
 
             Next
-            Return AlwaysTrue
+            Return True
 
 
         Catch ex As Exception
 
             LastError = "[ModMsComm_CommWriteWithStateForm] " & ex.Message
-            Return AlwaysFalse
+            Return False
 
         Finally
             If progressDialog IsNot Nothing AndAlso progressDialog.Visible Then

@@ -130,9 +130,9 @@ Partial Class StageSelectionForm
         Me.Controls.Add(Me.BodyPanel)
         Me.Controls.Add(Me.BottomPanel)
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", My.MySettings.Instance, "frmAutoSettingLocation", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", My.MySettings.Default, "frmAutoSettingLocation", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Location = My.MySettings.Instance.frmAutoSettingLocation
+        Me.Location = My.MySettings.Default.frmAutoSettingLocation
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmCP310AutoSetting"

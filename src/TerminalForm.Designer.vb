@@ -121,9 +121,9 @@
         Me.ClientSize = New System.Drawing.Size(651, 419)
         Me.Controls.Add(Me.TableLayoutPanel1)
         Me.Cursor = System.Windows.Forms.Cursors.Default
-        Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", Global.CP700Tool.My.MySettings.Instance, "frmTerminalLocation", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", Global.CP700Tool.My.MySettings.Default, "frmTerminalLocation", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
         Me.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.Location = Global.CP700Tool.My.MySettings.Instance.frmTerminalLocation
+        Me.Location = Global.CP700Tool.My.MySettings.Default.frmTerminalLocation
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "frmTerminal"

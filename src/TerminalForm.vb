@@ -138,7 +138,7 @@ Friend Class TerminalForm
         ' Location is restored and saved by data binding, so only the size is handled here.
         Try
             'フォームのサイズを保存値に設定
-            Me.ClientSize = My.SettingsModule.Settings.frmTerminalClientSize
+            Me.ClientSize = My.Settings.frmTerminalClientSize
 
             If m_CP700Obj.PortState = IWindowHost.ProcessState.Running Then
                 'シリアルポートから受信部にデータを書き込む
@@ -162,7 +162,7 @@ Friend Class TerminalForm
             'フォームサイズを記録
             If Me.WindowState = FormWindowState.Normal Then
                 ' Skipped when minimized or maximized, since that size would not restore usefully.
-                My.SettingsModule.Settings.frmTerminalClientSize = Me.ClientSize()
+                My.Settings.frmTerminalClientSize = Me.ClientSize()
             End If
 
         Catch ex As Exception

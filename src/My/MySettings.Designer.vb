@@ -23,7 +23,7 @@ Namespace My
 #End If
 #End Region
         
-        Public Shared ReadOnly Property Instance() As MySettings
+        Public Shared ReadOnly Property [Default]() As MySettings
             Get
                 
 #If _MyType = "WindowsForms" Then
@@ -197,12 +197,12 @@ Namespace My
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
-    Friend Module SettingsModule
+    Friend Module MySettingsProperty
         
         <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
         Friend ReadOnly Property Settings() As Global.CP700Tool.My.MySettings
             Get
-                Return Global.CP700Tool.My.MySettings.Instance
+                Return Global.CP700Tool.My.MySettings.Default
             End Get
         End Property
     End Module
