@@ -66,7 +66,7 @@ Friend MustInherit Class ControllerDevice
     Private waitTimeOut As Integer = AxisConstants.DefaultWaitSeconds
 
     Private online As Boolean = False
-    Private loaded As Boolean = False
+    Private parametersLoaded As Boolean = False
     Private lastError As String = ""
     Private ReadOnly values() As String = ParameterTable.GetDefaults()
     Private ReadOnly names() As String = ParameterTable.GetNames()
@@ -737,7 +737,7 @@ Friend MustInherit Class ControllerDevice
     ''' Reads the parameters of every unit from the controller.
     ''' </summary>
     Public Function ReadParameters() As Boolean Implements IPlanTable.ReadParameters
-        loaded = ForEachUnit(Function(unit)
+        parametersLoaded = ForEachUnit(Function(unit)
                                  Dim reply As String = unit.Query(ParamReadCommand)
                                  If reply Is Nothing Then Return False
                                  Dim read() As String = reply.Split(","c)
@@ -748,7 +748,7 @@ Friend MustInherit Class ControllerDevice
                                  read.CopyTo(unit.values, 0)
                                  Return True
                              End Function)
-        Return loaded
+        Return parametersLoaded
     End Function
 
     ''' <summary>
@@ -766,7 +766,7 @@ Friend MustInherit Class ControllerDevice
     End Function
 
     Public Function HasParameters() As Boolean Implements IPlanTable.HasParameters
-        Return loaded
+        Return parametersLoaded
     End Function
 
 #End Region

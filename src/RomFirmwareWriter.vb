@@ -77,8 +77,7 @@ Friend Class RomFirmwareWriter
         'キャンセル時は終了
         If AppState.StopRequested = True Then Exit For
         '書き込み開始
-        Dim vl As String = Data(DataIdx)
-        m_Serial.Write(vl)
+        m_Serial.Write(Data(DataIdx))
         'データ送信タイムアウト
         Dim endtime As DateTime = Now.AddMinutes(5)
         ' Waits until the output buffer has drained before the next chunk, allowing up to five

@@ -215,7 +215,7 @@ Friend Module SerialPortHelper
         Try
             LastError = ""
 
-            port.Write((data))
+            port.Write(data)
 
             Const waitMinutes As Integer = 3
 
@@ -298,8 +298,7 @@ Friend Module SerialPortHelper
 
             Dim chunkIndex As Integer
             For chunkIndex = 0 To UBound(chunks)
-                data = chunks(chunkIndex)
-                port.Write((data))
+                port.Write(chunks(chunkIndex))
 
                 Const timeoutMinutes As Integer = 5
 
