@@ -692,9 +692,9 @@ Partial Friend Class MainForm
         Dim col As Integer = 0
         Dim msg As String = ""
         For row As Integer = 0 To PlanDataGridView.RowCount - 1
-            ' ValidateRow returns True when the row has an error. col and msg are filled for that
+            ' HasArcError returns True when the row has an error. col and msg are filled for that
             ' row. The check stops at the first bad row and focuses its cell.
-            If mPlan.ValidateRow(row, col, msg) Then
+            If mPlan.HasArcError(row, col, msg) Then
                 MsgBox(msg, MsgBoxStyle.Exclamation)
                 PlanDataGridView.CurrentCell = PlanDataGridView(col, row)
                 PlanDataGridView.Focus()
@@ -1433,7 +1433,7 @@ Partial Friend Class MainForm
                     If guestCount > 0 Then
                         columnGroups = 3
                     End If
-                    If mPlan.PlanVersion <> columnGroups Then
+                    If mPlan.ColumnGroupCount <> columnGroups Then
                         mPlan.SetColumnCount(columnGroups)
                     End If
                 End If
@@ -1601,9 +1601,9 @@ Partial Friend Class MainForm
             If mPlan Is Nothing Then
                 Return
             End If
-            ' PlanVersion 1 checks "1台", 2 checks the hidden "2台" item, and any other value checks
+            ' ColumnGroupCount 1 checks "1台", 2 checks the hidden "2台" item, and any other value checks
             ' "2台/3台".
-            Select Case mPlan.PlanVersion
+            Select Case mPlan.ColumnGroupCount
                 Case 1
                     DeviceCount1MenuItem.Checked = True
                     DeviceCount2MenuItem.Checked = False

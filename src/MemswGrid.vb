@@ -263,14 +263,14 @@ Friend Class MemswGrid
                 .Columns(ValueColumn).HeaderText = "値"
 
                 '１，２列目は灰色にする
-                For NO = COLUMN_NO To COLUMN_NAME
+                For col = COLUMN_NO To COLUMN_NAME
                     ' Frozen keeps number and name in view while scrolling horizontally; this
                     ' works because they are the leftmost columns.
-                    .Columns(NO).Frozen = True
-                    .Columns(NO).ReadOnly = True '入力対象外状態にする
+                    .Columns(col).Frozen = True
+                    .Columns(col).ReadOnly = True '入力対象外状態にする
                     ' The read-only columns take the row-header colour so they look like labels,
                     ' not input cells.
-                    .Columns(NO).DefaultCellStyle.BackColor = .RowHeadersDefaultCellStyle.BackColor
+                    .Columns(col).DefaultCellStyle.BackColor = .RowHeadersDefaultCellStyle.BackColor
                 Next
 
                 'すべての列を列見出しセンタリングにする

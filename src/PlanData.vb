@@ -340,7 +340,7 @@ Friend Class PlanData
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function GetPlanString(col_cnt As Integer) As String
+    Public Function GetPlanString(columnGroups As Integer) As String
         Try
             ' A line number below 1 counts as unset: an empty string is returned and LastError
             ' says why.
@@ -370,10 +370,10 @@ Friend Class PlanData
             s.Append(",")
             s.Append(Me.mWAIT)
 
-            ' col_cnt counts field groups, not fields: 1 gives 9 fields, 2 gives 14, and 3 or more
+            ' columnGroups counts field groups, not fields: 1 gives 9 fields, 2 gives 14, and 3 or more
             ' gives 19. For example, Number 3 and Command "A" with everything else empty and
-            ' col_cnt 1 give "3,A,,,,,,,".
-            If col_cnt > 1 Then
+            ' columnGroups 1 give "3,A,,,,,,,".
+            If columnGroups > 1 Then
                 '列数２から
                 s.Append(",")
                 s.Append(Me.mX_2)
@@ -386,7 +386,7 @@ Friend Class PlanData
                 s.Append(",")
                 s.Append(Me.mOUT_2)
 
-                If col_cnt > 2 Then
+                If columnGroups > 2 Then
                     '列数３から
                     s.Append(",")
                     s.Append(Me.mX_3)

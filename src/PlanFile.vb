@@ -68,7 +68,7 @@ Class PlanFile
             lineBytes = 0
 
             ' ----- Cut File one over number of bites. -----
-            ' 80kbytes - (strLineNumber + END tag + CRLF + Double caluculate bug fix)
+            ' maxBytes - (line number + END tag + CRLF)
             limitBytes = maxBytes - (Len("9999999,END,,,,,,,") + 2)
 
 

@@ -235,12 +235,12 @@ Friend Class PlanGrid
 
             ' The row format follows the column count now in the grid, not the layout of the
             ' file that was loaded.
-            Dim ioMode As Integer = PlanVersion
+            Dim columnGroups As Integer = ColumnGroupCount
 
             Dim sb As StringBuilder = New StringBuilder()
 
             For Each pmr As PlanData In Me.pmList
-                sb.Append(pmr.GetPlanString(ioMode))
+                sb.Append(pmr.GetPlanString(columnGroups))
                 ' Every row, including the last, ends in CRLF.
                 sb.Append(NL)
             Next
@@ -320,7 +320,7 @@ Friend Class PlanGrid
                         Dim tempRow As Integer = gridPD.CurrentCell.RowIndex
                         Dim col_num As Integer = gridPD.CurrentCell.ColumnIndex
                         ' 選択行をクリップボードへコピー
-                        Clipboard.SetText(pmList(tempRow).GetPlanString(PlanVersion))
+                        Clipboard.SetText(pmList(tempRow).GetPlanString(ColumnGroupCount))
                         ' Leaving the cut row first keeps the list's position inside the shorter list.
                         If tempRow > 0 Then gridPD.CurrentCell = gridPD.Item(col_num, tempRow - 1)
                         ' Programのメンバ削除
@@ -483,7 +483,7 @@ Friend Class PlanGrid
 
             ' Copies one line without a trailing CRLF, in the current layout. Pasting it back
             ' needs a grid of the same width.
-            Clipboard.SetText(pmList(gridPD.CurrentCell.RowIndex).GetPlanString(PlanVersion))
+            Clipboard.SetText(pmList(gridPD.CurrentCell.RowIndex).GetPlanString(ColumnGroupCount))
             Return True
 
         Catch ex As Exception
@@ -793,14 +793,14 @@ Friend Class PlanGrid
                     .Columns(FOUR).Width = PR_CHARS
                     .Columns(FIVE).Width = PR_CHARS
                     .Columns(SIX).Width = PR_CHARS
-                    .Columns(RADIUS2).Width = OUT_CHARS
+                    .Columns(RADIUS2).Width = R_CHARS
                     .Columns(OUT2).Width = OUT_CHARS
                 End If
                 If cc > 14 Then
                     .Columns(SEVEN).Width = PR_CHARS
                     .Columns(EIGHT).Width = PR_CHARS
                     .Columns(NINE).Width = PR_CHARS
-                    .Columns(RADIUS3).Width = OUT_CHARS
+                    .Columns(RADIUS3).Width = R_CHARS
                     .Columns(OUT3).Width = OUT_CHARS
                 End If
 
@@ -826,9 +826,9 @@ Friend Class PlanGrid
     ''' <summary>
     ''' プランデータグリッドのセットアップ
     ''' </summary>
-    ''' <param name="ev">拡張軸数</param>
+    ''' <param name="columnGroups">拡張軸数</param>
     ''' <returns>True=セットアップ成功</returns>
-    Public Function SetColumnCount(ByVal ev As Integer) As Boolean
+    Public Function SetColumnCount(ByVal columnGroups As Integer) As Boolean
 
         Try
 
@@ -836,7 +836,7 @@ Friend Class PlanGrid
             ' Only 2 and 3 widen the grid. Any other value, including 1 and 0, gives the 9
             ' base columns. Lowering ColumnCount drops columns from the right end, so the
             ' extended groups go first.
-            Select Case ev
+            Select Case columnGroups
                 Case 2
                     nc = 14
                 Case 3
@@ -871,14 +871,14 @@ Friend Class PlanGrid
                     .Columns(FOUR).Width = PR_CHARS
                     .Columns(FIVE).Width = PR_CHARS
                     .Columns(SIX).Width = PR_CHARS
-                    .Columns(RADIUS2).Width = OUT_CHARS
+                    .Columns(RADIUS2).Width = R_CHARS
                     .Columns(OUT2).Width = OUT_CHARS
                 End If
                 If nc > 14 Then
                     .Columns(SEVEN).Width = PR_CHARS
                     .Columns(EIGHT).Width = PR_CHARS
                     .Columns(NINE).Width = PR_CHARS
-                    .Columns(RADIUS3).Width = OUT_CHARS
+                    .Columns(RADIUS3).Width = R_CHARS
                     .Columns(OUT3).Width = OUT_CHARS
                 End If
 
@@ -902,7 +902,7 @@ Friend Class PlanGrid
     ''' <summary>
     ''' いまグリッドにセットされてるプランデータの拡張軸数
     ''' </summary>
-    Public ReadOnly Property PlanVersion() As Integer
+    Public ReadOnly Property ColumnGroupCount() As Integer
         Get
             Dim rt As Integer
             ' This mirrors SetColumnCount: 9 columns give 1, 14 give 2 and 19 give 3. Any
@@ -1210,8 +1210,6 @@ Friend Class PlanGrid
                     cmd = "N"
             End Select
 
-            Dim nc As System.Windows.Forms.DataGridViewCell = Nothing
-
             Dim act As Integer = 0
 
             Select Case cmd
@@ -1364,10 +1362,6 @@ Friend Class PlanGrid
                     cmd = "N"
             End Select
 
-            Dim en As Boolean = False
-            Dim nc As System.Windows.Forms.DataGridViewCell = Nothing
-
-            Dim act As Integer = 0
 
             Select Case cmd
 
@@ -1550,20 +1544,20 @@ Friend Class PlanGrid
     ''' 行の円弧補間指令をチェックします。
     ''' </summary>
     ''' <param name="row">行インデックス(0～)</param>
-    ''' <param name="outValue">エラーのあった列インデックス</param>
+    ''' <param name="errorColumn">エラーのあった列インデックス</param>
     ''' <param name="lineErrorMsg">エラーメッセージ(エラー発生時)</param>
     ''' <returns>True=エラー有り、False=エラー無し</returns>
-    Public Function ValidateRow(ByVal row As Integer, ByRef outValue As Integer, ByRef lineErrorMsg As String) As Boolean
+    Public Function HasArcError(ByVal row As Integer, ByRef errorColumn As Integer, ByRef lineErrorMsg As String) As Boolean
 
         '*****************************
         '*   座標値カウンタ初期化    *
         '*****************************
-        Dim crd_cnt As Integer = 0
+        Dim centerAxisMask As Integer = 0
 
-        ' coordinatOn counts numeric axis cells. coordinatOut builds a mask with the same 1,
-        ' 2, 4 weights that CountCenterAxes returns.
-        Dim coordinatOn As Integer = 0
-        Dim coordinatOut As Integer = 0
+        ' numericAxisCount counts numeric axis cells. numericAxisMask builds a mask with the same
+        ' 1, 2, 4 weights that GetCenterAxisMask returns.
+        Dim numericAxisCount As Integer = 0
+        Dim numericAxisMask As Integer = 0
 
         ' コマンドコード
         Dim cmd As String = CStr(gridPD.Item(COMMAND, row).Value)
@@ -1581,62 +1575,62 @@ Friend Class PlanGrid
 
                 '* 座標数のチェック *
                 '- On軸数のカウント -
-                Dim bf As String
-                Dim zf As String
-                Dim xf As String
-                Dim rf As String
+                Dim axis1Text As String
+                Dim axis2Text As String
+                Dim axis3Text As String
+                Dim radiusText As String
 
-                bf = CStr(gridPD.Item(ONE, row).Value)
-                zf = CStr(gridPD.Item(TWO, row).Value)
-                xf = CStr(gridPD.Item(THREE, row).Value)
-                rf = CStr(gridPD.Item(RADIUS, row).Value)
+                axis1Text = CStr(gridPD.Item(ONE, row).Value)
+                axis2Text = CStr(gridPD.Item(TWO, row).Value)
+                axis3Text = CStr(gridPD.Item(THREE, row).Value)
+                radiusText = CStr(gridPD.Item(RADIUS, row).Value)
 
-                If IsNumeric(bf) Then
-                    coordinatOn += 1
+                If IsNumeric(axis1Text) Then
+                    numericAxisCount += 1
                 End If
-                If IsNumeric(zf) Then
-                    coordinatOn += 1
+                If IsNumeric(axis2Text) Then
+                    numericAxisCount += 1
                 End If
-                If IsNumeric(xf) Then
-                    coordinatOn += 1
+                If IsNumeric(axis3Text) Then
+                    numericAxisCount += 1
                 End If
 
                 ' An arc row needs exactly two of axes 1 to 3 to hold numbers. Blank or
                 ' non-numeric cells do not count, so one or three axes is an error.
-                If coordinatOn <> 2 Then
-                    ' outValue is the column to point the user at: 2 for the axis count, 5 for
-                    ' the radius or center.
-                    outValue = 2
+                If numericAxisCount <> 2 Then
+                    ' errorColumn is the column to point the user at: the first axis for the axis
+                    ' count, the radius column for the radius or center.
+                    errorColumn = ONE
                     lineErrorMsg = My.Resources.ResourceStrings.PlanGridArcAxisCountError
                     Return True
 
                 End If
 
                 '* R指令のチェック *
-                If Len(rf) = 0 Then
-                    outValue = 5
+                If Len(radiusText) = 0 Then
+                    errorColumn = RADIUS
                     lineErrorMsg = My.Resources.ResourceStrings.PlanGridArcCenterRadiusError
                     Return True
 
                 End If
 
-                If Not IsNumeric(rf) Then
+                If Not IsNumeric(radiusText) Then
 
                     '* 座標数のチェック *
-                    crd_cnt = CountCenterAxes(rf)
-                    If IsNumeric(bf) Then
-                        coordinatOut += 1
+                    centerAxisMask = GetCenterAxisMask(radiusText)
+                    If IsNumeric(axis1Text) Then
+                        numericAxisMask += 1
                     End If
-                    If IsNumeric(zf) Then
-                        coordinatOut += 2
+                    If IsNumeric(axis2Text) Then
+                        numericAxisMask += 2
                     End If
-                    If IsNumeric(xf) Then
-                        coordinatOut += 4
+                    If IsNumeric(axis3Text) Then
+                        numericAxisMask += 4
                     End If
 
                     ' A center letter on an axis that does not move is an error.
-                    If (crd_cnt And Not coordinatOut) <> 0 Then
-                        outValue = 5
+                    If (centerAxisMask And Not numericAxisMask) <> 0 Then
+                        errorColumn = RADIUS
                         lineErrorMsg = My.Resources.ResourceStrings.PlanGridArcCenterDriveAxisError
                         Return True
 
@@ -1654,13 +1648,13 @@ Friend Class PlanGrid
     ''' </summary>
     ''' <param name="rd">円弧中心指定文字列</param>
     ''' <returns>指定軸のビット値(I=1,J=2,K=4)</returns>
-    Private Function CountCenterAxes(ByVal rd As String) As Integer
+    Private Function GetCenterAxisMask(ByVal rd As String) As Integer
 
         '***************************
         '*  テキストから座標値抽出 *
         '***************************
 
-        Dim crd_cnt As Integer = 0
+        Dim centerAxisMask As Integer = 0
         Dim mark As String = ""
         Dim pos As Integer
 
@@ -1690,7 +1684,7 @@ Friend Class PlanGrid
                 End If
 
             End If
-            crd_cnt += 1
+            centerAxisMask += 1
 
         End If
 
@@ -1714,7 +1708,7 @@ Friend Class PlanGrid
                 End If
 
             End If
-            crd_cnt += 2
+            centerAxisMask += 2
 
         End If
 
@@ -1738,10 +1732,10 @@ Friend Class PlanGrid
                 End If
 
             End If
-            crd_cnt += 4
+            centerAxisMask += 4
 
         End If
-        Return crd_cnt
+        Return centerAxisMask
 
     End Function
 
@@ -1843,11 +1837,11 @@ Friend Class PlanGrid
                 .RowHeadersVisible = False
 
                 ' 一列目を常に表示
-                .Columns(0).Frozen = True
+                .Columns(NUMBER).Frozen = True
                 ' 一列目は編集不可に
-                .Columns(0).ReadOnly = True
+                .Columns(NUMBER).ReadOnly = True
                 ' 一列目は背景色を行ヘッダーに合わせる
-                .Columns(0).DefaultCellStyle.BackColor = .RowHeadersDefaultCellStyle.BackColor
+                .Columns(NUMBER).DefaultCellStyle.BackColor = .RowHeadersDefaultCellStyle.BackColor
 
                 ' 列ラベル
                 For i As Integer = 0 To .ColumnCount - 1
@@ -1861,15 +1855,15 @@ Friend Class PlanGrid
                 .Columns(COMMAND).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleLeft
 
                 ' 列幅
-                .Columns(0).Width = 50  ' 行番号
-                .Columns(1).Width = 80  ' コード
-                .Columns(2).Width = 70  ' 1軸
-                .Columns(3).Width = 70  ' 2軸
-                .Columns(4).Width = 70  ' 3軸
-                .Columns(5).Width = 50  ' 半径
-                .Columns(6).Width = 50  ' 出力
-                .Columns(7).Width = 50  ' 速度
-                .Columns(8).Width = 50  ' Wait
+                .Columns(NUMBER).Width = COL_CHARS  ' 行番号
+                .Columns(COMMAND).Width = COMD_CHARS  ' コード
+                .Columns(ONE).Width = PR_CHARS  ' 1軸
+                .Columns(TWO).Width = PR_CHARS  ' 2軸
+                .Columns(THREE).Width = PR_CHARS  ' 3軸
+                .Columns(RADIUS).Width = R_CHARS  ' 半径
+                .Columns(OUT).Width = OUT_CHARS  ' 出力
+                .Columns(SPEED).Width = SPEED_CHARS  ' 速度
+                .Columns(WAIT).Width = WAIT_CHARS  ' Wait
 
                 ' 行番号をセット
                 For row As Integer = 0 To .RowCount - 1

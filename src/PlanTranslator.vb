@@ -3,8 +3,7 @@
 ''' turns the lines into PlanData records.
 ''' </summary>
 Friend Class PlanTranslator
-    Private Const LINE_SPLIT_CHAR As String = vbCrLf '行単位区切り文
-    Private Const UNLESS_COLUMN As Integer = 5 '最低限の列数
+    Private Const LINE_SEPARATOR As String = vbCrLf '行単位区切り文
     ''' <summary>
     ''' Smallest valid field count (the number plus the 8 first-group fields), and the fallback
     ''' after empty or invalid input.
@@ -114,12 +113,12 @@ Friend Class PlanTranslator
                 Return True '値なしにして終了
             End If
 
-            mLines = plan.Split(New String() {LINE_SPLIT_CHAR}, StringSplitOptions.None) '行単位で分割
+            mLines = plan.Split(New String() {LINE_SEPARATOR}, StringSplitOptions.None) '行単位で分割
             mRowCount = mLines.Length '行数は行単位数の格納数
 
             '内容なし配列なら中止
             If mRowCount < 1 Then
-                mColCount = 9
+                mColCount = LIMIT_COLUMN
                 Return True '値なしにして終了
             End If
 
@@ -137,7 +136,7 @@ Friend Class PlanTranslator
                 Case 9, 14, 19 '正常範囲なら続行
                 Case Else
                     mLastError = "[CTranslator700_SetPlanString] プログラムの列数が不正です。"
-                    mColCount = 9
+                    mColCount = LIMIT_COLUMN
                     ' The lines stay loaded even when False is returned, and ColumnCount falls
                     ' back to 9.
                     Return False

@@ -42,11 +42,11 @@ Public Class DeviceTests
         Assert.Equal(1, Device.GetGuestCount())
         Assert.True(HasTab("Guest1TabPage"))
         Assert.False(HasTab("Guest2TabPage"))
-        Assert.Equal(3, Member(Of PlanGrid)(form, "mPlan").PlanVersion)
+        Assert.Equal(3, Member(Of PlanGrid)(form, "mPlan").ColumnGroupCount)
         Click(form, "Cp310MenuItem")
         Assert.IsType(Of Cp310Device)(AppState.Device)
         Assert.False(HasTab("Guest1TabPage"))
-        Assert.Equal(1, Member(Of PlanGrid)(form, "mPlan").PlanVersion)
+        Assert.Equal(1, Member(Of PlanGrid)(form, "mPlan").ColumnGroupCount)
     End Sub
 
     <Fact>

@@ -38,7 +38,7 @@ Public Class StartTests
         Dim memsw = Member(Of DataGridView)(form, "MEMSWDataGridView1")
         Assert.Equal(CType(AppState.Device, IPlanTable).RowCount, memsw.RowCount)
         Assert.Equal("1軸 最高速度(mm/s)", memsw(1, 3).Value)
-        Assert.Equal(1, Plan.PlanVersion)
+        Assert.Equal(1, Plan.ColumnGroupCount)
     End Sub
 
     <Fact>
@@ -160,9 +160,9 @@ Public Class StartTests
     Public Sub ControllerCountSwitchesThePlanColumns()
         Dim grid = Plan
         Click(form, "DeviceCount3MenuItem")
-        Assert.Equal(3, grid.PlanVersion)
+        Assert.Equal(3, grid.ColumnGroupCount)
         Click(form, "DeviceCount1MenuItem")
-        Assert.Equal(1, grid.PlanVersion)
+        Assert.Equal(1, grid.ColumnGroupCount)
     End Sub
 
     <Fact>
