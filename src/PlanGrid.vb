@@ -177,16 +177,16 @@ Friend Class PlanGrid
                 Select Case i
 
                     Case 0, 1, 2 ' 1,2,3軸
-                        gridPD.Item(2 + i, row).Value = CStr(vals(i))
+                        gridPD.Item(ONE + i, row).Value = CStr(vals(i))
                     Case 3, 4, 5 ' 4,5,6軸
                         ' グリッドに4～6軸の列がある場合のみ
                         If gridPD.ColumnCount >= 11 Then
-                            gridPD.Item(9 + (i - 3), row).Value = CStr(vals(i))
+                            gridPD.Item(FOUR + (i - 3), row).Value = CStr(vals(i))
                         End If
                     Case 6, 7, 8 ' 7,8,9軸
                         ' グリッドに7～9軸の列がある場合のみ
                         If gridPD.ColumnCount >= 16 Then
-                            gridPD.Item(14 + (i - 6), row).Value = CStr(vals(i))
+                            gridPD.Item(SEVEN + (i - 6), row).Value = CStr(vals(i))
                         End If
 
                 End Select
@@ -281,7 +281,6 @@ Friend Class PlanGrid
                     If pmList Is Nothing Then
                         pmList = New List(Of PlanData)
                     End If
-                    Dim col_num As Integer = 1
                     Dim pmRow As PlanData = New PlanData()
                     ' Numbers continue from the last row, starting at 1 for an empty list.
                     If pmList.Count > 0 Then
@@ -294,7 +293,7 @@ Friend Class PlanGrid
                     ' in PasteRows.
                     gridPD.DataSource = Nothing
                     gridPD.DataSource = pmList
-                    gridPD.CurrentCell = gridPD.Item(col_num, gridPD.RowCount - 1)
+                    gridPD.CurrentCell = gridPD.Item(COMMAND, gridPD.RowCount - 1)
 
                 Case 1 ' 行挿入
 
