@@ -1,9 +1,9 @@
 Friend Class AxesSettingForm
-    Private Const ColumnIdxAxisNumber As Integer = 0
-    Private Const ColumnIdxMachineName As Integer = 1
-    Private Const ColumnIdxLead1 As Integer = 2
-    Private Const RowIdxLead1 As Integer = 3
-    Private Const RowIdxClockWiseSign As Integer = 15
+    Private Const RowIdxAxisName As Integer = 0
+    Private Const RowIdxResolution As Integer = 1
+    Private Const ColumnIdxFirstAxis As Integer = 2
+    Private Const RowIdxFirstDriveSpeed As Integer = 3
+    Private Const RowIdxOriginDirection As Integer = 15
     Private axisCount As Integer = 3
     Private blnDataChanged As Boolean = False
 
@@ -29,38 +29,38 @@ Friend Class AxesSettingForm
         ' Item takes the column first, so RowNo is this axis's grid column and the second index is
         ' the grid row. Columns 0 and 1 hold labels.
         Dim RowNo As Integer = row + 2
-        Dim LeadValue As Integer
-        Dim DivideValue As Integer
-        Dim MultiplyValue As Integer
+        Dim slowSpeed As Integer
+        Dim fastSpeed As Integer
+        Dim rate As Integer
 
-        Dim StartCol As Integer = 0
+        Dim startRow As Integer = 0
         With Me.SettingsDataGridView
             '
             For idx As Integer = 2 To 5
                 ' Each drive set fills three grid rows starting at row 3. Modes 2..5 start at rows
                 ' 3, 6, 9 and 12, ending at row 14. CellBeginEdit and CellPainting treat this same
                 ' range as read-only.
-                StartCol = RowIdxLead1 + (idx - 2) * 3
+                startRow = RowIdxFirstDriveSpeed + (idx - 2) * 3
                 ' When TryGetPresetSpeeds returns False, the three cells keep their previous
                 ' contents.
-                If setting.TryGetPresetSpeeds(CType(idx, IPlanItem.PlanItemMode), LeadValue, DivideValue, MultiplyValue) Then
-                    .Item(RowNo, StartCol).Value = LeadValue
-                    .Item(RowNo, StartCol + 1).Value = DivideValue
-                    .Item(RowNo, StartCol + 2).Value = MultiplyValue
+                If setting.TryGetPresetSpeeds(CType(idx, IPlanItem.PlanItemMode), slowSpeed, fastSpeed, rate) Then
+                    .Item(RowNo, startRow).Value = slowSpeed
+                    .Item(RowNo, startRow + 1).Value = fastSpeed
+                    .Item(RowNo, startRow + 2).Value = rate
                 End If
             Next idx
             '
-            .Item(RowNo, ColumnIdxAxisNumber).Value = setting.Label '"名前" 
+            .Item(RowNo, RowIdxAxisName).Value = setting.Label '"名前" 
 
             ' Row 1 holds the resolution. "0.0######" keeps at least one decimal, e.g. 2 shows as
             ' "2.0" and 0.0125 as "0.0125".
-            .Item(RowNo, ColumnIdxMachineName).Value = setting.GetUnitSize().ToString("0.0######")
+            .Item(RowNo, RowIdxResolution).Value = setting.GetUnitSize().ToString("0.0######")
 
             .Item(RowNo, 2).Value = setting.GetUnitText()
             If setting.GetReversed() Then
-                .Item(RowNo, RowIdxClockWiseSign).Value = My.Resources.ResourceStrings.StcDirReverse
+                .Item(RowNo, RowIdxOriginDirection).Value = My.Resources.ResourceStrings.StcDirReverse
             Else
-                .Item(RowNo, RowIdxClockWiseSign).Value = My.Resources.ResourceStrings.StcDirNormal
+                .Item(RowNo, RowIdxOriginDirection).Value = My.Resources.ResourceStrings.StcDirNormal
 
             End If
 
@@ -71,34 +71,33 @@ Friend Class AxesSettingForm
     End Sub
 
 
-    Private Sub CalculatePulseQuantethyDriveItems(ByVal pulse As String)
+    Private Sub ShowResolutionsInUnit(ByVal unit As String)
         Try
-            Dim List As List(Of Double) = AxesSetting.GetDistancesPerPulse()
+            Dim resolutions As List(Of Double) = AxesSetting.GetDistancesPerPulse()
             ' Unless there is exactly one value per axis, the table's error is shown on the button
             ' and no cell changes.
-            If List.Count <> Me.axisCount Then
+            If resolutions.Count <> Me.axisCount Then
                 Me.ErrorProvider1.SetError(Me.cmdCalculate, AxesSetting.ErrorMessage)
                 Return
             End If
             Dim RowNo As Integer = 0
-            Dim Col As Integer = 0
             For idx As Integer = 0 To Me.axisCount - 1
                 RowNo = idx + 2
                 ' Values are shown unchanged for millimetres, so they are taken as millimetres.
                 ' For example, 0.005 becomes 5.0 in micrometres and 0.0005 in centimetres. A unit
                 ' matching no case leaves the cells alone but still clears the error.
-                Select Case pulse
+                Select Case unit
                     Case AxisConstants.UnitMillimeter
-                        Me.SettingsDataGridView.Item(RowNo, 1).Value = List.Item(idx).ToString("0.0#####")
+                        Me.SettingsDataGridView.Item(RowNo, 1).Value = resolutions.Item(idx).ToString("0.0#####")
                         ' These writes raise CellValueChanged, so a calculation marks the dialog
                         ' dirty and enables save.
-                        Me.SettingsDataGridView.Item(RowNo, 2).Value = pulse
+                        Me.SettingsDataGridView.Item(RowNo, 2).Value = unit
                     Case AxisConstants.UnitMicrometer
-                        Me.SettingsDataGridView.Item(RowNo, 1).Value = (List.Item(idx) * 1000).ToString("0.0##")
-                        Me.SettingsDataGridView.Item(RowNo, 2).Value = pulse
+                        Me.SettingsDataGridView.Item(RowNo, 1).Value = (resolutions.Item(idx) * 1000).ToString("0.0##")
+                        Me.SettingsDataGridView.Item(RowNo, 2).Value = unit
                     Case AxisConstants.UnitCentimeter
-                        Me.SettingsDataGridView.Item(RowNo, 1).Value = (List.Item(idx) / 10.0).ToString("0.0######")
-                        Me.SettingsDataGridView.Item(RowNo, 2).Value = pulse
+                        Me.SettingsDataGridView.Item(RowNo, 1).Value = (resolutions.Item(idx) / 10.0).ToString("0.0######")
+                        Me.SettingsDataGridView.Item(RowNo, 2).Value = unit
                 End Select
 
             Next idx
@@ -120,7 +119,6 @@ Friend Class AxesSettingForm
     Private Sub UpdateVariablesForRow(ByVal Row As Integer)
         Dim setting = AxesSetting(Row + 1)
         Dim RowNo As Integer = Row + 2
-        Dim Col As Integer = 0
         With Me.SettingsDataGridView
             setting.SetLabel(CStr(.Item(RowNo, 0).Value))
             ' CheckDataGridView has refused a resolution that is not a number before any axis is
@@ -129,8 +127,8 @@ Friend Class AxesSettingForm
             setting.TrySetUnitText(CStr(.Item(RowNo, 2).Value))
 
             ' Any text other than the normal direction, including an empty cell, is stored as
-            ' clockwise.
-            If CStr(.Item(RowNo, RowIdxClockWiseSign).Value) = My.Resources.ResourceStrings.StcDirNormal Then
+            ' reversed.
+            If CStr(.Item(RowNo, RowIdxOriginDirection).Value) = My.Resources.ResourceStrings.StcDirNormal Then
                 setting.SetReversed(False)
             Else
                 setting.SetReversed(True)
@@ -145,16 +143,13 @@ Friend Class AxesSettingForm
     ''' Returns True when at least one error was found, so True means do not save.
     ''' </summary>
     Private Function Check() As Boolean
-        Dim Ret As Boolean = False
-        Ret = Ret Or CheckDataGridView()
-
-        Return Ret
+        Return CheckDataGridView()
 
     End Function
 
     Private Function CheckDataGridView() As Boolean
         Dim Ret As Boolean = False
-        Dim List As New List(Of String)
+        Dim usedNames As New List(Of String)
         For Row As Integer = 1 To Me.axisCount
             Dim RowNo As Integer = Row + 1
             ' Or does not short-circuit, so every cell is validated and all errors are shown at
@@ -162,16 +157,16 @@ Friend Class AxesSettingForm
             Ret = Ret Or FormHelpers.ValidateGridCell(SettingsDataGridView, 0, RowNo, FormHelpers.ValidationRule.Required)
             Ret = Ret Or FormHelpers.ValidateGridCell(SettingsDataGridView, 1, RowNo, FormHelpers.ValidationRule.Numeric)
             Ret = Ret Or FormHelpers.ValidateGridCell(SettingsDataGridView, 2, RowNo, FormHelpers.ValidationRule.Required)
-            Ret = Ret Or FormHelpers.ValidateGridCell(SettingsDataGridView, 15, RowNo, FormHelpers.ValidationRule.MustSelect)
+            Ret = Ret Or FormHelpers.ValidateGridCell(SettingsDataGridView, RowIdxOriginDirection, RowNo, FormHelpers.ValidationRule.MustSelect)
             '
             Dim Value As String = CStr(Me.SettingsDataGridView.Item(RowNo, 0).Value)
             ' Names compare as exact strings. The first axis with a name passes, and each later
             ' duplicate is marked.
-            If List.Contains(Value) Then
+            If usedNames.Contains(Value) Then
                 Me.SettingsDataGridView.Item(RowNo, 0).ErrorText = My.Resources.ResourceStrings.StcAxisNameUsedError
                 Ret = True
             Else
-                List.Add(Value)
+                usedNames.Add(Value)
             End If
         Next Row
 
@@ -181,7 +176,7 @@ Friend Class AxesSettingForm
 
 
     Private Sub InitializeDataGridView()
-        Dim StartCol As Integer = 0
+        Dim startRow As Integer = 0
         With Me.SettingsDataGridView
             .EditMode = DataGridViewEditMode.EditOnEnter
             .AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedCellsExceptHeaders
@@ -214,20 +209,20 @@ Friend Class AxesSettingForm
             .Item(1, 1).Value = My.Resources.ResourceStrings.StcStepperPulse
             .Item(0, 2).Value = My.Resources.ResourceStrings.StcUnit
             For idx As Integer = 0 To 3
-                StartCol = 3 + idx * 3
-                .Item(0, StartCol).Value = My.Resources.ResourceStrings.StcDriveSpeed & (idx + 1).ToString
-                .Item(1, StartCol).Value = My.Resources.ResourceStrings.StcDriveSpeedMin
-                .Item(1, StartCol + 1).Value = My.Resources.ResourceStrings.StcDriveSpeedMax
-                .Item(1, StartCol + 2).Value = My.Resources.ResourceStrings.StcDriveRate
+                startRow = RowIdxFirstDriveSpeed + idx * 3
+                .Item(0, startRow).Value = My.Resources.ResourceStrings.StcDriveSpeed & (idx + 1).ToString
+                .Item(1, startRow).Value = My.Resources.ResourceStrings.StcDriveSpeedMin
+                .Item(1, startRow + 1).Value = My.Resources.ResourceStrings.StcDriveSpeedMax
+                .Item(1, startRow + 2).Value = My.Resources.ResourceStrings.StcDriveRate
             Next idx
 
-            .Item(0, 15).Value = My.Resources.ResourceStrings.StcOriginDir
+            .Item(0, RowIdxOriginDirection).Value = My.Resources.ResourceStrings.StcOriginDir
             ' コンボ
             For Row As Integer = 1 To Me.axisCount
                 Dim CboCell As New DataGridViewComboBoxCell
                 CboCell.Items.AddRange(New String() {My.Resources.ResourceStrings.StcDirNormal, My.Resources.ResourceStrings.StcDirReverse})
                 ' Only the origin-direction row of each axis column gets a combo box.
-                .Item(Row + 1, 15) = CboCell
+                .Item(Row + 1, RowIdxOriginDirection) = CboCell
             Next Row
             ' 列幅明示設定
             .Columns(0).Width = 100
@@ -284,17 +279,17 @@ Friend Class AxesSettingForm
     Private Sub cmdCalculate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCalculate.Click
         Try
 
-            Dim PULSE As String = AxisConstants.UnitMillimeter
-            Using PulseForm As New UnitSelectForm()
-                If PulseForm.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
-                    PULSE = PulseForm.SelectedUnit()
+            Dim unit As String = AxisConstants.UnitMillimeter
+            Using unitForm As New UnitSelectForm()
+                If unitForm.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
+                    unit = unitForm.SelectedUnit()
                 Else
                     ' Cancelling the unit selection leaves the grid untouched.
                     Return
                 End If
             End Using
 
-            CalculatePulseQuantethyDriveItems(PULSE)
+            ShowResolutionsInUnit(unit)
 
 
         Catch ex As System.Exception
@@ -309,7 +304,7 @@ Friend Class AxesSettingForm
         Try
             ' Drive rows 3..14 in axis columns are filled from the plan table and never edited
             ' here.
-            If e.ColumnIndex >= ColumnIdxLead1 Then
+            If e.ColumnIndex >= ColumnIdxFirstAxis Then
                 Select Case e.RowIndex
                     Case 3 To 14
                         e.Cancel = True
@@ -345,7 +340,7 @@ Friend Class AxesSettingForm
     Private Sub SettingsDataGridView_CellPainting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles SettingsDataGridView.CellPainting
 
         Try
-            If e.ColumnIndex < ColumnIdxLead1 Then Return
+            If e.ColumnIndex < ColumnIdxFirstAxis Then Return
             If Not ((e.PaintParts And DataGridViewPaintParts.Background) = DataGridViewPaintParts.Background) Then Return
 
             Select Case e.RowIndex
