@@ -1,10 +1,10 @@
 ''' <summary>
-''' One axis's settings: a label, an index and three groups of ten values, each group paired with
+''' One axis's settings: a label, an axes count and three groups of ten values, each group paired with
 ''' its own mode string.
 ''' </summary>
 Friend Class AxisParameters
     Public Label As String = ""
-    Public Index As Integer = 0
+    Public AxesCount As Integer = 0
 
     Public FirstValue1 As Double = 0
     Public FirstValue2 As Double = 0
@@ -43,7 +43,7 @@ Friend Class AxisParameters
     Public ThirdMode As String = "POS"
 
     ''' <summary>
-    ''' A new instance has an empty label, index zero, every value at zero and all three modes set
+    ''' A new instance has an empty label, axes count zero, every value at zero and all three modes set
     ''' to "POS".
     ''' </summary>
     Public Sub New()

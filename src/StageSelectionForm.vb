@@ -56,7 +56,7 @@ Partial Friend Class StageSelectionForm
     Private Const cDG_ROW_ORIGIN_OFFSET_1 As Int32 = 9
     Private Const cDG_ROW_ORIGIN_OFFSET_2 As Int32 = 10
     ''' <summary>
-    ''' MakeDataGridView, CheckError and SetSettingItem rely on these rows. The latter two use the
+    ''' MakeDataGridView, CheckError and SetSettingItem rely on these rows. SetSettingItem uses the
     ''' numbers 0 to 11 directly.
     ''' </summary>
     Private Const cDG_ROW_ORIGIN_DIRECTION As Int32 = 11
@@ -70,7 +70,7 @@ Partial Friend Class StageSelectionForm
     'ステージ基本情報リスト
     Private mdicStageList As New Dictionary(Of String, AxisParameters)
 
-    'ステージ種類の選択できる数
+    '軸数（グリッドの軸列の数）
     Private mnAxesCount As Int32 = 3
 
     'データが変更されたかどうか
@@ -140,13 +140,13 @@ Partial Friend Class StageSelectionForm
             .Item(0, cDG_ROW_ORIGIN_OFFSET_2).Value = "原点OFFSET2(μm)"
             .Item(0, cDG_ROW_ORIGIN_DIRECTION).Value = My.Resources.ResourceStrings.StcOriginDir
 
-            Dim strItems() As String = GetCP700AutoSettingItemList()
+            Dim strItems() As String = GetStageNames()
 
             For i As Int32 = 1 To mnAxesCount
                 Dim cb As DataGridViewComboBoxCell
 
                 cb = New DataGridViewComboBoxCell
-                cb.Items.AddRange(CType(strItems, Object()))
+                cb.Items.AddRange(strItems)
                 ' The stage list must be loaded before this. Its first item is blank, so a column
                 ' can be left without a stage.
                 .Item(i, cDG_ROW_STAGE_NAME) = cb
@@ -215,7 +215,7 @@ Partial Friend Class StageSelectionForm
                         Me.mdicStageList.Add(oneStage.Label, oneStage)
 
                     Case "AxesCount"
-                        oneStage.Index = CInt(strValue)
+                        oneStage.AxesCount = CInt(strValue)
                     Case "MAX_SPEED"
                         oneStage.FirstValue1 = CDbl(strValue)
                     Case "START_SPEED"
@@ -307,16 +307,16 @@ Partial Friend Class StageSelectionForm
 
     End Function
 
-    Private Function GetCP700AutoSettingItemList() As String()
+    Private Function GetStageNames() As String()
         ' With no stages loaded the blank item is the only choice.
         If Me.mdicStageList.Count = 0 Then Return New String() {""}
 
-        Dim slis As New List(Of String)
-        slis.Add("")
+        Dim names As New List(Of String)
+        names.Add("")
         For Each m As KeyValuePair(Of String, AxisParameters) In mdicStageList
-            slis.Add(m.Key)
+            names.Add(m.Key)
         Next
-        Return slis.ToArray()
+        Return names.ToArray()
     End Function
 
     ''' <summary>
@@ -343,14 +343,14 @@ Partial Friend Class StageSelectionForm
     End Sub
 
     ''' <summary>
-    ''' Fills columns nDiv to nDiv + 2 from the table's axes 1 to 3, so the grid needs that many
+    ''' Fills columns firstColumn to firstColumn + 2 from the table's axes 1 to 3, so the grid needs that many
     ''' data columns. A value CDbl cannot convert throws and leaves the grid partly filled.
     ''' </summary>
-    Private Function DispSetting(ByVal xstage As IPlanTable, ByVal nDiv As Int32) As Boolean
+    Private Function DispSetting(ByVal xstage As IPlanTable, ByVal firstColumn As Int32) As Boolean
 
         '見出し行のデータ
         With SettingsDataGridView
-            Dim nCol As Int32 = nDiv
+            Dim nCol As Int32 = firstColumn
 
             .Item(nCol, cDG_ROW_STAGE_NAME).Value = xstage(1).StageId
             .Item(nCol, cDG_ROW_MAX_SPEED).Value = CDbl(xstage.GetItemValue(cITEM_MAX_SPEED))
@@ -409,20 +409,20 @@ Partial Friend Class StageSelectionForm
     ''' Column group 1 goes to mXStage itself, 4 to GetUnit(1) and 7 to GetUnit(2). The result is
     ''' what WriteParameters reports after the writes.
     ''' </summary>
-    Private Function SaveSetting(ByVal bFlipY As Boolean) As Boolean
+    Private Function SaveSetting(ByVal applyFirstToAll As Boolean) As Boolean
 
-        SaveSetting(mXStage, 1, bFlipY)
+        SaveSetting(mXStage, 1, applyFirstToAll)
 
         Select Case mXStage.GetGuestCount()
 
             Case 0
 
             Case 1
-                SaveSetting(mXStage.GetUnit(1), 4, bFlipY)
+                SaveSetting(mXStage.GetUnit(1), 4, applyFirstToAll)
 
             Case 2
-                SaveSetting(mXStage.GetUnit(1), 4, bFlipY)
-                SaveSetting(mXStage.GetUnit(2), 7, bFlipY)
+                SaveSetting(mXStage.GetUnit(1), 4, applyFirstToAll)
+                SaveSetting(mXStage.GetUnit(2), 7, applyFirstToAll)
 
         End Select
 
@@ -431,12 +431,12 @@ Partial Friend Class StageSelectionForm
     End Function
 
     ''' <summary>
-    ''' Writes this table's three axes from columns nDiv, nDiv + 1 and nDiv + 2. Items 3 to 23 go to
+    ''' Writes this table's three axes from columns firstColumn to firstColumn + 2. Items 3 to 23 go to
     ''' axis 1, 24 to 44 to axis 2 and 45 to 65 to axis 3.
     ''' </summary>
-    Private Function SaveSetting(ByVal xstage As IPlanTable, ByVal nDiv As Int32, ByVal bFlipY As Boolean) As Boolean
+    Private Function SaveSetting(ByVal xstage As IPlanTable, ByVal firstColumn As Int32, ByVal applyFirstToAll As Boolean) As Boolean
         With SettingsDataGridView
-            Dim nCol As Int32 = nDiv
+            Dim nCol As Int32 = firstColumn
 
             xstage(1).StageId = CStr(.Item(nCol, cDG_ROW_STAGE_NAME).Value)
             xstage.SetItemValue(cITEM_MAX_SPEED, CStr(.Item(nCol, cDG_ROW_MAX_SPEED).Value))
@@ -451,10 +451,10 @@ Partial Friend Class StageSelectionForm
             xstage.SetItemValue(cITEM_ORG_OFFSET_2, CStr(.Item(nCol, cDG_ROW_ORIGIN_OFFSET_2).Value))
             xstage.SetItemValue(cITEM_DIRECTION, CStr(.Item(nCol, cDG_ROW_ORIGIN_DIRECTION).Value))
 
-            ' With bFlipY (the all-axes check box) nCol does not advance, so all three axes of
-            ' this table take the values of column nDiv. For nDiv 4 that is column 4 for axes 1 to
+            ' With applyFirstToAll (the all-axes check box) nCol does not advance, so all three axes of
+            ' this table take the values of column firstColumn. For firstColumn 4 that is column 4 for axes 1 to
             ' 3, not column 1.
-            If Not bFlipY Then nCol += 1
+            If Not applyFirstToAll Then nCol += 1
 
             xstage(2).StageId = CStr(.Item(nCol, cDG_ROW_STAGE_NAME).Value)
             xstage.SetItemValue(cITEM2_MAX_SPEED, CStr(.Item(nCol, cDG_ROW_MAX_SPEED).Value))
@@ -469,7 +469,7 @@ Partial Friend Class StageSelectionForm
             xstage.SetItemValue(cITEM2_ORG_OFFSET_2, CStr(.Item(nCol, cDG_ROW_ORIGIN_OFFSET_2).Value))
             xstage.SetItemValue(cITEM2_DIRECTION, CStr(.Item(nCol, cDG_ROW_ORIGIN_DIRECTION).Value))
 
-            If Not bFlipY Then nCol += 1
+            If Not applyFirstToAll Then nCol += 1
 
             xstage(3).StageId = CStr(.Item(nCol, cDG_ROW_STAGE_NAME).Value)
             xstage.SetItemValue(cITEM3_MAX_SPEED, CStr(.Item(nCol, cDG_ROW_MAX_SPEED).Value))
@@ -525,25 +525,22 @@ Partial Friend Class StageSelectionForm
         Dim bError As Boolean = False
 
         '入力チェック
-        Dim slis As New List(Of String)
-        ' Or is used, not OrElse, so every check runs even after one has failed. The literal rows
-        ' 0 to 11 equal cDG_ROW_STAGE_NAME to cDG_ROW_ORIGIN_DIRECTION, and must follow any
-        ' renumbering.
+        ' Or is used, not OrElse, so every check runs even after one has failed.
         For cidx As Int32 = 1 To mnAxesCount
             '項目チェック
 
-            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 0, cidx, FormHelpers.ValidationRule.Required)
-            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 1, cidx, FormHelpers.ValidationRule.Numeric)
-            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 2, cidx, FormHelpers.ValidationRule.Numeric)
-            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 3, cidx, FormHelpers.ValidationRule.Numeric)
-            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 4, cidx, FormHelpers.ValidationRule.Numeric)
-            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 5, cidx, FormHelpers.ValidationRule.Numeric)
-            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 6, cidx, FormHelpers.ValidationRule.Numeric)
-            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 7, cidx, FormHelpers.ValidationRule.Numeric)
-            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 8, cidx, FormHelpers.ValidationRule.Numeric)
-            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 9, cidx, FormHelpers.ValidationRule.Numeric)
-            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 10, cidx, FormHelpers.ValidationRule.Numeric)
-            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, 11, cidx, FormHelpers.ValidationRule.Required)
+            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, cDG_ROW_STAGE_NAME, cidx, FormHelpers.ValidationRule.Required)
+            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, cDG_ROW_MAX_SPEED, cidx, FormHelpers.ValidationRule.Numeric)
+            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, cDG_ROW_START_SPEED, cidx, FormHelpers.ValidationRule.Numeric)
+            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, cDG_ROW_RATE, cidx, FormHelpers.ValidationRule.Numeric)
+            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, cDG_ROW_SCREW_LEAD, cidx, FormHelpers.ValidationRule.Numeric)
+            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, cDG_ROW_1ST_SPEED, cidx, FormHelpers.ValidationRule.Numeric)
+            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, cDG_ROW_2ND_SPEED, cidx, FormHelpers.ValidationRule.Numeric)
+            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, cDG_ROW_3RD_SPEED, cidx, FormHelpers.ValidationRule.Numeric)
+            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, cDG_ROW_4TH_SPEED, cidx, FormHelpers.ValidationRule.Numeric)
+            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, cDG_ROW_ORIGIN_OFFSET_1, cidx, FormHelpers.ValidationRule.Numeric)
+            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, cDG_ROW_ORIGIN_OFFSET_2, cidx, FormHelpers.ValidationRule.Numeric)
+            bError = bError Or FormHelpers.ValidateGridCell(Me.SettingsDataGridView, cDG_ROW_ORIGIN_DIRECTION, cidx, FormHelpers.ValidationRule.Required)
         Next
 
         Return bError
@@ -555,18 +552,18 @@ Partial Friend Class StageSelectionForm
 #Region "設定の選択"
 
 
-    Private Function SetSettingItem(ByVal idStage As String, ByVal nCol As Int32) As Boolean
+    Private Function SetSettingItem(ByVal stageName As String, ByVal nCol As Int32) As Boolean
 
         ' The blank item leaves the column as it is and counts as success.
-        If idStage Is Nothing OrElse idStage.Length = 0 Then Return True
+        If stageName Is Nothing OrElse stageName.Length = 0 Then Return True
 
         ' A name missing from the list makes the indexer throw KeyNotFoundException. The
         ' CellValidated handler catches and reports it.
-        Dim stageClass As AxisParameters = mdicStageList(idStage)
+        Dim stageClass As AxisParameters = mdicStageList(stageName)
         If stageClass Is Nothing Then Return False
 
         Dim nCol0 As Int32 = nCol
-        Select Case stageClass.Index
+        Select Case stageClass.AxesCount
 
             Case 3
                 ' A three-axis stage always fills a whole group of three columns: choosing it in
@@ -711,7 +708,7 @@ Partial Friend Class StageSelectionForm
             If e.ColumnIndex > 0 AndAlso e.RowIndex = cDG_ROW_STAGE_NAME Then
                 ' Runs when the stage name cell is left. Mono commits the value only after this, so
                 ' the choice is read as edited. Column 0 holds only labels.
-                Me.SetSettingItem(CStr(Me.SettingsDataGridView(e.ColumnIndex, 0).EditedFormattedValue), e.ColumnIndex)
+                Me.SetSettingItem(CStr(Me.SettingsDataGridView(e.ColumnIndex, cDG_ROW_STAGE_NAME).EditedFormattedValue), e.ColumnIndex)
             End If
         Catch ex As System.Exception
             FormHelpers.ShowError(Me.Name & " SettingsDataGridView_CellValidated", ex)
@@ -732,7 +729,7 @@ Partial Friend Class StageSelectionForm
     Private Sub SettingsDataGridView_EditingControlShowing(sender As Object, e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles SettingsDataGridView.EditingControlShowing
         If TypeOf e.Control Is DataGridViewComboBoxEditingControl Then
             Dim dataGridView As DataGridView = CType(sender, DataGridView)
-            If dataGridView.CurrentCell.OwningRow.Index = 0 Then
+            If dataGridView.CurrentCell.OwningRow.Index = cDG_ROW_STAGE_NAME Then
                 Me.mActiveCombo = DirectCast(e.Control, DataGridViewComboBoxEditingControl)
                 ' The grid reuses one editing control for every combo cell, so this handler must
                 ' be removed again in CellEndEdit. Otherwise each edit adds one more subscription
