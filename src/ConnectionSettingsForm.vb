@@ -1,21 +1,20 @@
 Friend Class ConnectionSettingsForm
 	Inherits System.Windows.Forms.Form
-	Dim ReocordChanged As Boolean = False
-	Private objCP700Device As IPlanTable
+	Dim isDirty As Boolean = False
+	Private device As IPlanTable
 
-	Private Sub Dspdate()
-		Dim MyObjCP700Device As IWindowHost = CType(objCP700Device, IWindowHost)
-		FormHelpers.SelectComboItem(cmbDeviceConnect, MyObjCP700Device.PortName)
-		txtTimeOut.Text = CStr(objCP700Device.TimeOut)
-		txtStopTimeOut.Text = CStr(objCP700Device.StopTimeOut)
+	Private Sub ShowSettings()
+		FormHelpers.SelectComboItem(cmbDeviceConnect, CType(device, IWindowHost).PortName)
+		txtTimeOut.Text = CStr(device.TimeOut)
+		txtStopTimeOut.Text = CStr(device.StopTimeOut)
 	End Sub
 
-	Private Sub SetDate()
+	Private Sub ApplySettings()
 		' The port prefix is stripped and the rest must be an integer, or CInt throws and neither
 		' timeout is written.
-		objCP700Device.SetPortNumber(CInt(cmbDeviceConnect.Text.Replace(ProtocolHelper.COM, "")))
-		objCP700Device.TimeOut = CInt(txtTimeOut.Text)
-		objCP700Device.StopTimeOut = CInt(txtStopTimeOut.Text)
+		device.SetPortNumber(CInt(cmbDeviceConnect.Text.Replace(ProtocolHelper.COM, "")))
+		device.TimeOut = CInt(txtTimeOut.Text)
+		device.StopTimeOut = CInt(txtStopTimeOut.Text)
   End Sub
 
   ''' <summary>
@@ -33,9 +32,9 @@ Friend Class ConnectionSettingsForm
       ' True here means invalid input: the dialog stays open with nothing written.
       If InputValueValidateCheck() Then Exit Sub
 
-			SetDate()
+			ApplySettings()
 			' Cleared before Close so FormClosing does not ask about discarding again.
-			ReocordChanged = False
+			isDirty = False
 			Me.DialogResult = System.Windows.Forms.DialogResult.OK
 			Me.Close()
 
@@ -47,7 +46,7 @@ Friend Class ConnectionSettingsForm
 	Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
 		Try
 			' Cleared so FormClosing discards edits without asking.
-			ReocordChanged = False
+			isDirty = False
 			Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
 			Me.Close()
 
@@ -57,7 +56,7 @@ Friend Class ConnectionSettingsForm
 	End Sub
 
 	Private Sub Pub_RecordChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbDeviceConnect.SelectedIndexChanged, txtTimeOut.TextChanged, txtStopTimeOut.TextChanged
-		ReocordChanged = True
+		isDirty = True
 		If Not cmdSave.Enabled Then cmdSave.Enabled = True
 	End Sub
 
@@ -70,12 +69,12 @@ Friend Class ConnectionSettingsForm
       'サイズ
       Me.ClientSize = My.Settings.frmCP310ClientSize
 
-      ProtocolHelper.FillPortList(cmbDeviceConnect, CType(objCP700Device, IWindowHost).PortName)
-      Dspdate()
-      ' Dspdate fires the change handlers, so the flag and the save button are reset after it; a
+      ProtocolHelper.FillPortList(cmbDeviceConnect, CType(device, IWindowHost).PortName)
+      ShowSettings()
+      ' ShowSettings fires the change handlers, so the flag and the save button are reset after it; a
       ' freshly loaded form counts as unchanged.
       cmdSave.Enabled = False
-      ReocordChanged = False
+      isDirty = False
     Catch ex As Exception
       FormHelpers.ShowError(Name & " Load", ex)
     End Try
@@ -83,12 +82,12 @@ Friend Class ConnectionSettingsForm
 
   Private Sub frmCP310_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles MyBase.FormClosing
     Try
-      If ReocordChanged Then
+      If isDirty Then
         Select Case MessageBox.Show(My.Resources.ResourceStrings.SystemSettingsIsDirty, My.Resources.ResourceStrings.DirtyDialogCaption, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
           Case DialogResult.Yes
             cmdSave_Click(cmdSave, New System.EventArgs)
             ' A refused or failed save leaves the flag set, and the form stays open.
-            e.Cancel = ReocordChanged
+            e.Cancel = isDirty
           Case DialogResult.Cancel
             e.Cancel = True
         End Select
@@ -105,18 +104,18 @@ Friend Class ConnectionSettingsForm
     Catch ex As Exception
       FormHelpers.LogError(Name & " FormClosed", ex)
     Finally
-      Me.objCP700Device = Nothing
+      Me.device = Nothing
     End Try
   End Sub
 
-  Public Sub New(ByVal MyObjCP700Device As IPlanTable)
+  Public Sub New(ByVal device As IPlanTable)
     MyBase.New()
 
     'この呼び出しは、Windows フォーム デザイナで必要です。
     InitializeComponent()
 
     'InitializeComponent()呼び出しの後で初期化を追加します。
-    Me.objCP700Device = MyObjCP700Device
+    Me.device = device
 
   End Sub
 End Class
