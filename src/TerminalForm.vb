@@ -1,49 +1,49 @@
 ''' <summary>
-''' Terminal log for the host's serial port. Lines typed and confirmed with Enter are translated and
-''' written to the same box that shows received data.
+''' Terminal log for the host's serial port. Lines typed and confirmed with Enter are sent as commands and
+''' written with the reply to the same box that shows received data.
 ''' </summary>
 Friend Class TerminalForm
 
     ''' <summary>
     ''' Set only by the constructor. Load and FormClosed read it.
     ''' </summary>
-    Private m_CP700Obj As IWindowHost
+    Private m_host As IWindowHost
 
     ''' <summary>
-    ''' Matches RcvText so received text can be passed through Control.Invoke.
+    ''' Matches AppendReceivedText so received text can be passed through Control.Invoke.
     ''' </summary>
     Public Delegate Sub AppendTextHandler(ByVal txt As String)
 
     '*************************************************************************************************
-    '関数名: RcvText
+    '関数名: AppendReceivedText
     '機能: 受信文字列を受信部(txtReceiveData)に追加書き込みする
     '引数: txt 受信した文字列
     '*************************************************************************************************
-    Private Sub RcvText(ByVal txt As String)
+    Private Sub AppendReceivedText(ByVal txt As String)
         ' Inserts at the caret, keeping any selected text, and leaves the caret after the
         ' insertion so the next chunk follows it.
         txtReceiveData.SelectedText = txtReceiveData.SelectedText & txt
     End Sub
 
     '*************************************************************************************************
-    '関数名: COM_Open
+    '関数名: AddReceiveHandler
     '機能: CP700オブジェクトのシリアルポートにデータ受信ハンドラを追加する
     '引数: S CP700オブジェクト
     '*************************************************************************************************
-    Private Sub COM_Open(ByVal S As IWindowHost)
+    Private Sub AddReceiveHandler(ByVal S As IWindowHost)
         ' The host object must also implement ISerialSettings, or this cast throws.
         Dim x As ISerialSettings = S
         AddHandler x.Port.DataReceived, AddressOf HandleDataReceived
     End Sub
 
     '*************************************************************************************************
-    '関数名: COM_Close
+    '関数名: RemoveReceiveHandler
     '機能: CP700オブジェクトのシリアルポートからデータ受信ハンドラを削除する
     '引数: S CP700オブジェクト
     '*************************************************************************************************
-    Private Sub COM_Close(ByVal S As IWindowHost)
+    Private Sub RemoveReceiveHandler(ByVal S As IWindowHost)
         Dim x As ISerialSettings = S
-        ' AddressOf here builds a delegate equal to the one added in COM_Open (same method, same
+        ' AddressOf here builds a delegate equal to the one added in AddReceiveHandler (same method, same
         ' instance), so that handler is removed.
         RemoveHandler x.Port.DataReceived, AddressOf HandleDataReceived
     End Sub
@@ -66,7 +66,7 @@ Friend Class TerminalForm
 
             ' The event can fire with nothing left to read.
             If ReceiveText.Length > 0 Then
-                Dim d As New AppendTextHandler(AddressOf RcvText)
+                Dim d As New AppendTextHandler(AddressOf AppendReceivedText)
                 ' Marshals the append onto the UI thread that owns the text box.
                 txtReceiveData.Invoke(d, New Object() {ReceiveText})
             End If
@@ -82,35 +82,33 @@ Friend Class TerminalForm
     '*************************************************************************************************
     '関数名: txtSendData_KeyPress
     '機能: 送信入力ボックスにキーが押されるたびに実行
-    '      ENTERキーが押されると送信文字列を変換して受信部に追加する
+    '      ENTERキーが押されると送信文字列をコマンドとして送信し、応答と共に受信部に追加する
     '引数: eventSender 送信入力ボックスオブジェクト
     '      eventArgs   押されたキーイベントデータ
     '*************************************************************************************************
     Private Sub txtSendData_KeyPress(ByVal eventSender As System.Object,
                                      ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtSendData.KeyPress
-        Dim eventArgs_Renamed As System.Windows.Forms.KeyPressEventArgs = eventArgs
-
         Try
             ' Every other key falls through to the text box unhandled.
-            If Asc(eventArgs_Renamed.KeyChar) <> System.Windows.Forms.Keys.Return Then Exit Sub 'Enterキーのみ
+            If Asc(eventArgs.KeyChar) <> System.Windows.Forms.Keys.Return Then Exit Sub 'Enterキーのみ
             If txtSendData.Text.Length = 0 Then Exit Sub 'テキストがカラであること
 
-            '送信文字列をデジタルマイク用の文字列にする
-            Dim cnvstr As String = m_CP700Obj.SendTerminalLine(txtSendData.Text)
+            '送信文字列をコマンドとして送信し、応答付きで受け取る
+            Dim commandAndReply As String = m_host.SendTerminalLine(txtSendData.Text)
 
-            ' An empty translation adds nothing to the log, but the input is still cleared.
-            If cnvstr.Length > 0 Then
+            ' An empty result adds nothing to the log, but the input is still cleared.
+            If commandAndReply.Length > 0 Then
                 '受信部に送信文字列を追加
                 If txtReceiveData.Text.Length > 0 Then
                     ' Adds a line break only when the log does not already end with one, so no
                     ' blank lines appear.
                     If Strings.Right(txtReceiveData.Text, 2) = vbCrLf Then
-                        txtReceiveData.SelectedText = txtReceiveData.SelectedText & cnvstr
+                        txtReceiveData.SelectedText = txtReceiveData.SelectedText & commandAndReply
                     Else
-                        txtReceiveData.SelectedText = txtReceiveData.SelectedText & vbCrLf & cnvstr
+                        txtReceiveData.SelectedText = txtReceiveData.SelectedText & vbCrLf & commandAndReply
                     End If
                 Else
-                    txtReceiveData.SelectedText = cnvstr
+                    txtReceiveData.SelectedText = commandAndReply
                 End If
             End If
 
@@ -118,7 +116,7 @@ Friend Class TerminalForm
             txtSendData.Text = ""
 
             '受信事象処理終了
-            eventArgs_Renamed.Handled = True
+            eventArgs.Handled = True
 
         Catch ex As Exception
             '例外が発生した場合にerror文字列を受信部に追加
@@ -140,9 +138,9 @@ Friend Class TerminalForm
             'フォームのサイズを保存値に設定
             Me.ClientSize = My.Settings.frmTerminalClientSize
 
-            If m_CP700Obj.PortState = IWindowHost.ProcessState.Running Then
+            If m_host.PortState = IWindowHost.ProcessState.Running Then
                 'シリアルポートから受信部にデータを書き込む
-                COM_Open(m_CP700Obj)
+                AddReceiveHandler(m_host)
             End If
 
         Catch ex As Exception
@@ -152,11 +150,11 @@ Friend Class TerminalForm
 
     Private Sub frmTerminal_FormClosed(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         Try
-            If m_CP700Obj Is Nothing = False Then
+            If m_host Is Nothing = False Then
                 ' Stops the port writing into a closed window, also when the port was closed while
                 ' the window was open.
                 'このフォームが閉じればシリアルポートからの受信も停止する
-                COM_Close(m_CP700Obj)
+                RemoveReceiveHandler(m_host)
             End If
 
             'フォームサイズを記録
@@ -170,13 +168,13 @@ Friend Class TerminalForm
         End Try
     End Sub
 
-    Public Sub New(ByVal cpobj As IWindowHost)
+    Public Sub New(ByVal host As IWindowHost)
         MyBase.New()
 
         'このコードは、Windows フォーム デザイナで必要です。
         InitializeComponent()
 
         ' Must be set before the form is shown, because Load reads it.
-        m_CP700Obj = cpobj
+        m_host = host
     End Sub
 End Class
