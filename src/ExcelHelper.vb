@@ -45,7 +45,7 @@ Module ExcelHelper
     '	引数　：	arg1 - (I/O) ExcelのApplicationオブジェクト
     '             arg2 - (I ) ファイル名
     '	戻り値：	Bookオブジェクト（失敗時：Nothing）
-    '	備考　：	Nothingを与えてBookの新規作成も可能
+    '	備考　：	空文字を与えてBookの新規作成も可能
     '	機能説明：	指定のBookがオープンされていなければオープン
     '				する。オープンされていればそれを返す。
     '　　　　　　　また、Bookの作成も行う
@@ -122,7 +122,7 @@ Module ExcelHelper
     ' =============================================================
     Public Function GetOrAddWorksheet( _
                     ByVal wb As Excel.Workbook, _
-                    ByVal sheeet_name As String) As Excel.Worksheet
+                    ByVal sheet_name As String) As Excel.Worksheet
 
         Dim ws As Excel.Worksheet = Nothing
         Dim wss As Excel.Sheets = Nothing
@@ -131,7 +131,7 @@ Module ExcelHelper
             wss = wb.Worksheets
 
             For Each ws In wss
-                If CType(ws, Excel._Worksheet).Name = sheeet_name Then
+                If ws.Name = sheet_name Then
                     Return ws
                 End If
                 ReleaseComReference(ws)
@@ -140,7 +140,7 @@ Module ExcelHelper
             ' A missing sheet is added first and renamed afterwards. If the rename throws, Nothing
             ' is returned but the added sheet stays in the workbook under its default name.
             ws = CType(wss.Add, Excel.Worksheet)
-            CType(ws, Excel._Worksheet).Name = sheeet_name
+            ws.Name = sheet_name
 
             Return ws
 

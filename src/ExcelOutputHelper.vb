@@ -5,7 +5,7 @@ Imports Microsoft.Office.Interop
 ''' rather than thrown.
 ''' </summary>
 Class ExcelOutputHelper
-    Private mFileName As String = ""
+    Private mLastError As String = ""
     Private mLastFileName As String = ""
 
 
@@ -16,7 +16,7 @@ Class ExcelOutputHelper
         Get
             ' Set by the catch blocks below. Only WriteCoordinates clears it first, so after other
             ' calls it can describe an earlier one.
-            Return mFileName
+            Return mLastError
         End Get
     End Property
 
@@ -27,22 +27,22 @@ Class ExcelOutputHelper
     '	戻り値：	選択されたファイル名（失敗時：空文字）
     ' =============================================================
     Public Function SelectExcelFile(ByVal dlg As OpenFileDialog) As String
-        Dim my_path As String
+        Dim initial_dir As String
 
         Try
             ' The first dialog opens in the application folder; later ones open in the folder of
             ' the last picked file.
             If Len(mLastFileName) > 0 Then
-                my_path = My.Computer.FileSystem.GetFileInfo(mLastFileName).DirectoryName
+                initial_dir = My.Computer.FileSystem.GetFileInfo(mLastFileName).DirectoryName
             Else
-                my_path = My.Application.Info.DirectoryPath
+                initial_dir = My.Application.Info.DirectoryPath
             End If
 
             With dlg
                 .Title = "座標出力ファイルの指定"
                 .Filter = "Excel Book (*.xls;*.xlsx)|*.xls;*.xlsx"
                 .FilterIndex = 1
-                .InitialDirectory = my_path
+                .InitialDirectory = initial_dir
                 .CheckFileExists = True
                 If .ShowDialog() <> DialogResult.OK Then Return ""
             End With
@@ -57,7 +57,7 @@ Class ExcelOutputHelper
             Return dlg.FileName
 
         Catch ex As Exception
-            mFileName = "[CExcelOutputHelper_GetExcelFileName] " & ex.Message
+            mLastError = "[CExcelOutputHelper_GetExcelFileName] " & ex.Message
             Return ""
 
         End Try
@@ -87,7 +87,7 @@ Class ExcelOutputHelper
             Return True
 
         Catch ex As Exception
-            mFileName = "[CExcelOutputHelper_OpenDataSheet] " & ex.Message
+            mLastError = "[CExcelOutputHelper_OpenDataSheet] " & ex.Message
             Return False
 
         Finally
@@ -118,7 +118,7 @@ Class ExcelOutputHelper
         Dim rows As Excel.Range = Nothing
 
         ' Cleared so that LastError tells of this write alone.
-        mFileName = ""
+        mLastError = ""
         Try
             excel_app = GetExcelApplication()
             If excel_app.Visible = False Then
@@ -156,7 +156,7 @@ Class ExcelOutputHelper
             Dim down_cnt As Integer = rows.Count + win.ScrollRow
 
         Catch ex As Exception
-            mFileName = "[CExcelOutputHelper_SetCoord] " & ex.Message
+            mLastError = "[CExcelOutputHelper_SetCoord] " & ex.Message
 
         Finally
             If Not win Is Nothing Then

@@ -18,9 +18,9 @@ Partial Friend Class ProgramFileConfirmForm
     ''' Shows the CSV open dialog on the given instance and returns its file name, or an empty
     ''' string if it is cancelled or anything throws.
     ''' </summary>
-    Private Function GetFileName(ByVal cmn As System.Windows.Forms.OpenFileDialog) As String
+    Private Function GetFileName(ByVal dialog As System.Windows.Forms.OpenFileDialog) As String
         Try
-            With cmn
+            With dialog
                 .Filter = "プログラムファイル (*.csv)|*.csv"
                 .FilterIndex = 1
 
@@ -36,7 +36,7 @@ Partial Friend Class ProgramFileConfirmForm
                 If .ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Return ""
 
             End With
-            GetFileName = cmn.FileName
+            GetFileName = dialog.FileName
 
         Catch ex As Exception
             GetFileName = ""

@@ -15,24 +15,24 @@ Friend Class VersionDialog
 
                 ' If the device does not implement IPlanTable, this cast throws. The catch below
                 ' passes the error to FormHelpers.ShowError and the load still completes.
-                Dim pDisk As IPlanTable = CType(AppState.Device, IPlanTable)
-                Me.lblFirmwareVersion.Text = pDisk.GetFirmwareVersion()
+                Dim device As IPlanTable = CType(AppState.Device, IPlanTable)
+                Me.lblFirmwareVersion.Text = device.GetFirmwareVersion()
 
-                ' Slices are read from index 1. A size of 1 fills only the first guest row, and a
-                ' size of 2 or more shows slices 1 and 2, ignoring any further ones.
-                Select Case pDisk.GetGuestCount()
+                ' Units are read from index 1. A guest count of 1 fills only the first guest row, and a
+                ' count of 2 or more shows units 1 and 2, ignoring any further ones.
+                Select Case device.GetGuestCount()
                     Case 0
                         LabelGuest1.Visible = False
                         lblFirmwareVersionGuest1.Visible = False
                         Me.LabelGuest2.Visible = False
                         Me.lblFirmwareVersionGuest2.Visible = False
                     Case 1
-                        lblFirmwareVersionGuest1.Text = pDisk.GetUnit(1).GetFirmwareVersion()
+                        lblFirmwareVersionGuest1.Text = device.GetUnit(1).GetFirmwareVersion()
                         Me.LabelGuest2.Visible = False
                         Me.lblFirmwareVersionGuest2.Visible = False
                     Case Else
-                        lblFirmwareVersionGuest1.Text = pDisk.GetUnit(1).GetFirmwareVersion()
-                        Me.lblFirmwareVersionGuest2.Text = pDisk.GetUnit(2).GetFirmwareVersion()
+                        lblFirmwareVersionGuest1.Text = device.GetUnit(1).GetFirmwareVersion()
+                        Me.lblFirmwareVersionGuest2.Text = device.GetUnit(2).GetFirmwareVersion()
                 End Select
 
             Else
