@@ -63,9 +63,9 @@ Partial Friend Class StageSelectionForm
 
     ''' <summary>
     ''' Holds axes 1 to 3; GetUnit(1) and GetUnit(2) hold further groups of three. It is set only
-    ''' by New(xstage).
+    ''' by New(device).
     ''' </summary>
-    Private mXStage As IPlanTable = Nothing
+    Private mDevice As IPlanTable = Nothing
 
     'ステージ基本情報リスト
     Private mdicStageList As New Dictionary(Of String, AxisParameters)
@@ -320,23 +320,23 @@ Partial Friend Class StageSelectionForm
     End Function
 
     ''' <summary>
-    ''' Each table holds three axes. mXStage fills columns 1 to 3, GetUnit(1) columns 4 to 6 and
-    ''' GetUnit(2) columns 7 to 9. With size 0 only the first group is shown.
+    ''' Each table holds three axes. mDevice fills columns 1 to 3, GetUnit(1) columns 4 to 6 and
+    ''' GetUnit(2) columns 7 to 9. With a guest count of 0 only the first group is shown.
     ''' </summary>
     Private Sub DispSetting()
-        DispSetting(mXStage, 1)
+        DispSetting(mDevice, 1)
 
-        Select Case mXStage.GetGuestCount()
+        Select Case mDevice.GetGuestCount()
 
             Case 0
                 Exit Sub
 
             Case 1
-                DispSetting(mXStage.GetUnit(1), 4)
+                DispSetting(mDevice.GetUnit(1), 4)
 
             Case Else
-                DispSetting(mXStage.GetUnit(1), 4)
-                DispSetting(mXStage.GetUnit(2), 7)
+                DispSetting(mDevice.GetUnit(1), 4)
+                DispSetting(mDevice.GetUnit(2), 7)
 
         End Select
 
@@ -406,27 +406,27 @@ Partial Friend Class StageSelectionForm
 #Region "設定内容の保存"
 
     ''' <summary>
-    ''' Column group 1 goes to mXStage itself, 4 to GetUnit(1) and 7 to GetUnit(2). The result is
+    ''' Column group 1 goes to mDevice itself, 4 to GetUnit(1) and 7 to GetUnit(2). The result is
     ''' what WriteParameters reports after the writes.
     ''' </summary>
     Private Function SaveSetting(ByVal applyFirstToAll As Boolean) As Boolean
 
-        SaveSetting(mXStage, 1, applyFirstToAll)
+        SaveSetting(mDevice, 1, applyFirstToAll)
 
-        Select Case mXStage.GetGuestCount()
+        Select Case mDevice.GetGuestCount()
 
             Case 0
 
             Case 1
-                SaveSetting(mXStage.GetUnit(1), 4, applyFirstToAll)
+                SaveSetting(mDevice.GetUnit(1), 4, applyFirstToAll)
 
             Case 2
-                SaveSetting(mXStage.GetUnit(1), 4, applyFirstToAll)
-                SaveSetting(mXStage.GetUnit(2), 7, applyFirstToAll)
+                SaveSetting(mDevice.GetUnit(1), 4, applyFirstToAll)
+                SaveSetting(mDevice.GetUnit(2), 7, applyFirstToAll)
 
         End Select
 
-        Return mXStage.WriteParameters()
+        Return mDevice.WriteParameters()
 
     End Function
 
@@ -660,14 +660,14 @@ Partial Friend Class StageSelectionForm
             End If
 
             ' Checks run first. While IsBusy reports True, nothing is written.
-            If mXStage.IsBusy() Then
+            If mDevice.IsBusy() Then
                 MsgBox(My.Resources.ResourceStrings.StcBusy & "しばらく時間をおいて再実行してください。", MsgBoxStyle.Exclamation)
                 Exit Sub
             End If
 
             ' A failed write is reported, but the dialog still closes with OK.
             If Not SaveSetting(AllAxesCheckBox.Checked) Then
-                MsgBox(My.Resources.ResourceStrings.MemswWriteNg & vbCrLf & mXStage.ErrorMessage, MsgBoxStyle.Exclamation)
+                MsgBox(My.Resources.ResourceStrings.MemswWriteNg & vbCrLf & mDevice.ErrorMessage, MsgBoxStyle.Exclamation)
             End If
 
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
@@ -777,10 +777,10 @@ Partial Friend Class StageSelectionForm
 
             ' This must come before MakeDataGridView, which sizes the columns from mnAxesCount.
             ' MakeDataGridView needs the stage list loaded for its combo items, and DispSetting
-            ' needs those combo cells in place. mXStage is Nothing when the form was built with
+            ' needs those combo cells in place. mDevice is Nothing when the form was built with
             ' the parameterless constructor; this line then throws and the handler below reports
             ' it.
-            mnAxesCount = mXStage.AxesCount
+            mnAxesCount = mDevice.AxesCount
 
             MakeDataGridView()
 
@@ -803,18 +803,18 @@ Partial Friend Class StageSelectionForm
         End If
 
         Me.mdicStageList = Nothing
-        Me.mXStage = Nothing
+        Me.mDevice = Nothing
     End Sub
 
 #End Region
 
     ''' <summary>
-    ''' This is the only place mXStage is set. The form reads from and writes into this table.
+    ''' This is the only place mDevice is set. The form reads from and writes into this table.
     ''' </summary>
-    Public Sub New(ByVal xstage As IPlanTable)
+    Public Sub New(ByVal device As IPlanTable)
         MyBase.New
 
         InitializeComponent()
-        Me.mXStage = xstage
+        Me.mDevice = device
     End Sub
 End Class
