@@ -15,7 +15,7 @@ Partial Class MainForm2
     Private WithEvents PadButton12 As System.Windows.Forms.Button
     Private WithEvents PadButton13 As System.Windows.Forms.Button
     Private WithEvents PadButton14 As System.Windows.Forms.Button
-    Private WithEvents ActionButton1 As System.Windows.Forms.Button
+    Private WithEvents cmdReturnHEx As System.Windows.Forms.Button
     Private WithEvents DisplayLabel1 As System.Windows.Forms.Label
     Private WithEvents DisplayLabel2 As System.Windows.Forms.Label
     Private WithEvents DisplayLabel3 As System.Windows.Forms.Label

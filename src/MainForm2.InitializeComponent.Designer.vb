@@ -18,7 +18,7 @@ Partial Friend Class MainForm2
 		Me.ClickButton28 = New System.Windows.Forms.Button
 		Me.ClickButton29 = New System.Windows.Forms.Button
 		Me.ClickButton30 = New System.Windows.Forms.Button
-		Me.ActionButton1 = New System.Windows.Forms.Button
+		Me.cmdReturnHEx = New System.Windows.Forms.Button
 		Me.ActionButton5 = New System.Windows.Forms.Button
 		Me.ActionButton6 = New System.Windows.Forms.Button
 		Me.ActionButton7 = New System.Windows.Forms.Button
@@ -34,12 +34,12 @@ Partial Friend Class MainForm2
 		Me.ClickButton162 = New System.Windows.Forms.Button
 		Me.ClickButton172 = New System.Windows.Forms.Button
 		Me.ClickButton182 = New System.Windows.Forms.Button
-		Me.ClickButton5 = New System.Windows.Forms.Button
-		Me.ClickButton6 = New System.Windows.Forms.Button
+		Me.cmdExcelNewBook = New System.Windows.Forms.Button
+		Me.cmdExcelOpenBook = New System.Windows.Forms.Button
 		Me.ClickButton1 = New System.Windows.Forms.Button
 		Me.ClickButton2 = New System.Windows.Forms.Button
 		Me.ClickButton3 = New System.Windows.Forms.Button
-		Me.ClickButton4 = New System.Windows.Forms.Button
+		Me.cmdOutputXYZ = New System.Windows.Forms.Button
 		Me.ModeGroupBox = New System.Windows.Forms.GroupBox
 		Me.ModeRadioButton1 = New System.Windows.Forms.RadioButton
 		Me.ModeRadioButton2 = New System.Windows.Forms.RadioButton
@@ -380,18 +380,18 @@ Partial Friend Class MainForm2
 		'
 		'cmdReturnHEx
 		'
-		Me.ActionButton1.BackColor = System.Drawing.SystemColors.Control
-		Me.ActionButton1.Cursor = System.Windows.Forms.Cursors.Default
-		Me.ActionButton1.Enabled = False
-		Me.ActionButton1.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.ActionButton1.Image = CType(resources.GetObject("cmdReturnHEx.Image"), System.Drawing.Image)
-		Me.ActionButton1.Location = New System.Drawing.Point(366, 511)
-		Me.ActionButton1.Name = "cmdReturnHEx"
-		Me.ActionButton1.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.ActionButton1.Size = New System.Drawing.Size(44, 47)
-		Me.ActionButton1.TabIndex = 163
-		Me._toolTip.SetToolTip(Me.ActionButton1, "全軸機械原点復帰")
-		Me.ActionButton1.UseVisualStyleBackColor = False
+		Me.cmdReturnHEx.BackColor = System.Drawing.SystemColors.Control
+		Me.cmdReturnHEx.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cmdReturnHEx.Enabled = False
+		Me.cmdReturnHEx.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdReturnHEx.Image = CType(resources.GetObject("cmdReturnHEx.Image"), System.Drawing.Image)
+		Me.cmdReturnHEx.Location = New System.Drawing.Point(366, 511)
+		Me.cmdReturnHEx.Name = "cmdReturnHEx"
+		Me.cmdReturnHEx.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cmdReturnHEx.Size = New System.Drawing.Size(44, 47)
+		Me.cmdReturnHEx.TabIndex = 163
+		Me._toolTip.SetToolTip(Me.cmdReturnHEx, "全軸機械原点復帰")
+		Me.cmdReturnHEx.UseVisualStyleBackColor = False
 		'
 		'cmdReturnH4
 		'
@@ -620,31 +620,31 @@ Partial Friend Class MainForm2
 		'
 		'cmdExcelNewBook
 		'
-		Me.ClickButton5.BackColor = System.Drawing.SystemColors.Control
-		Me.ClickButton5.Cursor = System.Windows.Forms.Cursors.Default
-		Me.ClickButton5.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.ClickButton5.Location = New System.Drawing.Point(186, 40)
-		Me.ClickButton5.Name = "cmdExcelNewBook"
-		Me.ClickButton5.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.ClickButton5.Size = New System.Drawing.Size(81, 28)
-		Me.ClickButton5.TabIndex = 61
-		Me.ClickButton5.Text = "新規(&N)"
-		Me._toolTip.SetToolTip(Me.ClickButton5, "出力用に新しいExcelファイルを開きます。")
-		Me.ClickButton5.UseVisualStyleBackColor = False
+		Me.cmdExcelNewBook.BackColor = System.Drawing.SystemColors.Control
+		Me.cmdExcelNewBook.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cmdExcelNewBook.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdExcelNewBook.Location = New System.Drawing.Point(186, 40)
+		Me.cmdExcelNewBook.Name = "cmdExcelNewBook"
+		Me.cmdExcelNewBook.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cmdExcelNewBook.Size = New System.Drawing.Size(81, 28)
+		Me.cmdExcelNewBook.TabIndex = 61
+		Me.cmdExcelNewBook.Text = "新規(&N)"
+		Me._toolTip.SetToolTip(Me.cmdExcelNewBook, "出力用に新しいExcelファイルを開きます。")
+		Me.cmdExcelNewBook.UseVisualStyleBackColor = False
 		'
 		'cmdExcelOpenBook
 		'
-		Me.ClickButton6.BackColor = System.Drawing.SystemColors.Control
-		Me.ClickButton6.Cursor = System.Windows.Forms.Cursors.Default
-		Me.ClickButton6.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.ClickButton6.Location = New System.Drawing.Point(99, 40)
-		Me.ClickButton6.Name = "cmdExcelOpenBook"
-		Me.ClickButton6.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.ClickButton6.Size = New System.Drawing.Size(81, 28)
-		Me.ClickButton6.TabIndex = 58
-		Me.ClickButton6.Text = "開く(&O)"
-		Me._toolTip.SetToolTip(Me.ClickButton6, "出力用に既存のExcelファイルを開きます。")
-		Me.ClickButton6.UseVisualStyleBackColor = False
+		Me.cmdExcelOpenBook.BackColor = System.Drawing.SystemColors.Control
+		Me.cmdExcelOpenBook.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cmdExcelOpenBook.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdExcelOpenBook.Location = New System.Drawing.Point(99, 40)
+		Me.cmdExcelOpenBook.Name = "cmdExcelOpenBook"
+		Me.cmdExcelOpenBook.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cmdExcelOpenBook.Size = New System.Drawing.Size(81, 28)
+		Me.cmdExcelOpenBook.TabIndex = 58
+		Me.cmdExcelOpenBook.Text = "開く(&O)"
+		Me._toolTip.SetToolTip(Me.cmdExcelOpenBook, "出力用に既存のExcelファイルを開きます。")
+		Me.cmdExcelOpenBook.UseVisualStyleBackColor = False
 		'
 		'cmdSetPosition2
 		'
@@ -693,22 +693,22 @@ Partial Friend Class MainForm2
 		'
 		'cmdOutputXYZ
 		'
-		Me.ClickButton4.BackColor = System.Drawing.SystemColors.Control
-		Me.ClickButton4.Cursor = System.Windows.Forms.Cursors.Default
-		Me.ClickButton4.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.ClickButton4.Location = New System.Drawing.Point(289, 559)
-		Me.ClickButton4.Name = "cmdOutputXYZ"
-		Me.ClickButton4.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.ClickButton4.Size = New System.Drawing.Size(121, 33)
-		Me.ClickButton4.TabIndex = 164
-		Me.ClickButton4.Text = "座標出力(&O)"
-		Me.ClickButton4.UseVisualStyleBackColor = False
+		Me.cmdOutputXYZ.BackColor = System.Drawing.SystemColors.Control
+		Me.cmdOutputXYZ.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cmdOutputXYZ.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdOutputXYZ.Location = New System.Drawing.Point(289, 559)
+		Me.cmdOutputXYZ.Name = "cmdOutputXYZ"
+		Me.cmdOutputXYZ.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cmdOutputXYZ.Size = New System.Drawing.Size(121, 33)
+		Me.cmdOutputXYZ.TabIndex = 164
+		Me.cmdOutputXYZ.Text = "座標出力(&O)"
+		Me.cmdOutputXYZ.UseVisualStyleBackColor = False
 		'
 		'fraOutputTo
 		'
 		Me.ModeGroupBox.BackColor = System.Drawing.SystemColors.Control
-		Me.ModeGroupBox.Controls.Add(Me.ClickButton5)
-		Me.ModeGroupBox.Controls.Add(Me.ClickButton6)
+		Me.ModeGroupBox.Controls.Add(Me.cmdExcelNewBook)
+		Me.ModeGroupBox.Controls.Add(Me.cmdExcelOpenBook)
 		Me.ModeGroupBox.Controls.Add(Me.ModeRadioButton1)
 		Me.ModeGroupBox.Controls.Add(Me.ModeRadioButton2)
 		Me.ModeGroupBox.ForeColor = System.Drawing.SystemColors.ControlText
@@ -2946,7 +2946,7 @@ Partial Friend Class MainForm2
 		Me.Controls.Add(Me.PadButton12)
 		Me.Controls.Add(Me.PadButton13)
 		Me.Controls.Add(Me.PadButton14)
-		Me.Controls.Add(Me.ActionButton1)
+		Me.Controls.Add(Me.cmdReturnHEx)
 		Me.Controls.Add(Me.DisplayLabel1)
 		Me.Controls.Add(Me.DisplayLabel2)
 		Me.Controls.Add(Me.DisplayLabel3)
@@ -2956,7 +2956,7 @@ Partial Friend Class MainForm2
 		Me.Controls.Add(Me.ClickButton1)
 		Me.Controls.Add(Me.ClickButton2)
 		Me.Controls.Add(Me.ClickButton3)
-		Me.Controls.Add(Me.ClickButton4)
+		Me.Controls.Add(Me.cmdOutputXYZ)
 		Me.Controls.Add(Me.ModeGroupBox)
 		Me.Cursor = System.Windows.Forms.Cursors.Default
 		Me.DataBindings.Add(New System.Windows.Forms.Binding("Location", Global.CP700Tool.My.MySettings.Default, "frmSTRemoteLocation", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))

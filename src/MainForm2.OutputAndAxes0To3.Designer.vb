@@ -4,9 +4,9 @@ Partial Class MainForm2
     Private WithEvents ClickButton1 As System.Windows.Forms.Button
     Private WithEvents ClickButton2 As System.Windows.Forms.Button
     Private WithEvents ClickButton3 As System.Windows.Forms.Button
-    Private WithEvents ClickButton4 As System.Windows.Forms.Button
-    Private WithEvents ClickButton5 As System.Windows.Forms.Button
-    Private WithEvents ClickButton6 As System.Windows.Forms.Button
+    Private WithEvents cmdOutputXYZ As System.Windows.Forms.Button
+    Private WithEvents cmdExcelNewBook As System.Windows.Forms.Button
+    Private WithEvents cmdExcelOpenBook As System.Windows.Forms.Button
     Private WithEvents ModeRadioButton1 As System.Windows.Forms.RadioButton
     Private WithEvents ModeRadioButton2 As System.Windows.Forms.RadioButton
     Private WithEvents ModeGroupBox As System.Windows.Forms.GroupBox

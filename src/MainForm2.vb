@@ -68,7 +68,7 @@ Partial Friend Class MainForm2
         End Select
     End Sub
 
-    Private Sub OpenDefaultBookClick(ByVal sender As Object, ByVal e As EventArgs) Handles ClickButton5.Click
+    Private Sub OpenDefaultBookClick(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExcelNewBook.Click
         Try
             If Not _excelHelper.OpenDataSheet(My.Resources.ResourceStrings.PlanExcelResultNewDataBook) Then
                 Call MsgBox(_excelHelper.LastError, MsgBoxStyle.Exclamation)
@@ -82,7 +82,7 @@ Partial Friend Class MainForm2
         End Try
     End Sub
 
-    Private Sub OpenBookFromDialogClick(ByVal sender As Object, ByVal e As EventArgs) Handles ClickButton6.Click
+    Private Sub OpenBookFromDialogClick(ByVal sender As Object, ByVal e As EventArgs) Handles cmdExcelOpenBook.Click
         Try
             Dim bookPath As String
             bookPath = _excelHelper.SelectExcelFile(ExcelOpenDialog)
@@ -100,7 +100,7 @@ Partial Friend Class MainForm2
         End Try
     End Sub
 
-    Private Sub OutputXyzClick(ByVal sender As Object, ByVal e As EventArgs) Handles ClickButton4.Click
+    Private Sub OutputXyzClick(ByVal sender As Object, ByVal e As EventArgs) Handles cmdOutputXYZ.Click
         Try
             Dim coordinates() As Double
             ' ReDim takes an upper bound, so guest count 0 gives 3 values, 1 gives 6, and any other
@@ -242,7 +242,7 @@ Partial Friend Class MainForm2
         _setPositionButtons(i).Enabled = isEnabled
         ' This shared all-axes home button takes the state from the last call that passed the
         ' check above.
-        ActionButton1.Enabled = isEnabled
+        cmdReturnHEx.Enabled = isEnabled
         ' Each axis has four forward and four backward jog buttons, at i * 4 + j.
         For j As Integer = 0 To 4 - 1
             _moveFButtons(i * 4 + j).Enabled = isEnabled
@@ -357,7 +357,7 @@ Partial Friend Class MainForm2
         End Try
     End Sub
 
-    Private Sub ReturnHExClick(ByVal sender As Object, ByVal e As EventArgs) Handles ActionButton1.Click
+    Private Sub ReturnHExClick(ByVal sender As Object, ByVal e As EventArgs) Handles cmdReturnHEx.Click
         Try
             _blockMover.ReturnAllAxesHome()
         Catch ex As Exception

@@ -35,7 +35,7 @@ Public Class RemoteTests
         ' Opening the window leaves the controller's parameters alone.
         Assert.Equal(String.Join(",", parameters), StandIn.Ask("MR:"))
         ' Homing all axes: the timer polls the labels while the axes move back to 0.
-        Click(remote, "ActionButton1")
+        Click(remote, "cmdReturnHEx")
         WaitFor(Function() CDbl(positions(0).Text) > 0 AndAlso CDbl(positions(0).Text) < 1)
         WaitFor(Function() positions(0).Text = "0" AndAlso positions(1).Text = "0")
         Assert.Equal("0,0,0", StandIn.Ask("Q:"))
@@ -200,23 +200,23 @@ Public Class RemoteTests
         StandIn.Ask("RC:3+P1250")
         Dim remote = OpenRemote()
         Dim before = IO.Directory.GetFiles(".", "*.cells.txt")
-        Click(remote, "ClickButton5")
+        Click(remote, "cmdExcelNewBook")
         Assert.Empty(Ui.Messages)
         Assert.True(Member(Of RadioButton)(remote, "ModeRadioButton1").Checked)
-        Click(remote, "ClickButton4")
-        Click(remote, "ClickButton4")
+        Click(remote, "cmdOutputXYZ")
+        Click(remote, "cmdOutputXYZ")
         Dim book = IO.Directory.GetFiles(".", "*.cells.txt").Except(before).Single()
         Assert.Equal(Row(1) & Row(2), Cells(book))
         ' Open book: the file picked in the dialog is opened as the handler does.
         Dim picked = IO.Path.GetTempFileName()
         Assert.True(Member(Of ExcelOutputHelper)(remote, "_excelHelper").OpenDataSheet(picked))
-        Click(remote, "ClickButton4")
+        Click(remote, "cmdOutputXYZ")
         Assert.Equal(Row(1), Cells(picked & ".cells.txt"))
         ' The plan grid of the main window as the target.
         Member(Of TabControl)(form, "EditTabControl").SelectedTab = Member(Of TabPage)(form, "PlanTabPage")
         Click(form, "mnuEditAdd")
         Member(Of RadioButton)(remote, "ModeRadioButton2").PerformClick()
-        Click(remote, "ClickButton4")
+        Click(remote, "cmdOutputXYZ")
         Dim plan = Member(Of DataGridView)(form, "PlanDataGridView")
         Assert.Equal({"1", "-0.5", "0.25"}, {plan(2, 0).Value, plan(3, 0).Value, plan(4, 0).Value})
         Assert.Empty(Ui.Messages)
@@ -224,7 +224,7 @@ Public Class RemoteTests
         remote.ExcelOpenDialog.FileName = picked
         Ui.Answer(Of Form)(Sub(d)
                            End Sub)
-        Click(remote, "ClickButton6")
+        Click(remote, "cmdExcelOpenBook")
         Assert.True(Member(Of RadioButton)(remote, "ModeRadioButton2").Checked)
         For Each file In {book, picked, picked & ".cells.txt"}
             IO.File.Delete(file)
