@@ -5,17 +5,17 @@ Imports PlanItemMode = CP700Tool.IPlanItem.PlanItemMode
 Partial Friend Class DriveAxis
     Implements IPlanItem
 
-    Private Const OBJ_MAX_SPEED As Integer = 9999999    ' 最大ステップ数
+    Private Const ENDLESS_MOVE_PULSES As Integer = 9999999    ' 最大ステップ数
 
     Private device As Cp700Device                   ' CP700オブジェクト
     Private driverId As Integer = 0                 ' ドライバID
-    Private objectName As String = ""               ' オブジェクト名
-    Private unitName As String = ""                 ' 制御ユニット名
+    Private axisName As String = ""                 ' 軸名
+    Private stageIdValue As String = ""             ' ステージID
 
     Private speedSettings(5) As AxisParams          ' 速度基本設定
     Private pitch As Double = 0.0002                ' ピッチ
     Private unitText As String = UnitMillimeter     ' 単位
-    Private blockMoveSize As Double = 1000.0        ' +L/-L時の移動量（mm)
+    Private blockMoveSize As Double = 1000.0        ' +L/-L時の移動量（パルス）
 
     Private isReverse As Boolean = False
     Private settingsChanged As Boolean = False      ' 基本設定変更フラグ
@@ -48,7 +48,7 @@ Partial Friend Class DriveAxis
     End Function
 
 
-    Default Public ReadOnly Property Level(ByVal pos As PlanItemMode) As Integer
+    Default Public ReadOnly Property SlowSpeed(ByVal pos As PlanItemMode) As Integer
         Get
             ' If pos is outside 0..5, the error is skipped and the property returns 0 instead of
             ' throwing.
@@ -58,14 +58,14 @@ Partial Friend Class DriveAxis
     End Property
 
 
-    Public Function GetLevelAccel(ByVal pos As PlanItemMode) As Integer
+    Public Function GetFastSpeed(ByVal pos As PlanItemMode) As Integer
         ' Returns 0 for an index outside 0..5.
         On Error Resume Next
         Return speedSettings(pos).SecondValue
     End Function
 
 
-    Public Function GetLevelDecel(ByVal pos As PlanItemMode) As Integer
+    Public Function GetRate(ByVal pos As PlanItemMode) As Integer
         ' Returns 0 for an index outside 0..5.
         On Error Resume Next
         Return speedSettings(pos).ThirdValue
@@ -133,13 +133,13 @@ Partial Friend Class DriveAxis
 
 
     Public Function GetLabel() As String
-        Return objectName
+        Return axisName
     End Function
 
 
     Private ReadOnly Property Label As String Implements IPlanItem.Label
         Get
-            Return objectName
+            Return axisName
         End Get
     End Property
 
@@ -162,14 +162,14 @@ Partial Friend Class DriveAxis
 
     Public Sub SetLabel(ByVal value As String) Implements IPlanItem.SetLabel
         ' An empty name is ignored.
-        If value.Length > 0 AndAlso objectName <> value Then
-            objectName = value
+        If value.Length > 0 AndAlso axisName <> value Then
+            axisName = value
             settingsChanged = True
         End If
     End Sub
 
 
-    Private ReadOnly Property ExplicitLink As IPlanTable Implements IPlanItem.Parent
+    Private ReadOnly Property Parent As IPlanTable Implements IPlanItem.Parent
         Get
             Return device
         End Get
@@ -178,13 +178,13 @@ Partial Friend Class DriveAxis
 
     Private Property StageId As String Implements IPlanItem.StageId
         Set(ByVal value As String)
-            If unitName <> value Then
-                unitName = value
+            If stageIdValue <> value Then
+                stageIdValue = value
                 settingsChanged = True
             End If
         End Set
         Get
-            Return unitName
+            Return stageIdValue
         End Get
     End Property
 
@@ -228,7 +228,7 @@ Partial Friend Class DriveAxis
     End Function
 
     Public Sub SetDriveSpeed(ByVal slow As Integer, ByVal fast As Integer, ByVal rate As Integer) Implements IPlanItem.SetDriveSpeed
-        ' A zero first value is never sent; 1 goes in its place. For example, SetPosition(0, 500,
+        ' A zero first value is never sent; 1 goes in its place. For example, SetDriveSpeed(0, 500,
         ' 1000) on axis 1 sends "D:1S1F500R1000".
         If slow = 0 Then slow = 1
         Dim cmd As String = String.Format("D:{0}S{1}F{2}R{3}", driverId, slow, fast, rate)
@@ -249,8 +249,7 @@ Partial Friend Class DriveAxis
             End If
 
             Dim cmd As String
-            Dim buff As Integer = [step]
-            Select Case buff
+            Select Case [step]
                 Case Is < 0
                     cmd = "M:" & driverId & "-P" & Math.Abs([step])
                 Case Else
@@ -330,9 +329,7 @@ Partial Friend Class DriveAxis
     ''' Pulse count times pitch: 5000 pulses at 0.0002 gives 1.0 in the current unit.
     ''' </summary>
     Public Function GetPosition() As Double Implements IPlanItem.GetPosition
-        Dim [step] As Integer
-        [step] = GetPulseCount()
-        Return [step] * pitch
+        Return GetPulseCount() * pitch
     End Function
 
     ''' <summary>
@@ -372,22 +369,21 @@ Partial Friend Class DriveAxis
 
 
     ''' <summary>
-    ''' Continuous motion is a relative move of OBJ_MAX_SPEED pulses (9999999) in the chosen
+    ''' Continuous motion is a relative move of ENDLESS_MOVE_PULSES pulses (9999999) in the chosen
     ''' direction. Any direction other than "+" moves negative.
     ''' </summary>
     Public Function MoveStart(ByVal direction As String) As Boolean Implements IPlanItem.MoveStart
         Try
             Dim stp As Integer
-            If direction = "+" Then
-                stp = OBJ_MAX_SPEED
+            If direction = PlusSign Then
+                stp = ENDLESS_MOVE_PULSES
             Else
-                stp = -OBJ_MAX_SPEED
+                stp = -ENDLESS_MOVE_PULSES
             End If
 
             If isReverse = True Then stp = -stp
             Dim cmd As String
-            Dim buff As Integer = stp
-            Select Case buff
+            Select Case stp
                 Case Is < 0
                     cmd = "M:" & driverId & "-P" & Math.Abs(stp)
                 Case Else
@@ -420,8 +416,7 @@ Partial Friend Class DriveAxis
             End If
 
             Dim cmd As String
-            Dim buff As Integer = [step]
-            Select Case buff
+            Select Case [step]
                 Case Is < 0
                     cmd = "M:" & driverId & "-P" & Math.Abs([step])
                 Case Else
@@ -444,8 +439,7 @@ Partial Friend Class DriveAxis
 
     Public Function MoveRelativeDistance(ByVal distance As Double) As Boolean Implements IPlanItem.MoveRelativeDistance
         Dim [step] As Integer = distance / pitch
-        Dim ret As Boolean = MoveRelative([step])
-        Return ret
+        Return MoveRelative([step])
     End Function
 
     ''' <summary>
@@ -457,8 +451,7 @@ Partial Friend Class DriveAxis
                 [step] = -[step]
             End If
             Dim cmd As String
-            Dim buff As Integer = [step]
-            Select Case buff
+            Select Case [step]
                 Case Is < 0
                     cmd = "A:" & driverId & "-P" & Math.Abs([step])
                 Case Else
@@ -481,15 +474,14 @@ Partial Friend Class DriveAxis
     Public Function MoveAbsoluteDistance(ByVal distance As Double) As Boolean Implements IPlanItem.MoveAbsoluteDistance
         ' distance / pitch is converted to Integer before MoveAbsolute runs, so an overflow throws
         ' here, outside MoveAbsolute's Try.
-        Dim ret As Boolean = MoveAbsolute(distance / pitch)
-        Return ret
+        Return MoveAbsolute(distance / pitch)
     End Function
 
 
     Public Function BlockMove(ByVal direction As String, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.BlockMove
         Dim st As Integer
 
-        If direction = "+" Then
+        If direction = PlusSign Then
             ' Passes blockMoveSize itself as the pulse count, converted to Integer; it is not
             ' divided by pitch.
             st = blockMoveSize
@@ -497,8 +489,7 @@ Partial Friend Class DriveAxis
             st = -blockMoveSize
         End If
 
-        Dim ret As Boolean = MoveRelative(st, noCheck)
-        Return ret
+        Return MoveRelative(st, noCheck)
 
     End Function
 
@@ -544,9 +535,9 @@ Partial Friend Class DriveAxis
             WriteLine(fid, AxisStepPerPulseKey, pitch)
             WriteLine(fid, AxisUnitKey, unitText)
             WriteLine(fid, AxisBlockMoveSizeKey, blockMoveSize)
-            WriteLine(fid, AxisNameKey, objectName)
+            WriteLine(fid, AxisNameKey, axisName)
             ' Written only when set; on load a missing stage id keeps the current value.
-            If unitName.Length > 0 Then WriteLine(fid, AxisStageIdKey, unitName)
+            If stageIdValue.Length > 0 Then WriteLine(fid, AxisStageIdKey, stageIdValue)
 
             WriteLine(fid, AxisEndMarker, "")
 
@@ -579,9 +570,9 @@ Partial Friend Class DriveAxis
                 Input(fid, dat)
                 Select Case itm
                     Case AxisSlowKey
-                        If ixr < speedSettings.Length Then
-                            speedSettings(ixr).FirstValue = dat
-                            ixr += 1
+                        If ixs < speedSettings.Length Then
+                            speedSettings(ixs).FirstValue = dat
+                            ixs += 1
                         End If
                     Case AxisFastKey
                         If ixf < speedSettings.Length Then
@@ -589,9 +580,9 @@ Partial Friend Class DriveAxis
                             ixf += 1
                         End If
                     Case AxisRateKey
-                        If ixs < speedSettings.Length Then
-                            speedSettings(ixs).ThirdValue = dat
-                            ixs += 1
+                        If ixr < speedSettings.Length Then
+                            speedSettings(ixr).ThirdValue = dat
+                            ixr += 1
                         End If
                     Case AxisReverseOriginKey
                         isReverse = dat
@@ -602,9 +593,9 @@ Partial Friend Class DriveAxis
                     Case AxisBlockMoveSizeKey
                         blockMoveSize = dat
                     Case AxisNameKey
-                        objectName = dat
+                        axisName = dat
                     Case AxisStageIdKey
-                        unitName = dat
+                        stageIdValue = dat
                     ' Stops at the end marker so the rest of the file is left unread for whatever
                     ' reads after this axis.
                     Case AxisEndMarker
@@ -628,7 +619,7 @@ Partial Friend Class DriveAxis
     Public Sub New(ByVal cp700 As Cp700Device, ByVal pid As Integer, ByVal name As String)
         device = cp700
         driverId = pid
-        objectName = name
+        axisName = name
         TrySetPresetSpeeds(PlanItemMode.Speed2, 200, 200, 0)
         TrySetPresetSpeeds(PlanItemMode.Speed3, 500, 1000, 10)
         TrySetPresetSpeeds(PlanItemMode.Speed4, 1000, 3000, 100)
