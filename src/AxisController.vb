@@ -7,15 +7,14 @@ Partial Friend Class AxisController
 #Region "内部変数"
     Private rDeviceInfo As Cp310Device
     ''' <summary>
-    ''' デバイスのUnitNo
-    ''' 内部生成したデバイスリストの索引と一致しなくてはならない
+    ''' 軸番号（1～3）
     ''' </summary>
     Private iDeviceID As Integer = 0
 
     ''' <summary>
     ''' 軸名
     ''' </summary>
-    Private strOperationFileName As String = ""
+    Private axisName As String = ""
 
     ''' <summary>
     ''' ステージID
@@ -31,14 +30,14 @@ Partial Friend Class AxisController
     ''' 1パルス当りに機械が動く距離
     ''' </summary>
     ''' <remarks></remarks>
-    Private dbSpeedCoefficient As Double = 0.0002
-    Private strSpeedCoefficientUnit As String = AxisConstants.UnitMillimeter
+    Private pitch As Double = 0.0002
+    Private unitText As String = AxisConstants.UnitMillimeter
 
     ''' <summary>
     ''' 1移動あたりのパルス数
     ''' </summary>
     ''' <remarks></remarks>
-    Private dbPulse1Distance As Double = 1000
+    Private blockMoveSize As Double = 1000
 
     ''' <summary>
     ''' データ正負反転
@@ -82,14 +81,14 @@ Partial Friend Class AxisController
         End Get
     End Property
 
-    Public Function GetDeviceNo() As Integer
+    Public Function GetAxisNo() As Integer
         Return iDeviceID
     End Function
 
     ''' <summary>
     ''' 速度データ
     ''' </summary>
-    Default Public ReadOnly Property Division(ByVal ibtLevel As IPlanItem.PlanItemMode) As Integer
+    Default Public ReadOnly Property SlowSpeed(ByVal ibtLevel As IPlanItem.PlanItemMode) As Integer
         Get
             ' arrSpeedLevel holds six presets at indexes 0 to 5 and is indexed directly by
             ' PlanItemMode, so every mode used must fall in that range. Because of On Error Resume
@@ -99,11 +98,11 @@ Partial Friend Class AxisController
             Return arrSpeedLevel(ibtLevel).FirstValue
         End Get
     End Property
-    Public Function GetAcceleration(ByVal ibtLevel As IPlanItem.PlanItemMode) As Integer
+    Public Function GetFastSpeed(ByVal ibtLevel As IPlanItem.PlanItemMode) As Integer
         On Error Resume Next
         Return arrSpeedLevel(ibtLevel).SecondValue
     End Function
-    Public Function GetDeceleration(ByVal ibtLevel As IPlanItem.PlanItemMode) As Integer
+    Public Function GetRate(ByVal ibtLevel As IPlanItem.PlanItemMode) As Integer
         On Error Resume Next
         Return arrSpeedLevel(ibtLevel).ThirdValue
     End Function
@@ -114,37 +113,37 @@ Partial Friend Class AxisController
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function GetPulseUnit() As Double Implements IPlanItem.GetUnitSize
-        Return dbSpeedCoefficient
+        Return pitch
     End Function
 
     Public Sub SetPulseUnit(ByVal value As Double) Implements IPlanItem.SetUnitSize
-        ' Zero is ignored because this coefficient is the divisor when distances are turned into
+        ' Zero is ignored because this pitch is the divisor when distances are turned into
         ' pulse counts in SetCurrentPosition, MoveRelativeDistance and MoveAbsoluteDistance.
         If value <> 0 Then
-            dbSpeedCoefficient = value
+            pitch = value
             isChanged = True
         End If
     End Sub
 
     Public Function GetUnitLabel() As String Implements IPlanItem.GetUnitText
-        Return strSpeedCoefficientUnit
+        Return unitText
     End Function
 
     Public Sub SetUnitLabel(ByVal value As String)
-        If strSpeedCoefficientUnit <> value Then
-            strSpeedCoefficientUnit = value
+        If unitText <> value Then
+            unitText = value
             isChanged = True
         End If
     End Sub
 
     Public Function GetBlockMoveSize() As Double Implements IPlanItem.GetBlockMoveSize
-        Return dbPulse1Distance
+        Return blockMoveSize
     End Function
 
     Public Sub SetBlockMoveSize(ByVal value As Double) Implements IPlanItem.SetBlockMoveSize
         ' CBool is False only for 0, so a zero step is ignored.
         If CBool(value) Then
-            dbPulse1Distance = value
+            blockMoveSize = value
             isChanged = True
         End If
     End Sub
@@ -169,14 +168,14 @@ Partial Friend Class AxisController
         Return rDeviceInfo.IsUnitReady(iDeviceID)
     End Function
 
-    Public Function GetDeviceName() As String
-        Return strOperationFileName
+    Public Function GetAxisName() As String
+        Return axisName
     End Function
 
     Public Sub SetLabel(ByVal value As String) Implements IPlanItem.SetLabel
         ' An empty name is ignored, and isChanged is set only when the name actually changes.
-        If value.Length > 0 AndAlso strOperationFileName <> value Then
-            strOperationFileName = value
+        If value.Length > 0 AndAlso axisName <> value Then
+            axisName = value
             isChanged = True
         End If
     End Sub
@@ -193,7 +192,7 @@ Partial Friend Class AxisController
 
     Private ReadOnly Property Label As String Implements IPlanItem.Label
         Get
-            Return strOperationFileName
+            Return axisName
         End Get
     End Property
 
@@ -232,22 +231,22 @@ Partial Friend Class AxisController
     ''' 段取り用速度データの取得
     ''' </summary>
     ''' <param name="ibtLevel"></param>
-    ''' <param name="iobtDivision"></param>
-    ''' <param name="iomtSpeedLimit"></param>
-    ''' <param name="iobtAccelDecel"></param>
+    ''' <param name="slow"></param>
+    ''' <param name="fast"></param>
+    ''' <param name="rate"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function TryGetPresetSpeeds(ByVal ibtLevel As IPlanItem.PlanItemMode, _
-                                   ByRef iobtDivision As Integer, ByRef iomtSpeedLimit As Integer, ByRef iobtAccelDecel As Integer) As Boolean Implements IPlanItem.TryGetPresetSpeeds
+                                   ByRef slow As Integer, ByRef fast As Integer, ByRef rate As Integer) As Boolean Implements IPlanItem.TryGetPresetSpeeds
 
         Dim ibtResult As Boolean
 
         ' A level outside 0 to 5 fails on the first read, so the ByRef outputs stay unchanged. The
         ' message is stored for GetLastError and the method returns False.
         Try
-            iobtDivision = arrSpeedLevel(ibtLevel).FirstValue
-            iomtSpeedLimit = arrSpeedLevel(ibtLevel).SecondValue
-            iobtAccelDecel = arrSpeedLevel(ibtLevel).ThirdValue
+            slow = arrSpeedLevel(ibtLevel).FirstValue
+            fast = arrSpeedLevel(ibtLevel).SecondValue
+            rate = arrSpeedLevel(ibtLevel).ThirdValue
 
             ibtResult = True
         Catch ex As Exception
@@ -262,22 +261,22 @@ Partial Friend Class AxisController
     ''' 段取り時のデータ作成
     ''' </summary>
     ''' <param name="ibtLevel">レベル</param>
-    ''' <param name="ibtDivision">分割数</param>
-    ''' <param name="iomtSpeedLimit">速度制限</param>
-    ''' <param name="iobtAccelDecel">加減速時間</param>
+    ''' <param name="slow">起動速度</param>
+    ''' <param name="fast">最高速度</param>
+    ''' <param name="rate">加減速レート</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Function TrySetPresetSpeeds(ByVal ibtLevel As IPlanItem.PlanItemMode, _
-                                   ByVal ibtDivision As Integer, ByVal iomtSpeedLimit As Integer, ByVal iobtAccelDecel As Integer) As Boolean Implements IPlanItem.TrySetPresetSpeeds
+                                   ByVal slow As Integer, ByVal fast As Integer, ByVal rate As Integer) As Boolean Implements IPlanItem.TrySetPresetSpeeds
 
         Dim isResult As Boolean
 
         Try
-            arrSpeedLevel(ibtLevel).FirstValue = ibtDivision
-            arrSpeedLevel(ibtLevel).SecondValue = iomtSpeedLimit
-            arrSpeedLevel(ibtLevel).ThirdValue = iobtAccelDecel
+            arrSpeedLevel(ibtLevel).FirstValue = slow
+            arrSpeedLevel(ibtLevel).SecondValue = fast
+            arrSpeedLevel(ibtLevel).ThirdValue = rate
 
-            ' Changing the values of the active preset resets the recorded level to Origin, so
+            ' Changing the values of the active preset resets the recorded level to InitSpeed, so
             ' GetSpeedPreset never reports a level whose stored values differ from those last sent by
             ' SetSpeedPreset. Only memory changes here; nothing is sent to the controller.
             If ibtLevel = ibtSpeedLevel Then
@@ -306,22 +305,20 @@ Partial Friend Class AxisController
     ''' <summary>
     ''' 速度の設定
     ''' </summary>
-    ''' <param name="ibtDivision"></param>
-    ''' <param name="ibtSpeedLimit"></param>
-    ''' <param name="ibtAccelDecel"></param>
+    ''' <param name="slow"></param>
+    ''' <param name="fast"></param>
+    ''' <param name="rate"></param>
     ''' <remarks></remarks>
-    Public Sub SetDriveSpeed(ByVal ibtDivision As Integer, ByVal ibtSpeedLimit As Integer, ByVal ibtAccelDecel As Integer) Implements IPlanItem.SetDriveSpeed
-        ' A division of 0 is sent as 1; the other values are passed on as given.
-        If ibtDivision = 0 Then
-            ibtDivision = 1
+    Public Sub SetDriveSpeed(ByVal slow As Integer, ByVal fast As Integer, ByVal rate As Integer) Implements IPlanItem.SetDriveSpeed
+        ' A slow value of 0 is sent as 1; the other values are passed on as given.
+        If slow = 0 Then
+            slow = 1
         End If
 
-        Dim byCommand As String
         Dim byMessage As String
 
-        byCommand = "D:{0}S{1}F{2}R{3}"
         ' Example: unit 1 with 500, 1000 and 10 gives "D:1S500F1000R10".
-        byMessage = String.Format(byCommand, iDeviceID, ibtDivision, ibtSpeedLimit, ibtAccelDecel)
+        byMessage = String.Format("D:{0}S{1}F{2}R{3}", iDeviceID, slow, fast, rate)
         rDeviceInfo.SendCommand(byMessage)
     End Sub
 
@@ -370,13 +367,13 @@ Partial Friend Class AxisController
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function StopDrive(ByVal isEscape As Boolean, Optional ByVal isTerminate As Boolean = False) As Boolean Implements IPlanItem.StopDrive
+    Public Function StopDrive(ByVal stopAll As Boolean, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.StopDrive
         Dim isResult As Boolean
 
         Try
             Dim stCommand As String
-            ' isEscape sends "L:E" in place of the unit number.
-            If isEscape Then
+            ' stopAll sends "L:E" in place of the unit number.
+            If stopAll Then
                 stCommand = "L:E"
             Else
                 stCommand = "L:" & iDeviceID
@@ -384,9 +381,9 @@ Partial Friend Class AxisController
 
             rDeviceInfo.SendCommand(stCommand)
 
-            ' With isTerminate the call returns True right after sending. Otherwise the result is
+            ' With noCheck the call returns True right after sending. Otherwise the result is
             ' whatever rDeviceInfo.WaitUntilStopped(0, 0) reports.
-            If isTerminate Then
+            If noCheck Then
                 isResult = True
                 Return isResult
             End If
@@ -400,12 +397,12 @@ Partial Friend Class AxisController
         Return isResult
     End Function
 
-    Public Function SetHold(ByVal tfDash As Boolean) As Boolean
+    Public Function SetHold(ByVal enabled As Boolean) As Boolean
         Dim isResult As Boolean
 
         Try
             Dim stCommand As String
-            If tfDash Then
+            If enabled Then
                 ' The unit number and the flag digit are joined with no separator: unit 2 gives
                 ' "C:21" to hold and "C:20" to release.
                 stCommand = "C:" & iDeviceID & "1"
@@ -426,7 +423,7 @@ Partial Friend Class AxisController
 
     Public Sub SetSpeedPreset(ByVal ibtLevel As IPlanItem.PlanItemMode) Implements IPlanItem.SetSpeedPreset
         ' Out-of-range levels and send failures are not caught here and reach the caller. The
-        ' level is recorded only after SetPosition returns.
+        ' level is recorded only after SetDriveSpeed returns.
         Call SetDriveSpeed(arrSpeedLevel(ibtLevel).FirstValue, arrSpeedLevel(ibtLevel).SecondValue, arrSpeedLevel(ibtLevel).ThirdValue)
         ibtSpeedLevel = ibtLevel
     End Sub
@@ -436,13 +433,9 @@ Partial Friend Class AxisController
     End Function
 
     Public Function GetPosition() As Double Implements IPlanItem.GetPosition
-        Dim rResult As Double
-        Dim dbPulse As Integer = GetPulseCount()
-
         ' Example: 5000 pulses at the default 0.0002 per pulse give 1.0 in the unit held by
-        ' strSpeedCoefficientUnit.
-        rResult = dbPulse * dbSpeedCoefficient
-        Return rResult
+        ' unitText.
+        Return GetPulseCount() * pitch
     End Function
 
     Public Function ResetPosition() As Boolean Implements IPlanItem.ResetPosition
@@ -462,7 +455,7 @@ Partial Friend Class AxisController
         ' CInt rounds half to even. Example: 0.5 at 0.0002 per pulse gives 2500, sent as
         ' "RC:1+P2500" for unit 1, or as "RC:1-P2500" when reversal is on. There is no Try here,
         ' so an overflow or a send failure reaches the caller.
-        iPlsCnt = CInt(dbtDistanceUnit / dbSpeedCoefficient)
+        iPlsCnt = CInt(dbtDistanceUnit / pitch)
 
         If isDataReverse Then
             iPlsCnt = 0 - iPlsCnt
@@ -486,7 +479,7 @@ Partial Friend Class AxisController
 
 #Region "無限（INF）"
 
-    Public Function MoveInfinite(byDirection As String) As Boolean Implements IPlanItem.MoveStart
+    Public Function MoveInfinite(direction As String) As Boolean Implements IPlanItem.MoveStart
         Dim isResult As Boolean
 
         Try
@@ -494,7 +487,7 @@ Partial Friend Class AxisController
             ' Any direction other than "+" moves negative. The move is relative,
             ' DEFINITION_INFINITY_MAX pulses long, for example "M:1+P9999999", and the method
             ' returns once both commands are sent.
-            If byDirection = "+" Then
+            If direction = AxisConstants.PlusSign Then
                 mtPosition = DEFINITION_INFINITY_MAX
             Else
                 mtPosition = -DEFINITION_INFINITY_MAX
@@ -529,7 +522,7 @@ Partial Friend Class AxisController
 
 #Region "定量移動"
 
-    Public Function MoveRelative(ByVal icPosition As Integer, Optional ByVal sstep As Boolean = False) As Boolean Implements IPlanItem.MoveRelative
+    Public Function MoveRelative(ByVal icPosition As Integer, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.MoveRelative
         Dim isResult As Boolean
 
         Try
@@ -554,9 +547,9 @@ Partial Friend Class AxisController
             iStringD = "G:"
             rDeviceInfo.SendCommand(iStringD)
 
-            ' With sstep the method returns True as soon as both commands are sent. Otherwise the
+            ' With noCheck the method returns True as soon as both commands are sent. Otherwise the
             ' result comes from rDeviceInfo.WaitUntilStopped(0, 0).
-            If sstep Then
+            If noCheck Then
                 isResult = True
                 Return isResult
             End If
@@ -571,15 +564,14 @@ Partial Friend Class AxisController
         Dim icPosition As Integer
         ' Example: 1.0 / 0.0002 gives 5000 pulses. A quotient beyond the Integer range throws
         ' here, outside MoveRelative's handler.
-        icPosition = CInt(dbtDistanceUnit / dbSpeedCoefficient)
-        Dim Resu As Boolean = MoveRelative(icPosition, False)
-        Return Resu
+        icPosition = CInt(dbtDistanceUnit / pitch)
+        Return MoveRelative(icPosition, False)
     End Function
 
 #End Region
 
 #Region "絶対定位置"
-    Public Function MoveAbsolute(ByVal icPosition As Integer, Optional ByVal sstep As Boolean = False) As Boolean Implements IPlanItem.MoveAbsolute
+    Public Function MoveAbsolute(ByVal icPosition As Integer, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.MoveAbsolute
 
         Dim isResult As Boolean
         Try
@@ -600,7 +592,7 @@ Partial Friend Class AxisController
             rDeviceInfo.SendCommand(iStringD)
             iStringD = "G:"
             rDeviceInfo.SendCommand(iStringD)
-            If sstep Then
+            If noCheck Then
                 isResult = True
                 Return isResult
             End If
@@ -615,8 +607,7 @@ Partial Friend Class AxisController
     Public Function MoveAbsoluteDistance(dbtDistanceUnit As Double) As Boolean Implements IPlanItem.MoveAbsoluteDistance
         ' Converts a distance to pulses the same way as MoveRelativeDistance; for example, 2.0 at 0.0002 per
         ' pulse targets 10000. The conversion runs outside MoveAbsolute's handler.
-        Dim iResult As Boolean = MoveAbsolute(CInt(dbtDistanceUnit / dbSpeedCoefficient), False)
-        Return iResult
+        Return MoveAbsolute(CInt(dbtDistanceUnit / pitch), False)
     End Function
 #End Region
 
@@ -626,19 +617,18 @@ Partial Friend Class AxisController
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function BlockMove(byDirection As String, Optional ByVal sstep As Boolean = False) As Boolean Implements IPlanItem.BlockMove
+    Public Function BlockMove(direction As String, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.BlockMove
         Dim itPos As Integer
-        If byDirection = "+" Then
-            ' One jog step is dbPulse1Distance pulses, rounded by CInt. With the default of 1000,
+        If direction = AxisConstants.PlusSign Then
+            ' One jog step is blockMoveSize pulses, rounded by CInt. With the default of 1000,
             ' "+" sends "M:<unit>+P1000". MoveRelative flips the sign again when reversal is on, and
             ' a step that rounds to 0 sends nothing.
-            itPos = CInt(dbPulse1Distance)
+            itPos = CInt(blockMoveSize)
         Else
-            itPos = CInt(-dbPulse1Distance)
+            itPos = CInt(-blockMoveSize)
         End If
 
-        Dim iRes As Boolean = MoveRelative(itPos, sstep)
-        Return iRes
+        Return MoveRelative(itPos, noCheck)
     End Function
 
     ''' <summary>
@@ -646,7 +636,7 @@ Partial Friend Class AxisController
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function ReturnHome(Optional ByVal sstep As Boolean = False) As Boolean Implements IPlanItem.ReturnHome
+    Public Function ReturnHome(Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.ReturnHome
         Dim isResult As Boolean
 
         Try
@@ -659,10 +649,10 @@ Partial Friend Class AxisController
             End If
 
             rDeviceInfo.SendCommand(stCommand)
-            ' The level becomes Origin as soon as the command is sent, whether or not WaitUntilStopped
+            ' The level becomes InitSpeed as soon as the command is sent, whether or not WaitUntilStopped
             ' later succeeds.
             ibtSpeedLevel = IPlanItem.PlanItemMode.InitSpeed
-            If sstep Then
+            If noCheck Then
                 isResult = True
                 Return isResult
             End If
@@ -689,22 +679,20 @@ Partial Friend Class AxisController
 
         Try
             Dim idx As Integer
-            Dim imin As Integer = 0
-            Dim imax As Integer = arrSpeedLevel.Length - 1
             ' Six slow/fast/rate triples are written in array order, then the single-value keys,
             ' then AxisEndMarker. Load matches the nth occurrence of each preset key to preset n,
             ' so the triples must stay in index order.
-            For idx = imin To imax
+            For idx = 0 To arrSpeedLevel.Length - 1
                 WriteLine(ivhFileHandle, AxisConstants.AxisSlowKey, arrSpeedLevel(idx).FirstValue)
                 WriteLine(ivhFileHandle, AxisConstants.AxisFastKey, arrSpeedLevel(idx).SecondValue)
                 WriteLine(ivhFileHandle, AxisConstants.AxisRateKey, arrSpeedLevel(idx).ThirdValue)
             Next
 
             WriteLine(ivhFileHandle, AxisConstants.AxisReverseOriginKey, isDataReverse)
-            WriteLine(ivhFileHandle, AxisConstants.AxisStepPerPulseKey, dbSpeedCoefficient)
-            WriteLine(ivhFileHandle, AxisConstants.AxisUnitKey, strSpeedCoefficientUnit)
-            WriteLine(ivhFileHandle, AxisConstants.AxisBlockMoveSizeKey, dbPulse1Distance)
-            WriteLine(ivhFileHandle, AxisConstants.AxisNameKey, strOperationFileName)
+            WriteLine(ivhFileHandle, AxisConstants.AxisStepPerPulseKey, pitch)
+            WriteLine(ivhFileHandle, AxisConstants.AxisUnitKey, unitText)
+            WriteLine(ivhFileHandle, AxisConstants.AxisBlockMoveSizeKey, blockMoveSize)
+            WriteLine(ivhFileHandle, AxisConstants.AxisNameKey, axisName)
             ' The stage id is written only when non-empty. Load then keeps whatever stage id the
             ' object already had.
             If (strStageId.Length > 0) Then WriteLine(ivhFileHandle, AxisConstants.AxisStageIdKey, strStageId)
@@ -771,13 +759,13 @@ Partial Friend Class AxisController
                         isDataReverse = CBool(varData)
 
                     Case AxisConstants.AxisStepPerPulseKey
-                        dbSpeedCoefficient = CDbl(varData)
+                        pitch = CDbl(varData)
                     Case AxisConstants.AxisUnitKey
-                        strSpeedCoefficientUnit = CStr(varData)
+                        unitText = CStr(varData)
                     Case AxisConstants.AxisBlockMoveSizeKey
-                        dbPulse1Distance = CDbl(varData)
+                        blockMoveSize = CDbl(varData)
                     Case AxisConstants.AxisNameKey
-                        strOperationFileName = CStr(varData)
+                        axisName = CStr(varData)
                     Case AxisConstants.AxisStageIdKey
                         strStageId = CStr(varData)
                     Case AxisConstants.AxisEndMarker
@@ -806,11 +794,11 @@ Partial Friend Class AxisController
 #Region "C'tor"
     Public Sub New(iodinterface As Cp310Device, _
                    ByVal uid As Integer, _
-                   ByVal OperationFileName As String)
+                   ByVal name As String)
 
         rDeviceInfo = iodinterface
         iDeviceID = uid
-        strOperationFileName = OperationFileName
+        axisName = name
 
         ' 仮値の設定
         TrySetPresetSpeeds(IPlanItem.PlanItemMode.Speed2, 200, 200, 0)
