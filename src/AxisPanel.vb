@@ -183,7 +183,7 @@ Class AxisPanel
         End Try
     End Sub
 
-    Public Sub StartMove(ByVal axisIndex As Integer, ByVal k As Integer, ByVal pos As String)
+    Public Sub StartMove(ByVal axisIndex As Integer, ByVal speedIndex As Integer, ByVal direction As String)
         Try
             Dim axis As IPlanItem = Me.m_AreaAxiss(axisIndex)
             If (axis.IsBusy()) Then Exit Sub
@@ -191,14 +191,14 @@ Class AxisPanel
 
             m_WatchTimer.Enabled = True
 
-            ' k is an offset from Speed2 within PlanItemMode, so k = 0 selects Speed2 and k = 2 the value
+            ' speedIndex is an offset from Speed2 within PlanItemMode, so 0 selects Speed2 and 2 the value
             ' two past it.
-            Dim mode As IPlanItem.PlanItemMode = IPlanItem.PlanItemMode.Speed2 + k
+            Dim mode As IPlanItem.PlanItemMode = IPlanItem.PlanItemMode.Speed2 + speedIndex
             If (axis.GetSpeedPreset() <> mode) Then
                 axis.SetSpeedPreset(mode)
             End If
 
-            axis.MoveStart(pos)
+            axis.MoveStart(direction)
 
         Catch ex As Exception
             m_WatchTimer.Enabled = False
@@ -238,7 +238,7 @@ Class AxisPanel
                     length = Me.m_lblCurPositions.Length - 1
                 End If
                 ' length is the upper bound, so the array holds length + 1 values, the smaller of
-                ' AreaAxisCount and the label count; with 4 group axes and 3 labels it holds 3.
+                ' AxesCount and the label count; with 4 group axes and 3 labels it holds 3.
                 Dim mountedPositions(length) As Double
                 Dim i As Integer
                 If (Me.m_GroupAll.ReadPositions(mountedPositions)) Then
