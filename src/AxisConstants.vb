@@ -34,6 +34,6 @@ Friend Module AxisConstants
     Public ReadOnly UnitCentimeter As String = "cm"
 
     Structure AxisParams
-        Dim FirstValue, SecondValue, ThirdValue As Integer
+        Dim SlowSpeed, FastSpeed, Rate As Integer
     End Structure
 End Module

@@ -95,16 +95,16 @@ Partial Friend Class AxisController
             ' Next, a level outside it returns 0 here instead of throwing. The two getters below
             ' behave the same way.
             On Error Resume Next
-            Return arrSpeedLevel(ibtLevel).FirstValue
+            Return arrSpeedLevel(ibtLevel).SlowSpeed
         End Get
     End Property
     Public Function GetFastSpeed(ByVal ibtLevel As IPlanItem.PlanItemMode) As Integer
         On Error Resume Next
-        Return arrSpeedLevel(ibtLevel).SecondValue
+        Return arrSpeedLevel(ibtLevel).FastSpeed
     End Function
     Public Function GetRate(ByVal ibtLevel As IPlanItem.PlanItemMode) As Integer
         On Error Resume Next
-        Return arrSpeedLevel(ibtLevel).ThirdValue
+        Return arrSpeedLevel(ibtLevel).Rate
     End Function
 
     ''' <summary>
@@ -244,9 +244,9 @@ Partial Friend Class AxisController
         ' A level outside 0 to 5 fails on the first read, so the ByRef outputs stay unchanged. The
         ' message is stored for GetLastError and the method returns False.
         Try
-            slow = arrSpeedLevel(ibtLevel).FirstValue
-            fast = arrSpeedLevel(ibtLevel).SecondValue
-            rate = arrSpeedLevel(ibtLevel).ThirdValue
+            slow = arrSpeedLevel(ibtLevel).SlowSpeed
+            fast = arrSpeedLevel(ibtLevel).FastSpeed
+            rate = arrSpeedLevel(ibtLevel).Rate
 
             ibtResult = True
         Catch ex As Exception
@@ -272,9 +272,9 @@ Partial Friend Class AxisController
         Dim isResult As Boolean
 
         Try
-            arrSpeedLevel(ibtLevel).FirstValue = slow
-            arrSpeedLevel(ibtLevel).SecondValue = fast
-            arrSpeedLevel(ibtLevel).ThirdValue = rate
+            arrSpeedLevel(ibtLevel).SlowSpeed = slow
+            arrSpeedLevel(ibtLevel).FastSpeed = fast
+            arrSpeedLevel(ibtLevel).Rate = rate
 
             ' Changing the values of the active preset resets the recorded level to InitSpeed, so
             ' GetSpeedPreset never reports a level whose stored values differ from those last sent by
@@ -424,7 +424,7 @@ Partial Friend Class AxisController
     Public Sub SetSpeedPreset(ByVal ibtLevel As IPlanItem.PlanItemMode) Implements IPlanItem.SetSpeedPreset
         ' Out-of-range levels and send failures are not caught here and reach the caller. The
         ' level is recorded only after SetDriveSpeed returns.
-        Call SetDriveSpeed(arrSpeedLevel(ibtLevel).FirstValue, arrSpeedLevel(ibtLevel).SecondValue, arrSpeedLevel(ibtLevel).ThirdValue)
+        Call SetDriveSpeed(arrSpeedLevel(ibtLevel).SlowSpeed, arrSpeedLevel(ibtLevel).FastSpeed, arrSpeedLevel(ibtLevel).Rate)
         ibtSpeedLevel = ibtLevel
     End Sub
 
@@ -683,9 +683,9 @@ Partial Friend Class AxisController
             ' then AxisEndMarker. Load matches the nth occurrence of each preset key to preset n,
             ' so the triples must stay in index order.
             For idx = 0 To arrSpeedLevel.Length - 1
-                WriteLine(ivhFileHandle, AxisConstants.AxisSlowKey, arrSpeedLevel(idx).FirstValue)
-                WriteLine(ivhFileHandle, AxisConstants.AxisFastKey, arrSpeedLevel(idx).SecondValue)
-                WriteLine(ivhFileHandle, AxisConstants.AxisRateKey, arrSpeedLevel(idx).ThirdValue)
+                WriteLine(ivhFileHandle, AxisConstants.AxisSlowKey, arrSpeedLevel(idx).SlowSpeed)
+                WriteLine(ivhFileHandle, AxisConstants.AxisFastKey, arrSpeedLevel(idx).FastSpeed)
+                WriteLine(ivhFileHandle, AxisConstants.AxisRateKey, arrSpeedLevel(idx).Rate)
             Next
 
             WriteLine(ivhFileHandle, AxisConstants.AxisReverseOriginKey, isDataReverse)
@@ -742,17 +742,17 @@ Partial Friend Class AxisController
                 Select Case strItem
                     Case AxisConstants.AxisSlowKey
                         If iCnt1 < arrSpeedLevel.Length Then
-                            arrSpeedLevel(iCnt1).FirstValue = CInt(varData)
+                            arrSpeedLevel(iCnt1).SlowSpeed = CInt(varData)
                             iCnt1 += 1
                         End If
                     Case AxisConstants.AxisFastKey
                         If iCnt2 < arrSpeedLevel.Length Then
-                            arrSpeedLevel(iCnt2).SecondValue = CInt(varData)
+                            arrSpeedLevel(iCnt2).FastSpeed = CInt(varData)
                             iCnt2 += 1
                         End If
                     Case AxisConstants.AxisRateKey
                         If iCnt3 < arrSpeedLevel.Length Then
-                            arrSpeedLevel(iCnt3).ThirdValue = CInt(varData)
+                            arrSpeedLevel(iCnt3).Rate = CInt(varData)
                             iCnt3 += 1
                         End If
                     Case AxisConstants.AxisReverseOriginKey

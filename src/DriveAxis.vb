@@ -53,7 +53,7 @@ Partial Friend Class DriveAxis
             ' If pos is outside 0..5, the error is skipped and the property returns 0 instead of
             ' throwing.
             On Error Resume Next
-            Return speedSettings(pos).FirstValue
+            Return speedSettings(pos).SlowSpeed
         End Get
     End Property
 
@@ -61,14 +61,14 @@ Partial Friend Class DriveAxis
     Public Function GetFastSpeed(ByVal pos As PlanItemMode) As Integer
         ' Returns 0 for an index outside 0..5.
         On Error Resume Next
-        Return speedSettings(pos).SecondValue
+        Return speedSettings(pos).FastSpeed
     End Function
 
 
     Public Function GetRate(ByVal pos As PlanItemMode) As Integer
         ' Returns 0 for an index outside 0..5.
         On Error Resume Next
-        Return speedSettings(pos).ThirdValue
+        Return speedSettings(pos).Rate
     End Function
 
 
@@ -191,9 +191,9 @@ Partial Friend Class DriveAxis
 
     Public Function TryGetPresetSpeeds(ByVal pos As PlanItemMode, ByRef dataS As Integer, ByRef dataF As Integer, ByRef dataR As Integer) As Boolean Implements IPlanItem.TryGetPresetSpeeds
         Try
-            dataS = speedSettings(pos).FirstValue
-            dataF = speedSettings(pos).SecondValue
-            dataR = speedSettings(pos).ThirdValue
+            dataS = speedSettings(pos).SlowSpeed
+            dataF = speedSettings(pos).FastSpeed
+            dataR = speedSettings(pos).Rate
             Return True
         Catch ex As Exception
             lastError = "[CCP700J_GetSpeedLevelData] " & ex.Message
@@ -204,9 +204,9 @@ Partial Friend Class DriveAxis
 
     Public Function TrySetPresetSpeeds(ByVal pos As PlanItemMode, ByVal dataS As Integer, ByVal dataF As Integer, ByVal dataR As Integer) As Boolean Implements IPlanItem.TrySetPresetSpeeds
         Try
-            speedSettings(pos).FirstValue = dataS
-            speedSettings(pos).SecondValue = dataF
-            speedSettings(pos).ThirdValue = dataR
+            speedSettings(pos).SlowSpeed = dataS
+            speedSettings(pos).FastSpeed = dataF
+            speedSettings(pos).Rate = dataR
             ' If the edited preset is the one last sent, GetSpeedPreset falls back to InitSpeed so it no
             ' longer reports values the controller never received.
             If pos = lastPreset Then
@@ -228,7 +228,7 @@ Partial Friend Class DriveAxis
     End Function
 
     Public Sub SetDriveSpeed(ByVal slow As Integer, ByVal fast As Integer, ByVal rate As Integer) Implements IPlanItem.SetDriveSpeed
-        ' A zero first value is never sent; 1 goes in its place. For example, SetDriveSpeed(0, 500,
+        ' A zero slow value is never sent; 1 goes in its place. For example, SetDriveSpeed(0, 500,
         ' 1000) on axis 1 sends "D:1S1F500R1000".
         If slow = 0 Then slow = 1
         Dim cmd As String = String.Format("D:{0}S{1}F{2}R{3}", driverId, slow, fast, rate)
@@ -317,7 +317,7 @@ Partial Friend Class DriveAxis
     ''' Sends the preset's three values and records it as the preset in effect.
     ''' </summary>
     Public Sub SetSpeedPreset(ByVal stPos As PlanItemMode) Implements IPlanItem.SetSpeedPreset
-        SetDriveSpeed(speedSettings(stPos).FirstValue, speedSettings(stPos).SecondValue, speedSettings(stPos).ThirdValue)
+        SetDriveSpeed(speedSettings(stPos).SlowSpeed, speedSettings(stPos).FastSpeed, speedSettings(stPos).Rate)
         lastPreset = stPos
     End Sub
 
@@ -527,9 +527,9 @@ Partial Friend Class DriveAxis
     Public Function SaveSettings(ByVal fid As Integer) As Boolean
         Try
             For ix As Integer = 0 To speedSettings.Length - 1
-                WriteLine(fid, AxisSlowKey, speedSettings(ix).FirstValue)
-                WriteLine(fid, AxisFastKey, speedSettings(ix).SecondValue)
-                WriteLine(fid, AxisRateKey, speedSettings(ix).ThirdValue)
+                WriteLine(fid, AxisSlowKey, speedSettings(ix).SlowSpeed)
+                WriteLine(fid, AxisFastKey, speedSettings(ix).FastSpeed)
+                WriteLine(fid, AxisRateKey, speedSettings(ix).Rate)
             Next
             WriteLine(fid, AxisReverseOriginKey, isReverse)
             WriteLine(fid, AxisStepPerPulseKey, pitch)
@@ -571,17 +571,17 @@ Partial Friend Class DriveAxis
                 Select Case itm
                     Case AxisSlowKey
                         If ixs < speedSettings.Length Then
-                            speedSettings(ixs).FirstValue = dat
+                            speedSettings(ixs).SlowSpeed = dat
                             ixs += 1
                         End If
                     Case AxisFastKey
                         If ixf < speedSettings.Length Then
-                            speedSettings(ixf).SecondValue = dat
+                            speedSettings(ixf).FastSpeed = dat
                             ixf += 1
                         End If
                     Case AxisRateKey
                         If ixr < speedSettings.Length Then
-                            speedSettings(ixr).ThirdValue = dat
+                            speedSettings(ixr).Rate = dat
                             ixr += 1
                         End If
                     Case AxisReverseOriginKey
