@@ -674,13 +674,13 @@ Partial Friend Class AxisController
     ''' <param name="ivhFileHandle">ファイルハンドル</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function Save(ByVal ivhFileHandle As Integer) As Boolean
+    Public Function SaveSettings(ByVal ivhFileHandle As Integer) As Boolean
         Dim isResult As Boolean
 
         Try
             Dim idx As Integer
             ' Six slow/fast/rate triples are written in array order, then the single-value keys,
-            ' then AxisEndMarker. Load matches the nth occurrence of each preset key to preset n,
+            ' then AxisEndMarker. LoadSettings matches the nth occurrence of each preset key to preset n,
             ' so the triples must stay in index order.
             For idx = 0 To arrSpeedLevel.Length - 1
                 WriteLine(ivhFileHandle, AxisConstants.AxisSlowKey, arrSpeedLevel(idx).SlowSpeed)
@@ -693,11 +693,11 @@ Partial Friend Class AxisController
             WriteLine(ivhFileHandle, AxisConstants.AxisUnitKey, unitText)
             WriteLine(ivhFileHandle, AxisConstants.AxisBlockMoveSizeKey, blockMoveSize)
             WriteLine(ivhFileHandle, AxisConstants.AxisNameKey, axisName)
-            ' The stage id is written only when non-empty. Load then keeps whatever stage id the
+            ' The stage id is written only when non-empty. LoadSettings then keeps whatever stage id the
             ' object already had.
             If (strStageId.Length > 0) Then WriteLine(ivhFileHandle, AxisConstants.AxisStageIdKey, strStageId)
 
-            ' The end marker lets several axes share one file. Load stops reading there, so the
+            ' The end marker lets several axes share one file. LoadSettings stops reading there, so the
             ' next record can be read from the same handle.
             WriteLine(ivhFileHandle, AxisConstants.AxisEndMarker, "")
 
@@ -720,7 +720,7 @@ Partial Friend Class AxisController
     ''' <param name="ivhFileHandle">ファイル</param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Function Load(ByVal ivhFileHandle As Integer) As Boolean
+    Public Function LoadSettings(ByVal ivhFileHandle As Integer) As Boolean
         Dim isResult As Boolean
 
         Try

@@ -27,11 +27,11 @@ Friend Class Cp310Device
     End Function
 
     Protected Overrides Function SaveAxis(ByVal axis As IPlanItem, ByVal fileNumber As Integer) As Boolean
-        Return CType(axis, AxisController).Save(fileNumber)
+        Return CType(axis, AxisController).SaveSettings(fileNumber)
     End Function
 
     Protected Overrides Function LoadAxis(ByVal axis As IPlanItem, ByVal fileNumber As Integer) As Boolean
-        Return CType(axis, AxisController).Load(fileNumber)
+        Return CType(axis, AxisController).LoadSettings(fileNumber)
     End Function
 
     Protected Overrides Function WriteFirmware(ByVal fileName As String) As Boolean
