@@ -9,7 +9,7 @@ Partial Friend Class AxisController
     ''' <summary>
     ''' 軸番号（1～3）
     ''' </summary>
-    Private iDeviceID As Integer = 0
+    Private axisNo As Integer = 0
 
     ''' <summary>
     ''' 軸名
@@ -82,7 +82,7 @@ Partial Friend Class AxisController
     End Property
 
     Public Function GetAxisNo() As Integer
-        Return iDeviceID
+        Return axisNo
     End Function
 
     ''' <summary>
@@ -165,7 +165,7 @@ Partial Friend Class AxisController
     End Sub
 
     Public Function IsReady() As Boolean
-        Return rDeviceInfo.IsUnitReady(iDeviceID)
+        Return rDeviceInfo.IsUnitReady(axisNo)
     End Function
 
     Public Function GetAxisName() As String
@@ -200,7 +200,7 @@ Partial Friend Class AxisController
     ''' コントローラのパルス数（反転設定を反映）
     ''' </summary>
     Public Function GetPulseCount() As Integer Implements IPlanItem.GetPulseCount
-        Dim iPulse As Integer = rDeviceInfo.GetPulseCount(iDeviceID)
+        Dim iPulse As Integer = rDeviceInfo.GetPulseCount(axisNo)
         If isDataReverse Then iPulse = 0 - iPulse
         Return iPulse
     End Function
@@ -318,7 +318,7 @@ Partial Friend Class AxisController
         Dim byMessage As String
 
         ' Example: unit 1 with 500, 1000 and 10 gives "D:1S500F1000R10".
-        byMessage = String.Format("D:{0}S{1}F{2}R{3}", iDeviceID, slow, fast, rate)
+        byMessage = String.Format("D:{0}S{1}F{2}R{3}", axisNo, slow, fast, rate)
         rDeviceInfo.SendCommand(byMessage)
     End Sub
 
@@ -343,9 +343,9 @@ Partial Friend Class AxisController
 
             Select Case icPosition
                 Case Is < 0
-                    iStringD = "M:" & iDeviceID & "-P" & Math.Abs(icPosition)
+                    iStringD = "M:" & axisNo & "-P" & Math.Abs(icPosition)
                 Case Else
-                    iStringD = "M:" & iDeviceID & "+P" & Math.Abs(icPosition)
+                    iStringD = "M:" & axisNo & "+P" & Math.Abs(icPosition)
             End Select
 
             rDeviceInfo.SendCommand(iStringD)
@@ -376,7 +376,7 @@ Partial Friend Class AxisController
             If stopAll Then
                 stCommand = "L:E"
             Else
-                stCommand = "L:" & iDeviceID
+                stCommand = "L:" & axisNo
             End If
 
             rDeviceInfo.SendCommand(stCommand)
@@ -405,9 +405,9 @@ Partial Friend Class AxisController
             If enabled Then
                 ' The unit number and the flag digit are joined with no separator: unit 2 gives
                 ' "C:21" to hold and "C:20" to release.
-                stCommand = "C:" & iDeviceID & "1"
+                stCommand = "C:" & axisNo & "1"
             Else
-                stCommand = "C:" & iDeviceID & "0"
+                stCommand = "C:" & axisNo & "0"
             End If
 
             rDeviceInfo.SendCommand(stCommand)
@@ -443,7 +443,7 @@ Partial Friend Class AxisController
 
         Dim stCommand As String
         ' Sends "R:<unit>" and returns True without reading any reply.
-        stCommand = "R:" & iDeviceID
+        stCommand = "R:" & axisNo
         rDeviceInfo.SendCommand(stCommand)
         isResult = True
 
@@ -463,9 +463,9 @@ Partial Friend Class AxisController
         Dim sCommand As String = ""
 
         If iPlsCnt < 0 Then
-            sCommand = "RC:" & iDeviceID & "-P" & Math.Abs(iPlsCnt)
+            sCommand = "RC:" & axisNo & "-P" & Math.Abs(iPlsCnt)
         Else
-            sCommand = "RC:" & iDeviceID & "+P" & Math.Abs(iPlsCnt)
+            sCommand = "RC:" & axisNo & "+P" & Math.Abs(iPlsCnt)
         End If
         rDeviceInfo.SendCommand(sCommand)
 
@@ -500,9 +500,9 @@ Partial Friend Class AxisController
             Dim iStringD As String
             Select Case mtPosition
                 Case Is < 0
-                    iStringD = "M:" & iDeviceID & "-P" & Math.Abs(mtPosition)
+                    iStringD = "M:" & axisNo & "-P" & Math.Abs(mtPosition)
                 Case Else
-                    iStringD = "M:" & iDeviceID & "+P" & Math.Abs(mtPosition)
+                    iStringD = "M:" & axisNo & "+P" & Math.Abs(mtPosition)
             End Select
 
             rDeviceInfo.SendCommand(iStringD)
@@ -538,9 +538,9 @@ Partial Friend Class AxisController
             Dim iStringD As String
             Select Case icPosition
                 Case Is < 0
-                    iStringD = "M:" & iDeviceID & "-P" & Math.Abs(icPosition)
+                    iStringD = "M:" & axisNo & "-P" & Math.Abs(icPosition)
                 Case Else
-                    iStringD = "M:" & iDeviceID & "+P" & Math.Abs(icPosition)
+                    iStringD = "M:" & axisNo & "+P" & Math.Abs(icPosition)
             End Select
 
             rDeviceInfo.SendCommand(iStringD)
@@ -584,9 +584,9 @@ Partial Friend Class AxisController
             Dim iStringD As String
             Select Case icPosition
                 Case Is < 0
-                    iStringD = "A:" & iDeviceID & "-P" & Math.Abs(icPosition)
+                    iStringD = "A:" & axisNo & "-P" & Math.Abs(icPosition)
                 Case Else
-                    iStringD = "A:" & iDeviceID & "+P" & Math.Abs(icPosition)
+                    iStringD = "A:" & axisNo & "+P" & Math.Abs(icPosition)
             End Select
 
             rDeviceInfo.SendCommand(iStringD)
@@ -643,9 +643,9 @@ Partial Friend Class AxisController
             Dim stCommand As String
             If isDataReverse Then
                 ' With reversal on, the homing command gets a trailing "-", for example "H:1-".
-                stCommand = "H:" & iDeviceID & "-"
+                stCommand = "H:" & axisNo & "-"
             Else
-                stCommand = "H:" & iDeviceID
+                stCommand = "H:" & axisNo
             End If
 
             rDeviceInfo.SendCommand(stCommand)
@@ -797,7 +797,7 @@ Partial Friend Class AxisController
                    ByVal name As String)
 
         rDeviceInfo = iodinterface
-        iDeviceID = uid
+        axisNo = uid
         axisName = name
 
         ' 仮値の設定
