@@ -726,9 +726,9 @@ Partial Friend Class AxisController
         Try
             Dim strItem As String
             Dim varData As Object
-            Dim iCnt1 As Integer = 0
-            Dim iCnt2 As Integer = 0
-            Dim iCnt3 As Integer = 0
+            Dim ixs As Integer = 0
+            Dim ixf As Integer = 0
+            Dim ixr As Integer = 0
             strItem = ""
             varData = ""
             ' Keys are read as key/value pairs. Each preset key has its own counter, so the nth
@@ -741,19 +741,19 @@ Partial Friend Class AxisController
 
                 Select Case strItem
                     Case AxisConstants.AxisSlowKey
-                        If iCnt1 < arrSpeedLevel.Length Then
-                            arrSpeedLevel(iCnt1).SlowSpeed = CInt(varData)
-                            iCnt1 += 1
+                        If ixs < arrSpeedLevel.Length Then
+                            arrSpeedLevel(ixs).SlowSpeed = CInt(varData)
+                            ixs += 1
                         End If
                     Case AxisConstants.AxisFastKey
-                        If iCnt2 < arrSpeedLevel.Length Then
-                            arrSpeedLevel(iCnt2).FastSpeed = CInt(varData)
-                            iCnt2 += 1
+                        If ixf < arrSpeedLevel.Length Then
+                            arrSpeedLevel(ixf).FastSpeed = CInt(varData)
+                            ixf += 1
                         End If
                     Case AxisConstants.AxisRateKey
-                        If iCnt3 < arrSpeedLevel.Length Then
-                            arrSpeedLevel(iCnt3).Rate = CInt(varData)
-                            iCnt3 += 1
+                        If ixr < arrSpeedLevel.Length Then
+                            arrSpeedLevel(ixr).Rate = CInt(varData)
+                            ixr += 1
                         End If
                     Case AxisConstants.AxisReverseOriginKey
                         isDataReverse = CBool(varData)
