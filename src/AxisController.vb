@@ -323,13 +323,13 @@ Partial Friend Class AxisController
     End Sub
 
 
-    Public Function StartDrive(ByVal icPosition As Integer) As Boolean
+    Public Function StartDrive(ByVal pulses As Integer) As Boolean
         Dim isResult As Boolean
 
         Dim iStringD As String
         Try
             ' A zero distance counts as already done and sends nothing.
-            If icPosition = 0 Then
+            If pulses = 0 Then
                 isResult = True
                 Return isResult
             End If
@@ -338,14 +338,14 @@ Partial Friend Class AxisController
             ' "M:1-P500". Integer.MinValue overflows here or in Math.Abs, and the method then
             ' returns False.
             If isDataReverse = True Then
-                icPosition = 0 - icPosition
+                pulses = 0 - pulses
             End If
 
-            Select Case icPosition
+            Select Case pulses
                 Case Is < 0
-                    iStringD = "M:" & axisNo & "-P" & Math.Abs(icPosition)
+                    iStringD = "M:" & axisNo & "-P" & Math.Abs(pulses)
                 Case Else
-                    iStringD = "M:" & axisNo & "+P" & Math.Abs(icPosition)
+                    iStringD = "M:" & axisNo & "+P" & Math.Abs(pulses)
             End Select
 
             rDeviceInfo.SendCommand(iStringD)
@@ -522,25 +522,25 @@ Partial Friend Class AxisController
 
 #Region "定量移動"
 
-    Public Function MoveRelative(ByVal icPosition As Integer, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.MoveRelative
+    Public Function MoveRelative(ByVal pulses As Integer, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.MoveRelative
         Dim isResult As Boolean
 
         Try
-            If icPosition = 0 Then
+            If pulses = 0 Then
                 isResult = True
                 Return isResult
             End If
 
             If isDataReverse Then
-                icPosition = 0 - icPosition
+                pulses = 0 - pulses
             End If
 
             Dim iStringD As String
-            Select Case icPosition
+            Select Case pulses
                 Case Is < 0
-                    iStringD = "M:" & axisNo & "-P" & Math.Abs(icPosition)
+                    iStringD = "M:" & axisNo & "-P" & Math.Abs(pulses)
                 Case Else
-                    iStringD = "M:" & axisNo & "+P" & Math.Abs(icPosition)
+                    iStringD = "M:" & axisNo & "+P" & Math.Abs(pulses)
             End Select
 
             rDeviceInfo.SendCommand(iStringD)
@@ -561,32 +561,32 @@ Partial Friend Class AxisController
         Return isResult
     End Function
     Public Function MoveRelativeDistance(ByVal dbtDistanceUnit As Double) As Boolean Implements IPlanItem.MoveRelativeDistance
-        Dim icPosition As Integer
+        Dim pulses As Integer
         ' Example: 1.0 / 0.0002 gives 5000 pulses. A quotient beyond the Integer range throws
         ' here, outside MoveRelative's handler.
-        icPosition = CInt(dbtDistanceUnit / pitch)
-        Return MoveRelative(icPosition, False)
+        pulses = CInt(dbtDistanceUnit / pitch)
+        Return MoveRelative(pulses, False)
     End Function
 
 #End Region
 
 #Region "絶対定位置"
-    Public Function MoveAbsolute(ByVal icPosition As Integer, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.MoveAbsolute
+    Public Function MoveAbsolute(ByVal pulses As Integer, Optional ByVal noCheck As Boolean = False) As Boolean Implements IPlanItem.MoveAbsolute
 
         Dim isResult As Boolean
         Try
             ' Unlike the relative moves, a position of 0 is still sent, because this is an
             ' absolute target, for example "A:1+P0" for unit 1.
             If isDataReverse Then
-                icPosition = 0 - icPosition
+                pulses = 0 - pulses
             End If
 
             Dim iStringD As String
-            Select Case icPosition
+            Select Case pulses
                 Case Is < 0
-                    iStringD = "A:" & axisNo & "-P" & Math.Abs(icPosition)
+                    iStringD = "A:" & axisNo & "-P" & Math.Abs(pulses)
                 Case Else
-                    iStringD = "A:" & axisNo & "+P" & Math.Abs(icPosition)
+                    iStringD = "A:" & axisNo & "+P" & Math.Abs(pulses)
             End Select
 
             rDeviceInfo.SendCommand(iStringD)
