@@ -61,12 +61,12 @@ Partial Friend Class AxisController
     ''' エラーメッセージ
     ''' </summary>
     ''' <remarks></remarks>
-    Private ostErrorMessage As String = ""
+    Private lastError As String = ""
 #End Region
 
 #Region "プロパティ"
     Public Function GetLastError() As String Implements IPlanItem.GetLastError
-        Return ostErrorMessage
+        Return lastError
     End Function
 
     Public ReadOnly Property IsDirty As Boolean
@@ -250,7 +250,7 @@ Partial Friend Class AxisController
 
             ibtResult = True
         Catch ex As Exception
-            ostErrorMessage = "[CCP310J_GetSpeedLevelData] " & ex.Message
+            lastError = "[CCP310J_GetSpeedLevelData] " & ex.Message
             ibtResult = False
         End Try
 
@@ -286,7 +286,7 @@ Partial Friend Class AxisController
             isChanged = True
             isResult = True
         Catch ex As Exception
-            ostErrorMessage = "[CCP310J_SetSpeedLevelData] " & ex.Message
+            lastError = "[CCP310J_SetSpeedLevelData] " & ex.Message
             isResult = False
         End Try
 
@@ -355,7 +355,7 @@ Partial Friend Class AxisController
 
             isResult = True
         Catch ex As Exception
-            ostErrorMessage = "[CCP310J_DriveStart] " & ex.Message
+            lastError = "[CCP310J_DriveStart] " & ex.Message
             isResult = False
         End Try
 
@@ -390,7 +390,7 @@ Partial Friend Class AxisController
 
             isResult = rDeviceInfo.WaitUntilStopped(0, 0)
         Catch ex As Exception
-            ostErrorMessage = "[CCP310J_DriveStop] " & ex.Message
+            lastError = "[CCP310J_DriveStop] " & ex.Message
             isResult = False
         End Try
 
@@ -414,7 +414,7 @@ Partial Friend Class AxisController
 
             isResult = True
         Catch ex As Exception
-            ostErrorMessage = "[CCP310J_SetHold] " & ex.Message
+            lastError = "[CCP310J_SetHold] " & ex.Message
             isResult = False
         End Try
 
@@ -511,7 +511,7 @@ Partial Friend Class AxisController
 
             isResult = True
         Catch ex As Exception
-            ostErrorMessage = "[CCP310J_MoveStart] " & ex.Message
+            lastError = "[CCP310J_MoveStart] " & ex.Message
             isResult = False
         End Try
 
@@ -555,7 +555,7 @@ Partial Friend Class AxisController
             End If
             isResult = rDeviceInfo.WaitUntilStopped(0, 0)
         Catch ex As Exception
-            ostErrorMessage = "[CCP310J_Move] " & ex.Message
+            lastError = "[CCP310J_Move] " & ex.Message
             isResult = False
         End Try
         Return isResult
@@ -598,7 +598,7 @@ Partial Friend Class AxisController
             End If
             isResult = rDeviceInfo.WaitUntilStopped(0, 0)
         Catch ex As Exception
-            ostErrorMessage = "[CCP310J_MoveA] " & ex.Message
+            lastError = "[CCP310J_MoveA] " & ex.Message
             isResult = False
         End Try
 
@@ -658,7 +658,7 @@ Partial Friend Class AxisController
             End If
             isResult = rDeviceInfo.WaitUntilStopped(0, 0)
         Catch ex As Exception
-            ostErrorMessage = "[CCP310J_ReturnH] " & ex.Message
+            lastError = "[CCP310J_ReturnH] " & ex.Message
             isResult = False
         End Try
 
@@ -707,7 +707,7 @@ Partial Friend Class AxisController
 
             isResult = True
         Catch ex As Exception
-            ostErrorMessage = "[CCP310J_WriteObject] " & ex.Message
+            lastError = "[CCP310J_WriteObject] " & ex.Message
             isResult = False
         End Try
 
@@ -781,7 +781,7 @@ Partial Friend Class AxisController
         Catch ex As Exception
             ' A conversion failure part way leaves the values read so far in place and isChanged
             ' unchanged.
-            ostErrorMessage = "[CCP310J_ReadObject] " & ex.Message
+            lastError = "[CCP310J_ReadObject] " & ex.Message
             isResult = False
         End Try
 
