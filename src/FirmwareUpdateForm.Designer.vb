@@ -23,14 +23,14 @@ Partial Class FirmwareUpdateForm
 	Private WithEvents Picture1 As System.Windows.Forms.Panel
 	Friend WithEvents StatusLabel As System.Windows.Forms.Label
 	Friend WithEvents StatusProgressBar As System.Windows.Forms.ProgressBar
-	Friend Shadows WithEvents CancelButton As System.Windows.Forms.Button
+	Friend WithEvents cmdCancel As System.Windows.Forms.Button
     '注意: 以下のプロシージャは Windows フォーム デザイナで必要です。
     'Windows フォーム デザイナを使用して変更できます。
     'コード エディタを使用して変更しないでください。
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.Picture1 = New System.Windows.Forms.Panel
         Me.StatusLabel = New System.Windows.Forms.Label
-        Me.CancelButton = New System.Windows.Forms.Button
+        Me.cmdCancel = New System.Windows.Forms.Button
         Me.StatusProgressBar = New System.Windows.Forms.ProgressBar
         Me.Picture1.SuspendLayout()
         Me.SuspendLayout()
@@ -61,18 +61,18 @@ Partial Class FirmwareUpdateForm
         Me.StatusLabel.TabIndex = 3
         Me.StatusLabel.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
-        'CancelButton
+        'cmdCancel
         '
-        Me.CancelButton.BackColor = System.Drawing.SystemColors.Control
-        Me.CancelButton.Cursor = System.Windows.Forms.Cursors.Default
-        Me.CancelButton.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.CancelButton.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CancelButton.Location = New System.Drawing.Point(169, 196)
-        Me.CancelButton.Name = "cmdCancel"
-        Me.CancelButton.Size = New System.Drawing.Size(112, 34)
-        Me.CancelButton.TabIndex = 1
-        Me.CancelButton.Text = "転送中止(&C)"
-        Me.CancelButton.UseVisualStyleBackColor = True
+        Me.cmdCancel.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdCancel.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdCancel.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.cmdCancel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdCancel.Location = New System.Drawing.Point(169, 196)
+        Me.cmdCancel.Name = "cmdCancel"
+        Me.cmdCancel.Size = New System.Drawing.Size(112, 34)
+        Me.cmdCancel.TabIndex = 1
+        Me.cmdCancel.Text = "転送中止(&C)"
+        Me.cmdCancel.UseVisualStyleBackColor = True
         '
         'StatusProgressBar
         '
@@ -89,7 +89,7 @@ Partial Class FirmwareUpdateForm
         Me.ClientSize = New System.Drawing.Size(287, 231)
         Me.ControlBox = False
         Me.Controls.Add(Me.Picture1)
-        Me.Controls.Add(Me.CancelButton)
+        Me.Controls.Add(Me.cmdCancel)
         Me.Controls.Add(Me.StatusProgressBar)
         Me.Cursor = System.Windows.Forms.Cursors.Default
         Me.Font = New System.Drawing.Font("ＭＳ Ｐゴシック", 10.2!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))

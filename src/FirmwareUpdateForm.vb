@@ -1,7 +1,7 @@
 Friend Class FirmwareUpdateForm
 	Inherits System.Windows.Forms.Form
 
-    Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelButton.Click
+    Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
         Try
             ' The stop flag is set in every case; the dialog closes itself only when shown
             ' modally.

@@ -88,7 +88,7 @@ Friend Class RomFirmwareWriter
           'タイムアウト時は強制終了
           If Now > endtime Then
             m_CommForm.StatusLabel.Text = My.Resources.ResourceStrings.StcMsgSendCancelTimeout & vbNewLine & vbNewLine & My.Resources.ResourceStrings.StcMsgReboot
-            m_CommForm.CancelButton.Text = "閉じる"
+            m_CommForm.cmdCancel.Text = "閉じる"
             RemoveHandler m_Serial.DataReceived, AddressOf OnCommReceive
             Return False
           End If
@@ -100,14 +100,14 @@ Friend Class RomFirmwareWriter
       'データ送信中止の場合
       If AppState.StopRequested = True AndAlso DataIdx <= UBound(Data) Then
         m_CommForm.StatusLabel.Text = My.Resources.ResourceStrings.StcMsgSendCancel & vbNewLine & vbNewLine & My.Resources.ResourceStrings.StcMsgReboot
-        m_CommForm.CancelButton.Text = "閉じる"
+        m_CommForm.cmdCancel.Text = "閉じる"
         RemoveHandler m_Serial.DataReceived, AddressOf OnCommReceive
         Threading.Thread.Sleep(1500)
         Return True
       End If
       '更新待機処理
       m_CommForm.StatusLabel.Text = "*** ファームウエア更新の待機中 ***" & vbNewLine & vbNewLine & My.Resources.ResourceStrings.StcMsgDontPowerOff
-      m_CommForm.CancelButton.Text = "閉じる"
+      m_CommForm.cmdCancel.Text = "閉じる"
       ' The handler stays attached, and completion is reported later through IsUpdated.
       Return True
     Catch ex As Exception
